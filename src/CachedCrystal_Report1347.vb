@@ -1,0 +1,3 @@
+Partial Public Class CachedCrystal_Report1347
+
+End Class
