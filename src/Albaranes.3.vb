@@ -254,7 +254,7 @@ Partial Public Class Albaranes
                         Else
                             ' Five characters matches TextFactura.MaxLength when UsarMiFactura is
                             ' off.
-                            FiltroTexto = Left(TextFiltro.Text, 5)
+                            FiltroTexto = Strings.Left(TextFiltro.Text, 5)
                         End If
                     Else
                         If IsNumeric(TextFiltro.Text) Then
@@ -275,7 +275,7 @@ Partial Public Class Albaranes
                     If Not IsNumeric(TextFiltro.Text) Then
                         FiltroTexto = -1
                     Else
-                        FiltroTexto = Left(TextFiltro.Text, 5)
+                        FiltroTexto = Strings.Left(TextFiltro.Text, 5)
                     End If
                     Sql = "SELECT TOP 50 CabeceraAlbaran.*, (trim(nombre) & ' ' & trim(apellido1) & ' ' & trim(apellido2)) as nombre" & _
                         " FROM CabeceraAlbaran LEFT JOIN Clientes ON (CabeceraAlbaran.codigocliente=Clientes.codigocliente)" & _

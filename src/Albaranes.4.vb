@@ -3,8 +3,6 @@ Imports System.Data.OleDb
 Partial Public Class Albaranes
     Inherits System.Windows.Forms.Form
 
-    Public Const PRN_STATUS_MECHANICAL_ERR As Integer = &H40
-
     Private Sub MenuAnchoPorDefecto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuAnchoPorDefecto.Click
         Dim Titulos() As ColumnaGrid
         Dim n As Integer

@@ -3,21 +3,6 @@ Imports System.Data.OleDb
 Partial Public Class Albaranes
     Inherits System.Windows.Forms.Form
 
-#Region "PrinterStatusCode"
-    ''' <summary>
-    ''' Each status is a single bit, so one status value can carry several of them at once.
-    ''' </summary>
-    Public Const PRN_STATUS_NORMAL As Integer = &H0
-    Public Const PRN_STATUS_OFFLINE As Integer = &H1
-    Public Const PRN_STATUS_PAPER_OUT As Integer = &H2
-    Public Const PRN_STATUS_NEAR_END_ERR As Integer = &H4
-    Public Const PRN_STATUS_DOOR_OPEN As Integer = &H8
-    Public Const PRN_STATUS_CASHDRAWER_OPEN As Integer = &H10
-    Public Const PRN_STATUS_AUTOCUTTER_ERR As Integer = &H20
-    Public Const PRN_STATUS_MECHANICAL_ERR As Integer = &H40
-    Public Const PRN_STATUS_UN_RECOVERABLE_ERR As Integer = &H80
-#End Region
-
     ' imprimir ticket
     Private Sub BotonTicket_Click(sender As System.Object, e As System.EventArgs) Handles BotonTicket.Click
         Dim ComandoSQL As OleDb.OleDbCommand

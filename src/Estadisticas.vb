@@ -179,7 +179,7 @@ Public Class Estadisticas
             For i = 0 To 11 Step 1
 
                 ' Offsets 0 to 11 from 1 January give one row per month of the chosen year.
-                FechaTemporal = DateAdd(DateInterval.Month, i, "01/01/" & TextAño.Text)
+                FechaTemporal = DateAdd(DateInterval.Month, i, CDate("01/01/" & TextAño.Text))
                 OleDbCmdDel = New OleDbCommand("INSERT INTO Estadisticas (mes, unidades) VALUES (#" & EscribirFecha(FechaTemporal) & "#, '0')", ConexionSql)
                 OleDbCmdDel.ExecuteNonQuery()
 

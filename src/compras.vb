@@ -1,0 +1,40 @@
+''' <summary>
+''' This is a typed wrapper over the embedded compras.rpt layout.
+''' </summary>
+Public Class compras
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Sub New()
+        MyBase.New
+    End Sub
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "compras.rpt"
+        End Get
+        Set
+            'do nothing
+        End Set
+    End Property
+
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+            'Do Nothing
+        End Set
+    End Property
+
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "Ortopedias.compras.rpt"
+        End Get
+        Set
+            'do nothing
+        End Set
+    End Property
+
+End Class
