@@ -520,7 +520,7 @@ Module Tablas
     End Sub
 
     ''' <summary>
-    ''' Texto DDL de una columna: nombre, tipo, DEFAULT y, en CREATE TABLE, NOT NULL y PRIMARY KEY.
+    ''' Texto DDL de una columna: nombre, tipo, DEFAULT y, en CREATE TABLE, PRIMARY KEY o NOT NULL.
     ''' </summary>
     Private Function DefinicionColumna(ByVal Campos As CamposTablaX, ByVal i As Integer, ByVal Completa As Boolean) As String
         Dim Texto As String = Campos.Campo(i) & " "
