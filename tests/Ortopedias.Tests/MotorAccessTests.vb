@@ -12,6 +12,7 @@ Public Class MotorAccessTests
     Private Shared ReadOnly RutaConcellos As String = Path.Combine(Application.StartupPath, "Concellos.accdb")
 
     Public Sub New()
+        PrepararCarpeta()
         File.Delete(Ruta)
         ' Under the test host the program's folder is the host's, not the one the build fills.
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Concellos.accdb"), RutaConcellos, True)

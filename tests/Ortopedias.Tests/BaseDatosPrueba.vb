@@ -1,0 +1,59 @@
+' Test databases. Under the test host the program's folder (Application.StartupPath) is the host's
+' own, shared by every test run on this machine, so a run takes it for itself before it writes
+' there, and puts the data files that the build makes beside the program.
+Imports System.IO
+Imports System.Windows.Forms
+
+Public Module BaseDatosPrueba
+
+    Private ReadOnly Cerrojo As String = Path.Combine(Path.GetTempPath(), "ortopedias-pruebas.pid")
+    Private CarpetaTomada As Boolean
+
+    Public Sub PrepararCarpeta()
+        Do Until CarpetaTomada
+            Try
+                Using Fichero As New StreamWriter(New FileStream(Cerrojo, FileMode.CreateNew))
+                    Fichero.Write(Process.GetCurrentProcess.Id)
+                End Using
+                AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() File.Delete(Cerrojo)
+                CarpetaTomada = True
+            Catch ex As IOException
+                ' Taken by another run: wait for it, or take it over once that run has ended.
+                Dim Dueño As String = ""
+                Try
+                    Dueño = File.ReadAllText(Cerrojo)
+                Catch
+                End Try
+                If Dueño <> "" AndAlso Not Process.GetProcesses().Any(Function(p) p.Id = CInt(Dueño)) Then
+                    File.Delete(Cerrojo)
+                Else
+                    Threading.Thread.Sleep(500)
+                End If
+            End Try
+        Loop
+        For Each Fichero In {"Concellos.accdb", "Catalogo2022.accdb"}
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Fichero), Path.Combine(Application.StartupPath, Fichero), True)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A new program database as the first start makes it (DAO, then the tables, the seed rows and
+    ''' the parameters), with ConexionSql open on it.
+    ''' </summary>
+    Public Sub Nueva()
+        PrepararCarpeta()
+        If ConexionSql IsNot Nothing Then ConexionSql.Close()
+        Dim Ruta As String = Application.StartupPath & "\Ortopedias.accdb"
+        File.Delete(Path.Combine(Application.StartupPath, "Ortopedias.accdb"))
+        Dim Motor As New Microsoft.Office.Interop.Access.Dao.DBEngine
+        Motor.CreateDatabase(Ruta, ";LANGID=0x0409;CP=1252;COUNTRY=0", Microsoft.Office.Interop.Access.Dao.DatabaseTypeEnum.dbVersion120).Close()
+        ' The field's own type, so the test names no OleDb type (the test project also sees System.Data's).
+        ConexionSql = Activator.CreateInstance(GetType(Module1).GetField("ConexionSql").FieldType)
+        ConexionSql.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Ruta & ";"
+        ConexionSql.Open()
+        ActualizarEstructuraTablas(True)
+        ComprobarDatosMinimos()
+        CargarParametros()
+    End Sub
+
+End Module
