@@ -163,7 +163,8 @@ Public Class Imprimir
         Sql = "SELECT lote, codigoarticulo, articulo FROM LineasAlbaran WHERE indicealbaran=? ORDER BY indice"
         Comando = New OleDbCommand(Sql, ConexionSql)
         Comando.Parameters.AddWithValue("@indicealbaran", IndiceAlbaran)
-        Adaptador = New OleDbDataAdapter(Comando)
+        Adaptador = New OleDbDataAdapter
+        Adaptador.SelectCommand = Comando
         Adaptador.Fill(Lineas)
 
         For Each Linea As DataRow In Lineas.Rows
