@@ -9,11 +9,10 @@ Public Class TablasTests
     Implements IDisposable
 
     Private Shared ReadOnly Ruta As String = Path.Combine(Application.StartupPath, "Ortopedias.accdb")
-    Private Shared ReadOnly RutaConcellos As String = Path.Combine(Application.StartupPath, "Concellos.accdb")
 
     Public Sub New()
+        PrepararCarpeta()
         File.Delete(Ruta)
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Concellos.accdb"), RutaConcellos, True)
         ' As the first use does it: Inicio's button makes the empty database through DAO.
         Using Formulario As New Inicio()
             Formulario.Show()
@@ -27,7 +26,6 @@ Public Class TablasTests
     Public Sub Dispose() Implements IDisposable.Dispose
         ConexionSql.Close()
         File.Delete(Ruta)
-        File.Delete(RutaConcellos)
     End Sub
 
     Private Shared Sub Ejecutar(ByVal Sql As String)
