@@ -121,9 +121,7 @@ Public Class Articulos
 
     Private Sub CargarSecciones()
         ComboSeccion.Items.Clear()
-        ' Section 0 is "no section", the value the seeded article carries.
-        ComboSeccion.Items.Add("000 - SIN SECCIÓN")
-        Sql = "SELECT codigoseccion, seccion FROM Secciones WHERE codigoseccion<>0 ORDER BY codigoseccion"
+        Sql = "SELECT codigoseccion, seccion FROM Secciones ORDER BY codigoseccion"
         Comando = New OleDb.OleDbCommand(Sql, ConexionSql)
         DataReaderArticulos = Comando.ExecuteReader()
         Do While DataReaderArticulos.Read()

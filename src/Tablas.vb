@@ -413,6 +413,23 @@ Module Tablas
                  "lote", "referencia", "lado", "descuento", "fichatecnica")
         Columnas(0, "aporte_u")
 
+        ' Articulos.Designer.vb, TablaArticulos
+        NuevoGrid("Articulos")
+        Columnas(75, "codigoarticulo")
+        Columnas(200, "articulo")
+        Columnas(75, "precio", "pvp2", "pvp3", "preciocompra", "codigoiva", "codigofamilia", "codigoseccion", "stockactual", _
+                 "stockminimo", "stockmaximo", "recuento", "codigo1", "codigo2", "codigo3")
+        Columnas(200, "descripcion")
+        Columnas(75, "comision", "ganancia", "garantia", "mostrarentpv", "duracion", "adaptacion")
+
+        ' Catalogo.Designer.vb, TablaCatalogo
+        NuevoGrid("Catalogo")
+        Columnas(75, "codigoarticulo")
+        Columnas(200, "articulo")
+        Columnas(75, "codigofamilia", "codigoiva", "aportesergas", "aporteusuario", "duracion", "tejidoplano", "articulopropio")
+        Columnas(200, "descripcion")
+        Columnas(75, "adaptacion")
+
         Return CerrarLista()
     End Function
 
