@@ -1,28 +1,34 @@
 ' Articulos and Catalogo driven as a user drives them, with the forms they open (Estadisticas,
-' Ordenar, FichaTecnicaProducto). Each test makes a new program database: Inicio's button, then
-' the schema module's tables and grids and Module1's minimum data, as the first run does.
+' Ordenar, FichaTecnicaProducto). Each test makes a new program database: the DAO stand-in, then
+' the schema module's tables and grids and the minimum data, as the first run does.
 Imports System.IO
 Imports System.Windows.Forms
 
 Public Class ArticulosCatalogoTests
     Implements IDisposable
 
-    Private Shared ReadOnly Ruta As String = Path.Combine(Application.StartupPath, "Ortopedias.accdb")
-    Private Shared ReadOnly RutaConcellos As String = Path.Combine(Application.StartupPath, "Concellos.accdb")
+    ' The database lives beside the tests, not in the program's folder: under the test host that
+    ' folder is the host's, shared by every test run on the machine.
+    Private Shared ReadOnly Ruta As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ArticulosCatalogo.accdb")
 
     Public Sub New()
         File.Delete(Ruta)
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Concellos.accdb"), RutaConcellos, True)
-        Using Formulario As New Inicio()
-            Formulario.Show()
-            Formulario.Boton1.PerformClick()
-        End Using
+        ' What Inicio's button does, on this file.
+        Call New Microsoft.Office.Interop.Access.Dao.DBEngine().CreateDatabase(Ruta, ";LANGID=0x0409;CP=1252;COUNTRY=0").Close()
         ' The field's own type, so the test names no OleDb type (the test project also sees System.Data's).
         ConexionSql = Activator.CreateInstance(GetType(Module1).GetField("ConexionSql").FieldType)
-        ConexionSql.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Ortopedias.accdb;"
+        ConexionSql.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Ruta & ";"
         ConexionSql.Open()
         ActualizarEstructuraTablas(True)
-        ComprobarDatosMinimos()
+        ' Part of ComprobarDatosMinimos' rows (it also copies Concellos.accdb from the shared folder).
+        For Each Iva As Integer In {0, 4, 10, 21}
+            Ejecutar("INSERT INTO Iva (codigoiva, descripcion) VALUES (?, ?)", Iva, "IVA AL " & Iva & "%")
+        Next
+        Ejecutar("INSERT INTO Familias (codigofamilia, familia) VALUES (1, 'OTROS')")
+        Ejecutar("INSERT INTO Secciones (codigoseccion, seccion, foto) VALUES (0, 'GENÉRICA', '')")
+        Ejecutar("INSERT INTO FamiliasCatalogo2013 (codigofamilia, familia, detalles) VALUES (4, 'ORTESIS', '')")
+        Ejecutar("INSERT INTO Articulos (codigoarticulo, codigo1, codigo2, codigo3, articulo, descripcion, precio, codigoiva, codigofamilia, recuento) " &
+                 "VALUES ('_X_', '', '', '', 'COMPOSICIÓN', 'COMPOSICIÓN DE UN PRODUCTO COMPLEJO', 0, 21, 1, 0)")
         ' The first call writes the default Configuracion row, the second reads it: automatic
         ' article codes (bit 4) and the price from cost plus 20 % (bit 32) are on.
         CargarParametros()
@@ -34,7 +40,6 @@ Public Class ArticulosCatalogoTests
     Public Sub Dispose() Implements IDisposable.Dispose
         ConexionSql.Close()
         File.Delete(Ruta)
-        File.Delete(RutaConcellos)
     End Sub
 
     Private Shared Sub Ejecutar(ByVal Sql As String, ByVal ParamArray Valores() As Object)
