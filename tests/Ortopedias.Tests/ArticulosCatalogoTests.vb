@@ -284,4 +284,21 @@ Public Class ArticulosCatalogoTests
         Assert.Contains("TALLA 42", CStr(Leer("SELECT fichatecnica FROM FichaTecnica WHERE codigoarticulo='OTC000A'")))
     End Sub
 
+    <Fact>
+    Public Sub NuevoDeBuscarAbreArticulosYElArticuloGrabadoSeEncuentra()
+        Busqueda = 1
+        Using Pantalla As New Usuario, Formulario As New Buscar
+            Pantalla.AlAbrirse(Of Articulos)(
+                Sub(Ficha)
+                    Ficha.TextArticulo.Text = "RODILLERA ARTICULADA"
+                    Ficha.BotonGrabar.PerformClick()
+                End Sub)
+            Formulario.Show()
+            Formulario.BotonNuevo.PerformClick()
+            Formulario.TextBuscar.Text = "RODILLERA"
+            Formulario.ClickGrid()
+        End Using
+        Assert.Equal("000001", CodigoBuscado)
+    End Sub
+
 End Class
