@@ -109,17 +109,22 @@ Module Tablas
 
         ' Compras: la cabecera no lleva unidades ni precio y las líneas no llevan fechafactura,
         ' porque Albaranes.3 los nombra sin tabla en el LEFT JOIN de las dos.
+        ' numeracion es el número del albarán del proveedor, texto (Beneficios lo copia como texto a
+        ' Consulta.numeracion); factura es el número de la factura del proveedor, también texto.
         NuevaTabla("CabeceraAlbaranProveedor")
-        Campo("numeracion", "COUNTER", Clave:=True)
+        Campo("numeracion", "TEXT(20)", Clave:=True)
         Campo("codigoproveedor", "LONG")
-        Campo("factura", "LONG", "0")
+        Campo("factura", "TEXT(20)", "")
         Campo("fechafactura", "DATETIME")
         Campo("mifactura", "TEXT(20)", "")
         Campo("mifechafactura", "DATETIME")
+        Campo("fechaalbaran", "DATETIME")
+        Campo("codigopago", "TEXT(3)")
+        Campo("detalles", "TEXT(255)", "")
 
         NuevaTabla("LineasAlbaranProveedor")
         Campo("indice", "COUNTER", Clave:=True)
-        Campo("numeracion", "LONG")
+        Campo("numeracion", "TEXT(20)")
         Campo("codigoarticulo", "TEXT(25)")
         Campo("articulo", "MEMO")
         Campo("unidades", "DOUBLE", "0")
@@ -412,6 +417,20 @@ Module Tablas
         Columnas(75, "indice", "indicealbaran", "codigoarticulo", "articulo", "unidades", "precio", "aportesergas", "codigoiva", _
                  "lote", "referencia", "lado", "descuento", "fichatecnica")
         Columnas(0, "aporte_u")
+
+        ' AlbaranesProveedor.Designer.vb, TablaAlbaranes (nombre viene de Proveedores en la consulta)
+        NuevoGrid("CabeceraAlbaranProveedor")
+        Columnas(75, "numeracion", "fechaalbaran", "codigoproveedor")
+        Columnas(200, "nombre")
+        Columnas(75, "factura", "fechafactura", "mifactura", "mifechafactura", "codigopago")
+        Columnas(200, "detalles")
+
+        ' AlbaranesProveedor.Designer.vb, TablaLineas
+        NuevoGrid("LineasAlbaranProveedor")
+        Columnas(0, "indice", "numeracion")
+        Columnas(75, "codigoarticulo")
+        Columnas(200, "articulo")
+        Columnas(75, "unidades", "precio", "descuento", "codigoiva")
 
         Return CerrarLista()
     End Function
