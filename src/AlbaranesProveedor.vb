@@ -425,7 +425,7 @@ Public Class AlbaranesProveedor
             LogRegistro("R", "M", Val(TextNumeracion.Text), IndiceGeneralLinea, TextCodigoArticulo.Text, CDbl(TextUnidades.Text), DevolverStock(TextCodigoArticulo.Text), DevolverStockTotal())
         Else
             ' Una línea nueva guarda el código del artículo, aunque se haya tecleado otro de sus códigos.
-            TextCodigoArticulo.Text = CodigoArticulo(TextCodigoArticulo.Text)
+            TextCodigoArticulo.Text = CodigoArticuloGuardado(TextCodigoArticulo.Text)
             ActualizarStock(CDbl(TextUnidades.Text), TextCodigoArticulo.Text)
 
             Sql = "INSERT INTO LineasAlbaranProveedor (numeracion, codigoarticulo, articulo, unidades, precio, descuento, codigoiva) VALUES (?, ?, ?, ?, ?, ?, ?)"
@@ -450,7 +450,7 @@ Public Class AlbaranesProveedor
     Private Function BuscarErroresLineas() As String
         BuscarErroresLineas = ""
 
-        If CodigoArticulo(TextCodigoArticulo.Text) = "" Then
+        If CodigoArticuloGuardado(TextCodigoArticulo.Text) = "" Then
             BuscarErroresLineas = "El artículo " & TextCodigoArticulo.Text & " no se encuentra en la base de datos."
         ElseIf Not IsNumeric(TextUnidades.Text) Or Not IsNumeric(TextPrecio.Text) Then
             BuscarErroresLineas = "Las unidades y el precio tienen que ser números."
@@ -465,14 +465,14 @@ Public Class AlbaranesProveedor
     ''' Código de artículo guardado para un código tecleado, buscado como en Module1: el código con
     ''' ceros a la izquierda en codigoarticulo, o el tecleado en codigo1 a codigo3. "" si no existe.
     ''' </summary>
-    Private Function CodigoArticulo(ByVal Valor As String) As String
+    Private Function CodigoArticuloGuardado(ByVal Valor As String) As String
         Sql = "SELECT codigoarticulo FROM Articulos WHERE codigoarticulo=? OR codigo1=? OR codigo2=? OR codigo3=?"
         Comando = New OleDbCommand(Sql, ConexionSql)
         Comando.Parameters.AddWithValue("@codigo", CodigoArticuloFormateado(Valor))
         Comando.Parameters.AddWithValue("@codigo1", Valor)
         Comando.Parameters.AddWithValue("@codigo2", Valor)
         Comando.Parameters.AddWithValue("@codigo3", Valor)
-        CodigoArticulo = If(Comando.ExecuteScalar(), "").ToString
+        CodigoArticuloGuardado = If(Comando.ExecuteScalar(), "").ToString
     End Function
 
     ''' <summary>
@@ -508,23 +508,23 @@ Public Class AlbaranesProveedor
     ''' </summary>
     Private Sub ActualizarStock(ByVal UnidadesNuevas As Double, ByVal Codigo As String)
         Dim Cmd As OleDbCommand
-        Dim Stock As Double
+        Dim StockNuevo As Double
 
         If ContarCodigos(Codigo, False, True) = 0 Then Exit Sub
 
-        Stock = DevolverStock(Codigo) + UnidadesNuevas
+        StockNuevo = DevolverStock(Codigo) + UnidadesNuevas
 
         Cmd = New OleDbCommand
         Cmd.Connection = ConexionSql
         If IndiceGeneralLinea >= 0 Then
             Cmd.CommandText = "SELECT unidades FROM LineasAlbaranProveedor WHERE indice=?"
             Cmd.Parameters.AddWithValue("@indice", IndiceGeneralLinea)
-            Stock = Stock - CDbl(Cmd.ExecuteScalar())
+            StockNuevo = StockNuevo - CDbl(Cmd.ExecuteScalar())
             Cmd.Parameters.Clear()
         End If
 
         Cmd.CommandText = "UPDATE Articulos SET stockactual=? WHERE (codigoarticulo=? OR codigo1=? OR codigo2=? OR codigo3=?) AND recuento=true"
-        Cmd.Parameters.AddWithValue("@stockactual", Stock)
+        Cmd.Parameters.AddWithValue("@stockactual", StockNuevo)
         Cmd.Parameters.AddWithValue("@codigo", CodigoArticuloFormateado(Codigo))
         Cmd.Parameters.AddWithValue("@codigo1", Codigo)
         Cmd.Parameters.AddWithValue("@codigo2", Codigo)
@@ -532,7 +532,7 @@ Public Class AlbaranesProveedor
         Cmd.ExecuteNonQuery()
         Cmd.Dispose()
 
-        BarraEstado.Panels(0).Text = "STOCK: " & Stock
+        BarraEstado.Panels(0).Text = "STOCK: " & StockNuevo
     End Sub
 
     Private Sub BotonEliminarLinea_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BotonEliminarLinea.Click

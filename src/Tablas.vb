@@ -233,7 +233,8 @@ Module Tablas
         NuevaTabla("Consulta")
         Campo("indice", "LONG")
         Campo("fechafin", "DATETIME")
-        Campo("numeracion", "LONG")
+        ' Beneficios copia aquí como texto la numeracion de CabeceraAlbaranProveedor.
+        Campo("numeracion", "TEXT(20)")
         Campo("codigoarticulo", "TEXT(25)")
         Campo("unidades", "DOUBLE")
         Campo("codigocliente", "LONG")
