@@ -1,37 +1,17 @@
 ' AlbaranesProveedor (Compras > Albaranes) driven as a user drives it, on a database made by the
-' program: the DAO file Inicio makes, the tables and Grids rows of ActualizarEstructuraTablas and
-' the seed rows the form needs. What it writes is read back through the form, Module1's helpers
-' and the SQL of the screens that read the purchase tables.
-Imports System.IO
+' program as on its first start (BaseDatosPrueba). What it writes is read back through the form,
+' Module1's helpers and the SQL of the screens that read the purchase tables.
 Imports System.Windows.Forms
 
 Public Class AlbaranesProveedorTests
     Implements IDisposable
 
-    ' The test host's folder (Application.StartupPath) is shared by every checkout on the machine,
-    ' so the database goes beside the test assembly.
-    Private Shared ReadOnly Ruta As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Ortopedias.accdb")
-
     Private Formulario As AlbaranesProveedor
 
     Public Sub New()
-        File.Delete(Ruta)
-        Dim Motor As New Microsoft.Office.Interop.Access.Dao.DBEngine
-        Motor.CreateDatabase(Ruta, ";LANGID=0x0409;CP=1252;COUNTRY=0")
-        ' The field's own type, so the test names no OleDb type (the test project also sees System.Data's).
-        ConexionSql = Activator.CreateInstance(GetType(Module1).GetField("ConexionSql").FieldType)
-        ConexionSql.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Ruta & ";"
-        ConexionSql.Open()
-        ActualizarEstructuraTablas(True)
-        IvaUsado = 21
+        BaseDatosPrueba.Nueva()
 
-        ' Rows ComprobarDatosMinimos seeds (it also reads Concellos.accdb from the program's folder):
-        ' VAT rates, payment CO and supplier 0. Then one inventoried article with stock 5 and another
-        ' without recuento, found by its barcode.
-        Ejecutar("INSERT INTO Iva (codigoiva, descripcion) VALUES (10, 'IVA AL 10%')")
-        Ejecutar("INSERT INTO Iva (codigoiva, descripcion) VALUES (21, 'IVA AL 21%')")
-        Ejecutar("INSERT INTO FormaPago (codigopago, descripcion, cobrado, codigobanco) VALUES ('CO', 'CONTADO', 0, 0)")
-        Ejecutar("INSERT INTO Proveedores (codigoproveedor, nombre, calle, cp, ciudad, provincia, cif, formapago, codigoiva, telefono, fax, email, web) VALUES (0, 'GENÉRICO', 'CALLE', 'CP', 'CIUDAD', 'A CORUÑA', 'CIF', 'CO',10, '0034', '0034', '@', 'HTTP://')")
+        ' One inventoried article with stock 5, and one without recuento found by its barcode.
         Ejecutar("INSERT INTO Articulos (codigoarticulo, codigo1, codigo2, codigo3, articulo, preciocompra, codigoiva, stockactual, recuento) VALUES ('000001', '', '', '', 'PLANTILLA', 12.1, 21, 5, 1)")
         Ejecutar("INSERT INTO Articulos (codigoarticulo, codigo1, codigo2, codigo3, articulo, preciocompra, codigoiva, stockactual, recuento) VALUES ('REF-B', '8400000000001', '', '', 'RODILLERA', 10, 10, 0, 0)")
 
@@ -43,7 +23,6 @@ Public Class AlbaranesProveedorTests
         Formulario.Close()
         Formulario.Dispose()
         ConexionSql.Close()
-        File.Delete(Ruta)
     End Sub
 
     Private Shared Sub Ejecutar(ByVal Sql As String)
@@ -112,9 +91,15 @@ Public Class AlbaranesProveedorTests
         ' The barcode is stored as the article's own code.
         GrabarLinea("8400000000001", "RODILLERA", "1,5", "10", "10", "10")
 
-        ' A new window shows the note from the month's list.
+        ' Closing gives the menu its window back; a new window, opened as the menu opens it, shows
+        ' the note from the month's list.
+        VentanasAbiertas = 2048 Or 512
         Formulario.Close()
+        Assert.Equal(512L, VentanasAbiertas)
+        Dim Principal As New Form With {.IsMdiContainer = True}
+        Principal.Show()
         Formulario = New AlbaranesProveedor
+        Formulario.MdiParent = Principal
         Formulario.Show()
         ElegirAlbaranDeMarzo()
 
