@@ -600,6 +600,38 @@ Public Class AlbaranesProveedor
         If Me.Tag.ToString <> "NOCARGAR" And IsNumeric(TextAño.Text) AndAlso CInt(TextAño.Text) >= 1 AndAlso CInt(TextAño.Text) <= 9999 Then CargarAlbaranes()
     End Sub
 
+    Private Sub BotonBuscarProveedor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BotonBuscarProveedor.Click
+        Dim Buscando As Buscar
+
+        Busqueda = 2
+        Buscando = New Buscar
+        Buscando.ShowDialog()
+
+        ' Buscar deja -1 cuando se cierra sin elegir un proveedor.
+        If DevolucionBusqueda <> -1 Then
+            TextCodigoProveedor.Text = DevolucionBusqueda
+            LabelNombre.Text = NombreProveedor(TextCodigoProveedor.Text)
+        End If
+
+        TextFactura.Focus()
+    End Sub
+
+    Private Sub BotonBuscarArticulo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BotonBuscarArticulo.Click
+        Dim Buscando As Buscar
+
+        Busqueda = 1
+        CodigoBuscado = "Nohacernada"
+        Buscando = New Buscar
+        Buscando.ShowDialog()
+
+        ' CodigoBuscado sigue con la marca cuando se cierra sin elegir un artículo.
+        If CodigoBuscado <> "Nohacernada" Then
+            BuscarArticulo(CodigoBuscado)
+        End If
+
+        TextArticulo.Focus()
+    End Sub
+
     Private Sub TextCodigoProveedor_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextCodigoProveedor.KeyPress
         Select Case e.KeyChar
             Case ChrW(Keys.Enter)
