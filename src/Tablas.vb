@@ -413,6 +413,12 @@ Module Tablas
                  "lote", "referencia", "lado", "descuento", "fichatecnica")
         Columnas(0, "aporte_u")
 
+        ' Stock.Designer.vb, TablaStock
+        NuevoGrid("Stock")
+        Columnas(75, "codigoarticulo")
+        Columnas(250, "articulo")
+        Columnas(75, "stockactual")
+
         Return CerrarLista()
     End Function
 
