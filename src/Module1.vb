@@ -1193,7 +1193,7 @@ Module Module1
             Dim CodigoFormateado As String
 
             If IsNumeric(tmp_codpro) Then
-                CodigoFormateado = Format(tmp_codpro, "000000")
+                CodigoFormateado = Format(CDbl(tmp_codpro), "000000")
             Else
                 CodigoFormateado = tmp_codpro.ToString
             End If

@@ -1,0 +1,178 @@
+' The forms Stock (Stock > Introducir stock), FechasSergas (Albaranes' Sergas dates button) and
+' ExportarExcel (Ventas > Exportar facturas a Excel), each on a new database made by the program:
+' Inicio creates the file, ActualizarEstructuraTablas (ActualizarTablas) its tables and Grids rows,
+' ComprobarDatosMinimos the minimum rows (Iva 0, 4, 10 and 21 among them).
+Imports System.IO
+Imports System.Windows.Forms
+
+Public Class StockFechasExportarTests
+    Implements IDisposable
+
+    Private Shared ReadOnly Ruta As String = Path.Combine(Application.StartupPath, "Ortopedias.accdb")
+    Private Shared ReadOnly RutaConcellos As String = Path.Combine(Application.StartupPath, "Concellos.accdb")
+
+    Public Sub New()
+        File.Delete(Ruta)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Concellos.accdb"), RutaConcellos, True)
+        Dim Salida As New StringWriter, Antes As TextWriter = Console.Out
+        Console.SetOut(Salida)
+        Try
+            Using Formulario As New Inicio()
+                Formulario.Show()
+                Formulario.Boton1.PerformClick()
+            End Using
+        Finally
+            Console.SetOut(Antes)
+        End Try
+        ConexionSql = Activator.CreateInstance(GetType(Module1).GetField("ConexionSql").FieldType)
+        ConexionSql.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Ortopedias.accdb;"
+        ConexionSql.Open()
+        ActualizarEstructuraTablas(True)
+        ComprobarDatosMinimos()
+        ActualizarStockSergas = False
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ConexionSql.Close()
+        File.Delete(Ruta)
+        File.Delete(RutaConcellos)
+    End Sub
+
+    Private Shared Sub Ejecutar(ByVal Sql As String, ByVal ParamArray Valores() As Object)
+        Using Comando = ConexionSql.CreateCommand()
+            Comando.CommandText = Sql
+            For Each Valor As Object In Valores
+                Dim Parametro = Comando.CreateParameter()
+                Parametro.Value = Valor
+                Comando.Parameters.Add(Parametro)
+            Next
+            Comando.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Function Leer(ByVal Sql As String) As Object
+        Using Comando = ConexionSql.CreateCommand()
+            Comando.CommandText = Sql
+            Return Comando.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Runs Accion and closes every message box the program shows meanwhile (RevisarStock tells
+    ''' the stock in one after each write). Gives back how many it closed.
+    ''' </summary>
+    Private Shared Function CerrandoMensajes(ByVal Accion As Action) As Integer
+        Dim Cerrados As Integer = 0
+        Dim Reloj As New Timer With {.Interval = 100}
+        AddHandler Reloj.Tick, Sub()
+                                   For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If Ventana.GetType.Name = "MessageBoxForm" Then
+                                           Ventana.Close()
+                                           Cerrados += 1
+                                       End If
+                                   Next
+                               End Sub
+        Reloj.Start()
+        Try
+            Accion()
+        Finally
+            Reloj.Stop()
+            Reloj.Dispose()
+        End Try
+        Return Cerrados
+    End Function
+
+    <Fact>
+    Public Sub StockGrabaLasUnidadesContadasYApuntaElMovimiento()
+        Ejecutar("INSERT INTO Articulos (codigoarticulo, codigo1, articulo, stockactual, stockminimo, stockmaximo, recuento) VALUES ('000123', 'BAR123', 'MULETA', '5', '0', '100', True)")
+        Ejecutar("INSERT INTO Articulos (codigoarticulo, articulo, stockactual, recuento) VALUES ('000124', 'FAJA', '3', False)")
+        Dim Log As String = Path.Combine(Application.StartupPath, "log" & Format(Now, "yyyyMM") & ".txt")
+
+        Using Formulario As New Stock()
+            Formulario.Show()
+            ' Only the inventoried article is listed.
+            Dim Filas As DataTable = CType(Formulario.DataGridStock.DataSource, DataSet).Tables("TablaStock")
+            Assert.Equal(1, Filas.Rows.Count)
+
+            ' Typed by its barcode (codigo1), as at the counter.
+            Formulario.TextCodigo.Text = "BAR123"
+            Formulario.TextUnidades.Text = "12"
+            Assert.Equal(1, CerrandoMensajes(Sub() Formulario.BotonGrabar.PerformClick()))
+
+            Assert.Equal(12.0, DevolverStock("000123"))
+            Assert.Equal(12.0, DevolverStockTotal())
+            Assert.Equal("12", Formulario.DataGridStock.Item(0, 2).ToString)
+            Assert.Equal("", Formulario.TextCodigo.Text)
+        End Using
+
+        ' Inventory entry, 7 units added, stock 12 after, 12 in all.
+        Assert.EndsWith(" I M 0000000000 00000000 000123 000007 0000012 0000012", File.ReadAllLines(Log).Last())
+    End Sub
+
+    <Fact>
+    Public Sub FechasSergasGrabaLasFechasYUnaVaciaQuedaComo1900()
+        Ejecutar("INSERT INTO CabeceraAlbaran (serie, albaran, fechaalbaran, factura, mifactura, sergas) VALUES ('A', 1, #03/02/2026#, 0, '', True)")
+        Dim Indice As Long = CLng(Leer("SELECT MAX(indice) FROM CabeceraAlbaran"))
+
+        Using Formulario As New FechasSergas()
+            Formulario.Tag = Indice.ToString
+            Formulario.Show()
+            Formulario.TextFechaCece.Text = "05/03/2026"
+            Formulario.TextFechaDeclaracion.Text = "20/04/2026"
+            Formulario.BotonGrabar.PerformClick()
+            Assert.False(Formulario.Visible)
+        End Using
+
+        Assert.Equal(New Date(2026, 3, 5), CDate(Leer("SELECT fechacece FROM CabeceraAlbaran WHERE indice=" & Indice)))
+        Assert.Equal(New Date(2026, 4, 20), CDate(Leer("SELECT fechadeclaracion FROM CabeceraAlbaran WHERE indice=" & Indice)))
+        Assert.Equal(New Date(1900, 1, 1), CDate(Leer("SELECT fechaceor FROM CabeceraAlbaran WHERE indice=" & Indice)))
+        Assert.Equal(New Date(1900, 1, 1), CDate(Leer("SELECT fechareinor FROM CabeceraAlbaran WHERE indice=" & Indice)))
+
+        Using Formulario As New FechasSergas()
+            Formulario.Tag = Indice.ToString
+            Formulario.Show()
+            Assert.Equal("05/03/2026", Formulario.TextFechaCece.Text)
+            Assert.Equal("20/04/2026", Formulario.TextFechaDeclaracion.Text)
+            Assert.False(Formulario.TextFechaCeor.MaskCompleted)
+            Assert.Equal("", Formulario.TextFechaCeor.Text.Replace("/", "").Trim())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExportarExcelEscribeUnaFilaPorFacturaConBaseEIvaDeCadaTipo()
+        Ejecutar("INSERT INTO Clientes (codigocliente, nombre, apellido1, apellido2, cif) VALUES (1, 'ANA', 'LOPEZ', 'RUIZ', '12345678-Z')")
+        ' A program invoice at 21%: 2 x 60,50 = 121 with VAT.
+        Ejecutar("INSERT INTO CabeceraAlbaran (serie, serief, albaran, fechaalbaran, factura, fechafactura, mifactura, mifechafactura, codigocliente, codigopago) " &
+                 "VALUES ('A', 'F', 1, #03/10/2026#, 1, #03/10/2026#, '', #01/01/1900#, 1, 'CO')")
+        Ejecutar("INSERT INTO LineasAlbaran (indicealbaran, codigoarticulo, articulo, unidades, precio, descuento, codigoiva) VALUES (?, '000123', 'MULETA', '2', '60,5', 0, 21)",
+                 CLng(Leer("SELECT MAX(indice) FROM CabeceraAlbaran")))
+        ' An invoice with the shop's own number at 10%: 110 less 10% = 99 with VAT.
+        Ejecutar("INSERT INTO CabeceraAlbaran (serie, serief, albaran, fechaalbaran, factura, fechafactura, mifactura, mifechafactura, codigocliente, codigopago) " &
+                 "VALUES ('A', 'F', 2, #03/12/2026#, 0, #01/01/1900#, 'T-7', #03/12/2026#, 1, 'TPV')")
+        Ejecutar("INSERT INTO LineasAlbaran (indicealbaran, codigoarticulo, articulo, unidades, precio, descuento, codigoiva) VALUES (?, '000124', 'FAJA', '1', '110', 10, 10)",
+                 CLng(Leer("SELECT MAX(indice) FROM CabeceraAlbaran")))
+        ' A quote with a number in the range is not an invoice.
+        Ejecutar("INSERT INTO CabeceraAlbaran (serie, serief, albaran, fechaalbaran, factura, fechafactura, mifactura, mifechafactura, codigocliente, codigopago) " &
+                 "VALUES ('P', 'F', 3, #03/11/2026#, 2, #03/11/2026#, '', #01/01/1900#, 1, 'CO')")
+        Dim Fichero As String = Path.Combine(Path.GetTempPath(), "Facturas" & Guid.NewGuid.ToString("N") & ".csv")
+
+        Try
+            Using Formulario As New ExportarExcel()
+                Formulario.Show()
+                Formulario.TextFechaDesde.Text = "01/03/2026"
+                Formulario.TextFechaHasta.Text = "31/03/2026"
+                Assert.Equal(2, Formulario.ExportarFacturas(Fichero))
+            End Using
+
+            ' In the listings' order (fechafactura, factura, mifechafactura, mifactura): the shop's own
+            ' numbers, whose fechafactura is 01/01/1900, come first.
+            Assert.Equal({"Serie;Factura;Fecha;Cliente;NIF;Base 0%;IVA 0%;Base 4%;IVA 4%;Base 10%;IVA 10%;Base 21%;IVA 21%;Total;Forma de pago",
+                          "F;T-7;12/03/2026;ANA LOPEZ RUIZ;12345678-Z;0,00;0,00;0,00;0,00;90,00;9,00;0,00;0,00;99,00;TPV",
+                          "F;1;10/03/2026;ANA LOPEZ RUIZ;12345678-Z;0,00;0,00;0,00;0,00;0,00;0,00;100,00;21,00;121,00;CO"},
+                         File.ReadAllLines(Fichero))
+        Finally
+            File.Delete(Fichero)
+        End Try
+    End Sub
+
+End Class
