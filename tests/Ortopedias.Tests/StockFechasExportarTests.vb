@@ -110,6 +110,27 @@ Public Class StockFechasExportarTests
     End Sub
 
     <Fact>
+    Public Sub StockNoGrabaUnArticuloSinRecuentoNiUnasUnidadesQueNoSonNumero()
+        Ejecutar("INSERT INTO Articulos (codigoarticulo, articulo, stockactual, stockminimo, stockmaximo, recuento) VALUES ('000123', 'MULETA', '5', '0', '100', True)")
+        Ejecutar("INSERT INTO Articulos (codigoarticulo, articulo, stockactual, recuento) VALUES ('000124', 'FAJA', '3', False)")
+
+        Using Formulario As New Stock()
+            Formulario.Show()
+            Formulario.TextCodigo.Text = "124"
+            Formulario.TextUnidades.Text = "8"
+            Assert.Equal(1, CerrandoMensajes(Sub() Formulario.BotonGrabar.PerformClick()))
+            Formulario.TextCodigo.Text = "123"
+            Formulario.TextUnidades.Text = "ocho"
+            Assert.Equal(1, CerrandoMensajes(Sub() Formulario.BotonGrabar.PerformClick()))
+            ' What was typed stays in the boxes to be corrected.
+            Assert.Equal("123", Formulario.TextCodigo.Text)
+        End Using
+
+        Assert.Equal(3.0, CDbl(Leer("SELECT stockactual FROM Articulos WHERE codigoarticulo='000124'")))
+        Assert.Equal(5.0, DevolverStock("000123"))
+    End Sub
+
+    <Fact>
     Public Sub FechasSergasGrabaLasFechasYUnaVaciaQuedaComo1900()
         Ejecutar("INSERT INTO CabeceraAlbaran (serie, albaran, fechaalbaran, factura, mifactura, sergas) VALUES ('A', 1, #03/02/2026#, 0, '', True)")
         Dim Indice As Long = CLng(Leer("SELECT MAX(indice) FROM CabeceraAlbaran"))
@@ -117,6 +138,8 @@ Public Class StockFechasExportarTests
         Using Formulario As New FechasSergas()
             Formulario.Tag = Indice.ToString
             Formulario.Show()
+            ' A new note has no dates yet (NULL): the boxes show empty.
+            Assert.False(Formulario.TextFechaCece.MaskCompleted)
             Formulario.TextFechaCece.Text = "05/03/2026"
             Formulario.TextFechaDeclaracion.Text = "20/04/2026"
             Formulario.BotonGrabar.PerformClick()
@@ -160,7 +183,8 @@ Public Class StockFechasExportarTests
             Using Formulario As New ExportarExcel()
                 Formulario.Show()
                 Formulario.TextFechaDesde.Text = "01/03/2026"
-                Formulario.TextFechaHasta.Text = "31/03/2026"
+                ' The last day of the range is included.
+                Formulario.TextFechaHasta.Text = "12/03/2026"
                 Assert.Equal(2, Formulario.ExportarFacturas(Fichero))
             End Using
 
