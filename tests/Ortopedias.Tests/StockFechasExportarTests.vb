@@ -1,41 +1,18 @@
 ' The forms Stock (Stock > Introducir stock), FechasSergas (Albaranes' Sergas dates button) and
-' ExportarExcel (Ventas > Exportar facturas a Excel), each on a new database made by the program:
-' Inicio creates the file, ActualizarEstructuraTablas (ActualizarTablas) its tables and Grids rows,
-' ComprobarDatosMinimos the minimum rows (Iva 0, 4, 10 and 21 among them).
+' ExportarExcel (Ventas > Exportar facturas a Excel), each on a new database made as the first start
+' makes it (BaseDatosPrueba.Nueva: Iva 0, 4, 10 and 21 among the seed rows).
 Imports System.IO
 Imports System.Windows.Forms
 
 Public Class StockFechasExportarTests
     Implements IDisposable
 
-    Private Shared ReadOnly Ruta As String = Path.Combine(Application.StartupPath, "Ortopedias.accdb")
-    Private Shared ReadOnly RutaConcellos As String = Path.Combine(Application.StartupPath, "Concellos.accdb")
-
     Public Sub New()
-        File.Delete(Ruta)
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Concellos.accdb"), RutaConcellos, True)
-        Dim Salida As New StringWriter, Antes As TextWriter = Console.Out
-        Console.SetOut(Salida)
-        Try
-            Using Formulario As New Inicio()
-                Formulario.Show()
-                Formulario.Boton1.PerformClick()
-            End Using
-        Finally
-            Console.SetOut(Antes)
-        End Try
-        ConexionSql = Activator.CreateInstance(GetType(Module1).GetField("ConexionSql").FieldType)
-        ConexionSql.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Ortopedias.accdb;"
-        ConexionSql.Open()
-        ActualizarEstructuraTablas(True)
-        ComprobarDatosMinimos()
-        ActualizarStockSergas = False
+        Nueva()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         ConexionSql.Close()
-        File.Delete(Ruta)
-        File.Delete(RutaConcellos)
     End Sub
 
     Private Shared Sub Ejecutar(ByVal Sql As String, ByVal ParamArray Valores() As Object)
