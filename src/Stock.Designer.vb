@@ -197,7 +197,7 @@ Partial Class Stock
         Me.articulo.FormatInfo = Nothing
         Me.articulo.HeaderText = "ARTICULO"
         Me.articulo.MappingName = "articulo"
-        Me.articulo.Width = 250
+        Me.articulo.Width = 200
         '
         'stockactual
         '

@@ -162,7 +162,7 @@ Public Class Stock
             DataGridStock.TableStyles(0).GridColumnStyles(vCamposGrid(i).NombreCampo.ToString).Width = 75
         Next
         ' The article name is the one column the designer makes wider.
-        DataGridStock.TableStyles(0).GridColumnStyles("articulo").Width = 250
+        DataGridStock.TableStyles(0).GridColumnStyles("articulo").Width = 200
 
     End Sub
 

@@ -413,10 +413,27 @@ Module Tablas
                  "lote", "referencia", "lado", "descuento", "fichatecnica")
         Columnas(0, "aporte_u")
 
+        ' Articulos.Designer.vb, TablaArticulos
+        NuevoGrid("Articulos")
+        Columnas(75, "codigoarticulo")
+        Columnas(200, "articulo")
+        Columnas(75, "precio", "pvp2", "pvp3", "preciocompra", "codigoiva", "codigofamilia", "codigoseccion", "stockactual", _
+                 "stockminimo", "stockmaximo", "recuento", "codigo1", "codigo2", "codigo3")
+        Columnas(200, "descripcion")
+        Columnas(75, "comision", "ganancia", "garantia", "mostrarentpv", "duracion", "adaptacion")
+
+        ' Catalogo.Designer.vb, TablaCatalogo
+        NuevoGrid("Catalogo")
+        Columnas(75, "codigoarticulo")
+        Columnas(200, "articulo")
+        Columnas(75, "codigofamilia", "codigoiva", "aportesergas", "aporteusuario", "duracion", "tejidoplano", "articulopropio")
+        Columnas(200, "descripcion")
+        Columnas(75, "adaptacion")
+
         ' Stock.Designer.vb, TablaStock
         NuevoGrid("Stock")
         Columnas(75, "codigoarticulo")
-        Columnas(250, "articulo")
+        Columnas(200, "articulo")
         Columnas(75, "stockactual")
 
         Return CerrarLista()
@@ -526,7 +543,7 @@ Module Tablas
     End Sub
 
     ''' <summary>
-    ''' Texto DDL de una columna: nombre, tipo, DEFAULT y, en CREATE TABLE, NOT NULL y PRIMARY KEY.
+    ''' Texto DDL de una columna: nombre, tipo, DEFAULT y, en CREATE TABLE, PRIMARY KEY o NOT NULL.
     ''' </summary>
     Private Function DefinicionColumna(ByVal Campos As CamposTablaX, ByVal i As Integer, ByVal Completa As Boolean) As String
         Dim Texto As String = Campos.Campo(i) & " "
