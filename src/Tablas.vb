@@ -450,6 +450,12 @@ Module Tablas
         Columnas(200, "descripcion")
         Columnas(75, "adaptacion")
 
+        ' Stock.Designer.vb, TablaStock
+        NuevoGrid("Stock")
+        Columnas(75, "codigoarticulo")
+        Columnas(200, "articulo")
+        Columnas(75, "stockactual")
+
         Return CerrarLista()
     End Function
 
