@@ -124,21 +124,21 @@ Public Class MDIGestion
 
 
         'comprobar si existe la carpeta para el sergasPDF
-        Dim DI As New DirectoryInfo("c:\Caldavex")
-        Dim DI2 As New DirectoryInfo("c:\Caldavex\SergasPDF")
+        Dim DI As New DirectoryInfo(Path.GetPathRoot(Application.StartupPath) & "Caldavex")
+        Dim DI2 As New DirectoryInfo(Path.GetPathRoot(Application.StartupPath) & "Caldavex\SergasPDF")
         If Not DI.Exists Then
             Try
-                Directory.CreateDirectory("c:\Caldavex")
+                Directory.CreateDirectory(Path.GetPathRoot(Application.StartupPath) & "Caldavex")
             Catch ex As Exception
                 MsgBox("Advertencia. Falta la carpeta 'C:\Caldavex'.")
             End Try
         End If
         If Not DI2.Exists Then
             Try
-                Directory.CreateDirectory("c:\Caldavex\SergasPDF")
-                File.Copy(Application.StartupPath & "\endoso.pdf", "c:\Caldavex\SergasPDF\endoso.pdf")
-                File.Copy(Application.StartupPath & "\reintegro.pdf", "c:\Caldavex\SergasPDF\reintegro.pdf")
-                File.Copy(Application.StartupPath & "\representa.pdf", "c:\Caldavex\SergasPDF\representa.pdf")
+                Directory.CreateDirectory(Path.GetPathRoot(Application.StartupPath) & "Caldavex\SergasPDF")
+                File.Copy(Application.StartupPath & "\endoso.pdf", Path.GetPathRoot(Application.StartupPath) & "Caldavex\SergasPDF\endoso.pdf")
+                File.Copy(Application.StartupPath & "\reintegro.pdf", Path.GetPathRoot(Application.StartupPath) & "Caldavex\SergasPDF\reintegro.pdf")
+                File.Copy(Application.StartupPath & "\representa.pdf", Path.GetPathRoot(Application.StartupPath) & "Caldavex\SergasPDF\representa.pdf")
             Catch ex As Exception
                 MsgBox("Advertencia. Falta la carpeta 'C:\Caldavex\SergasPDF' o alguno de los archivos que contiene.")
             End Try
@@ -780,13 +780,13 @@ Public Class MDIGestion
                     RutaCopia = RutaCopia & "\"
                 End If
 
-                FileCopy(Strings.Left(Reflection.Assembly.GetExecutingAssembly.Location.ToString, Reflection.Assembly.GetExecutingAssembly.Location.LastIndexOf("\"c)) & "\Ortopedias.accdb", RutaCopia & Strings.Format(Now, "yyyyMMdd_HHmmss") & "Orto.accdb")
+                FileCopy(Application.StartupPath & "\Ortopedias.accdb", RutaCopia & Strings.Format(Now, "yyyyMMdd_HHmmss") & "Orto.accdb")
             Catch ex As Exception
                 Dim MiCarpetaCopia As New DirectoryInfo(Application.StartupPath & "\Copias")
                 If Not MiCarpetaCopia.Exists Then
                     MiCarpetaCopia.Create()
                 End If
-                FileCopy(Strings.Left(Reflection.Assembly.GetExecutingAssembly.Location.ToString, Reflection.Assembly.GetExecutingAssembly.Location.LastIndexOf("\"c)) & "\Ortopedias.accdb", Strings.Left(Reflection.Assembly.GetExecutingAssembly.Location.ToString, Reflection.Assembly.GetExecutingAssembly.Location.LastIndexOf("\"c)) & "\Copias\" & Strings.Format(Now, "yyyyMMdd_HHmmss") & "Orto.accdb")
+                FileCopy(Application.StartupPath & "\Ortopedias.accdb", Application.StartupPath & "\Copias\" & Strings.Format(Now, "yyyyMMdd_HHmmss") & "Orto.accdb")
             Finally
             End Try
         End If

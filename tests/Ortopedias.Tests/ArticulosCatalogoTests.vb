@@ -18,93 +18,12 @@ Public Class ArticulosCatalogoTests
         ConexionSql.Close()
     End Sub
 
-    Private Shared Sub Ejecutar(ByVal Sql As String, ByVal ParamArray Valores() As Object)
-        Using Comando = ConexionSql.CreateCommand()
-            Comando.CommandText = Sql
-            For Each Valor As Object In Valores
-                Dim Parametro = Comando.CreateParameter()
-                Parametro.Value = Valor
-                Comando.Parameters.Add(Parametro)
-            Next
-            Comando.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Shared Function Leer(ByVal Sql As String, ByVal ParamArray Valores() As Object) As Object
-        Using Comando = ConexionSql.CreateCommand()
-            Comando.CommandText = Sql
-            For Each Valor As Object In Valores
-                Dim Parametro = Comando.CreateParameter()
-                Parametro.Value = Valor
-                Comando.Parameters.Add(Parametro)
-            Next
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
-
     ''' <summary>A delivery note of the given date with one line of the article.</summary>
     Private Shared Sub Vender(ByVal Codigo As String, ByVal Fecha As Date, ByVal Unidades As Double)
         Ejecutar("INSERT INTO CabeceraAlbaran (serie, albaran, fechaalbaran, codigocliente) VALUES ('A', 1, ?, 0)", Fecha)
         Dim Indice = Leer("SELECT MAX(indice) FROM CabeceraAlbaran")
         Ejecutar("INSERT INTO LineasAlbaran (indicealbaran, codigoarticulo, articulo, unidades, precio) VALUES (?, ?, 'X', ?, 10)", Indice, Codigo, Unidades)
     End Sub
-
-    ''' <summary>
-    ''' The user at the screen while a test runs: answers each message box with Respuesta and keeps
-    ''' its text in Mensajes, and works each modal form given to AlAbrirse, then closes it. What
-    ''' fails inside is kept and thrown by Dispose, outside the form's message loop.
-    ''' </summary>
-    Private Class Usuario
-        Implements IDisposable
-
-        Public ReadOnly Mensajes As New List(Of String)
-        Public Respuesta As DialogResult = DialogResult.Yes
-        Private ReadOnly Acciones As New Dictionary(Of Type, Action(Of Form))
-        Private WithEvents Reloj As New Timer With {.Interval = 50}
-        Private Fallo As Exception
-
-        Public Sub New()
-            Reloj.Start()
-        End Sub
-
-        Public Sub AlAbrirse(Of T As Form)(ByVal Accion As Action(Of T))
-            Acciones(GetType(T)) = Sub(f As Form) Accion(DirectCast(f, T))
-        End Sub
-
-        Private Sub Reloj_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Reloj.Tick
-            For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If Not Ventana.Visible Then Continue For
-                If Ventana.GetType.Name = "MessageBoxForm" Then
-                    Mensajes.Add(TextoDe(Ventana))
-                    Ventana.DialogResult = Respuesta
-                ElseIf Acciones.ContainsKey(Ventana.GetType) Then
-                    Dim Accion As Action(Of Form) = Acciones(Ventana.GetType)
-                    Acciones.Remove(Ventana.GetType)
-                    Try
-                        Accion(Ventana)
-                    Catch ex As Exception
-                        Fallo = ex
-                    End Try
-                    Ventana.Close()
-                End If
-            Next
-        End Sub
-
-        ''' <summary>The message of a message box: its text fields, joined.</summary>
-        Private Shared Function TextoDe(ByVal Ventana As Form) As String
-            Dim Textos As New List(Of String)
-            For Each Campo In Ventana.GetType.GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                If Campo.FieldType Is GetType(String) Then Textos.Add(CStr(Campo.GetValue(Ventana)))
-            Next
-            Return String.Join(" | ", Textos)
-        End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Reloj.Stop()
-            Reloj.Dispose()
-            If Fallo IsNot Nothing Then Throw New Exception("Fallo en una ventana", Fallo)
-        End Sub
-    End Class
 
     <Fact>
     Public Sub ArticuloSeCreaSeModificaYNoSeBorraMientrasLoUsaUnaLinea()

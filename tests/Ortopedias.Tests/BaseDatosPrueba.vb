@@ -1,12 +1,12 @@
 ' Test databases. Under the test host the program's folder (Application.StartupPath) is the host's
 ' own, shared by every test run on this machine, so a run takes it for itself before it writes
-' there, and puts the data files that the build makes beside the program.
+' there, and puts the data files and documents that ship beside the program there.
 Imports System.IO
 Imports System.Windows.Forms
 
 Public Module BaseDatosPrueba
 
-    Private ReadOnly Cerrojo As String = Path.Combine(Path.GetTempPath(), "ortopedias-pruebas.pid")
+    Private ReadOnly Cerrojo As String = Path.Combine(Application.StartupPath, "ortopedias-pruebas.pid")
     Private CarpetaTomada As Boolean
 
     Public Sub PrepararCarpeta()
@@ -31,8 +31,8 @@ Public Module BaseDatosPrueba
                 End If
             End Try
         Loop
-        For Each Fichero In {"Concellos.accdb", "Catalogo2022.accdb"}
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Fichero), Path.Combine(Application.StartupPath, Fichero), True)
+        For Each Fichero In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory).Where(Function(f) f.EndsWith(".accdb") Or f.EndsWith(".pdf"))
+            File.Copy(Fichero, Path.Combine(Application.StartupPath, Path.GetFileName(Fichero)), True)
         Next
     End Sub
 
@@ -55,5 +55,29 @@ Public Module BaseDatosPrueba
         ComprobarDatosMinimos()
         CargarParametros()
     End Sub
+
+    Public Sub Ejecutar(ByVal Sql As String, ByVal ParamArray Valores() As Object)
+        Using Comando = ComandoCon(Sql, Valores)
+            Comando.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Public Function Leer(ByVal Sql As String, ByVal ParamArray Valores() As Object) As Object
+        Using Comando = ComandoCon(Sql, Valores)
+            Return Comando.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>A command on ConexionSql with its positional parameters.</summary>
+    Private Function ComandoCon(ByVal Sql As String, ByVal Valores() As Object) As Object
+        Dim Comando = ConexionSql.CreateCommand()
+        Comando.CommandText = Sql
+        For Each Valor As Object In Valores
+            Dim Parametro = Comando.CreateParameter()
+            Parametro.Value = Valor
+            Comando.Parameters.Add(Parametro)
+        Next
+        Return Comando
+    End Function
 
 End Module
