@@ -1,0 +1,226 @@
+' Ventas > Generar fichero Sergas (GenerarSergas, FicherosGenerados) and the Herramientas tools,
+' run from the menus of a shown MDIGestion on a new database made as the first start makes it.
+' The invoices marked for the submission (seleccionada) are set up with SQL.
+Imports System.IO
+Imports System.Windows.Forms
+
+Public Class SergasHerramientasTests
+    Implements IDisposable
+
+    Private ReadOnly Principal As MDIGestion
+    Private ReadOnly Fichero As String = Path.Combine(Application.StartupPath, "fichero.txt")
+    Private ReadOnly Atog As String = Path.Combine(Application.StartupPath, "atog.txt")
+
+    Public Sub New()
+        Nueva()
+        Using U As New Usuario
+            Principal = New MDIGestion
+            Principal.Show()
+        End Using
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each Ventana As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot Principal).ToList
+            Ventana.Dispose()
+        Next
+        ConexionSql.Close()
+        Principal.Dispose()
+    End Sub
+
+    ''' <summary>A Sergas invoice of client 1 marked for the submission, with one line.</summary>
+    Private Function FacturaSergas(ByVal Factura As Long, ByVal Codigo As String, ByVal Unidades As Double, ByVal Aporte As Double) As Long
+        Dim Fecha As New Date(2024, 2, 20)
+        Ejecutar("INSERT INTO CabeceraAlbaran (serie, serief, expediente, albaran, fechaalbaran, mifactura, mifechafactura, factura, fechafactura, codigocliente, fechaprescripcion, fechaentrada, fechaenvio, sergas, seleccionada) VALUES ('A', 'A', ?, ?, ?, '', ?, ?, ?, 1, ?, ?, ?, True, True)",
+                 "EXP" & Factura, Factura, Fecha, New Date(1900, 1, 1), Factura, Fecha, Fecha, Fecha, New Date(1900, 1, 1))
+        Dim Indice As Long = CLng(Leer("SELECT MAX(indice) FROM CabeceraAlbaran"))
+        Ejecutar("INSERT INTO LineasAlbaran (indicealbaran, codigoarticulo, articulo, unidades, aportesergas, codigoiva) VALUES (?, ?, ?, ?, ?, 10)",
+                 Indice, Codigo, "ARTICULO " & Codigo, Unidades, Aporte)
+        Return Indice
+    End Function
+    ''' <summary>
+    ''' Opens Ventas > Generar fichero Sergas, sets its date and works the window; the user inside
+    ''' answers the boxes and windows it opens. Gives back the messages shown inside.
+    ''' </summary>
+    Private Function Sergas(ByVal Fecha As String, ByVal Accion As Action(Of GenerarSergas, Usuario)) As List(Of String)
+        Dim Mensajes As New List(Of String)
+        Using U As New Usuario
+            U.AlAbrirse(Of GenerarSergas)(Sub(Ventana)
+                                              Using Dentro As New Usuario
+                                                  Ventana.TextFechaFactura.Text = Fecha
+                                                  Accion(Ventana, Dentro)
+                                                  Mensajes.AddRange(Dentro.Mensajes)
+                                              End Using
+                                          End Sub)
+            Principal.MenuGenerarSergas.PerformClick()
+        End Using
+        Return Mensajes
+    End Function
+
+    <Fact>
+    Public Sub FicheroAtogDeDosFacturasSeleccionadas()
+        Ejecutar("INSERT INTO Clientes (codigocliente, nombre, apellido1, apellido2, tarjeta) VALUES (1, 'ANA', 'PEREZ', 'LOPEZ', 'GA123')")
+        FacturaSergas(7, "OTC000A", 2, 10.5)
+        FacturaSergas(8, "OMI020A", 3, 7.25)
+        ' Not selected: it stays out of the file and unsent.
+        Dim Otra As Long = FacturaSergas(9, "PRE010A", 1, 120.75)
+        Ejecutar("UPDATE CabeceraAlbaran SET seleccionada=False WHERE indice=?", Otra)
+
+        Dim Mensajes = Sergas("05/03/2024", Sub(Ventana, Dentro) Ventana.BotonGenerar.PerformClick())
+
+        Dim Lineas = File.ReadAllLines(Fichero)
+        Assert.StartsWith("ATOG ", Lineas(0))
+        Assert.Equal("1/3/2024", Lineas(1))
+        Assert.Equal("2", Lineas(11))
+        Assert.Equal("FIN ARCHIVO", Lineas.Last)
+        For Each Valor In {"EXP7", "EXP8", "GA123", "OTC000A", "ARTICULO OTC000A", "10,5", "OMI020A", "ARTICULO OMI020A", "7,25"}
+            Assert.Contains(Valor, Lineas)
+        Next
+        Assert.DoesNotContain("EXP9", Lineas)
+        ' atog.txt is fichero.txt through DES: the next multiple of 8 bytes, not the plain text.
+        Dim Plano = File.ReadAllBytes(Fichero)
+        Dim Cifrado = File.ReadAllBytes(Atog)
+        Assert.Equal((Plano.Length \ 8 + 1) * 8, Cifrado.Length)
+        Assert.NotEqual(Plano, Cifrado.Take(Plano.Length).ToArray)
+        Assert.Equal(2, CInt(Leer("SELECT COUNT(*) FROM CabeceraAlbaran WHERE enviada=True AND fechaenvio=?", New Date(2024, 3, 5))))
+        Assert.Contains("importe esperado del Sergas es de 42,75 €", Mensajes.Single)
+
+        ' The same date again is refused.
+        Mensajes = Sergas("05/03/2024", Sub(Ventana, Dentro) Ventana.BotonGenerar.PerformClick())
+        Assert.Contains("Fichero ya generado", Mensajes.Single)
+
+        ' Another date, with nothing left selected, is refused too.
+        Mensajes = Sergas("06/03/2024", Sub(Ventana, Dentro) Ventana.BotonGenerar.PerformClick())
+        Assert.Contains("No existen facturas seleccionadas", Mensajes.Single)
+        Assert.Equal(2, CInt(Leer("SELECT COUNT(*) FROM CabeceraAlbaran WHERE enviada=True")))
+    End Sub
+
+    <Fact>
+    Public Sub ResumenFechaElegidaDeLosGeneradosYDesmarcarEnvio()
+        Ejecutar("INSERT INTO Clientes (codigocliente, nombre) VALUES (1, 'ANA')")
+        Dim Febrero As Long = FacturaSergas(7, "OTC000A", 1, 45.08)
+        Dim Marzo1 As Long = FacturaSergas(9, "OTC000A", 1, 45.08)
+        Dim Marzo2 As Long = FacturaSergas(8, "OMI020A", 1, 155.3)
+        Ejecutar("UPDATE CabeceraAlbaran SET enviada=True, fechaenvio=? WHERE indice=?", New Date(2024, 2, 1), Febrero)
+        Ejecutar("UPDATE CabeceraAlbaran SET enviada=True, fechaenvio=? WHERE indice IN (?, ?)", New Date(2024, 3, 5), Marzo1, Marzo2)
+
+        Dim Mensajes = Sergas("05/03/2024",
+            Sub(Ventana, Dentro)
+                ' The dates generated, newest first; a double-click on February picks it.
+                Dim Fechas As New List(Of Date)
+                Dentro.AlAbrirse(Of FicherosGenerados)(
+                    Sub(Lista)
+                        Dim Tabla = CType(Lista.DataGridFechas.DataSource, DataSet).Tables("TablaFechas")
+                        Fechas.AddRange(Tabla.Rows.Cast(Of DataRow).Select(Function(Fila) CDate(Fila(0))))
+                        Lista.DataGridFechas.CurrentRowIndex = 1
+                        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Lista.DataGridFechas, {EventArgs.Empty})
+                    End Sub)
+                Ventana.BotonBuscarGenerados.PerformClick()
+                Assert.Equal({New Date(2024, 3, 5), New Date(2024, 2, 1)}, Fechas)
+                Assert.Equal("01/02/2024", Ventana.TextFechaFactura.Text)
+
+                ' The summary of 05/03/2024: its invoices in the report's table, by invoice number.
+                Ventana.TextFechaFactura.Text = "05/03/2024"
+                Ventana.BotonImprimirResumen.PerformClick()
+                Dim Informe As New List(Of Long)
+                Using Comando = ConexionSql.CreateCommand()
+                    Comando.CommandText = "SELECT indice FROM InformeAlbaranes"
+                    Using Lector = Comando.ExecuteReader()
+                        Do While Lector.Read()
+                            Informe.Add(CLng(Lector(0)))
+                        Loop
+                    End Using
+                End Using
+                Assert.Equal({Marzo2, Marzo1}, Informe)
+                Dim Visor = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Controls.ContainsKey("CR")).Controls("CR")
+                Assert.Contains("resumenSer.rpt", Visor.Text)
+                Assert.Contains("Titulo = RESUMEN DE FACTURAS ENVIADAS AL SERGAS EL DÍA 05/03/2024", Visor.Text)
+
+                ' Unmarking that date lets its invoices be sent again.
+                Ventana.BotonDesmarcar.PerformClick()
+            End Sub)
+
+        Assert.Contains("con fecha 05/03/2024 se pueden volver a enviar", Mensajes.Last)
+        Assert.Equal(0, CInt(Leer("SELECT COUNT(*) FROM CabeceraAlbaran WHERE enviada=True AND indice IN (?, ?)", Marzo1, Marzo2)))
+        Assert.Equal(New Date(1900, 1, 1), CDate(Leer("SELECT fechaenvio FROM CabeceraAlbaran WHERE indice=?", Marzo1)))
+        Assert.True(CBool(Leer("SELECT enviada FROM CabeceraAlbaran WHERE indice=?", Febrero)))
+    End Sub
+
+    ''' <summary>Herramientas > Ejecutar consulta SQL, Texto typed in its InputBox (a plain Form under Mono).</summary>
+    Private Function ConsultaSql(ByVal Texto As String) As List(Of String)
+        Using U As New Usuario
+            U.AlAbrirse(Of Form)(Sub(Entrada)
+                                     Entrada.Controls.OfType(Of TextBox).Single.Text = Texto
+                                     CType(Entrada.AcceptButton, Button).PerformClick()
+                                 End Sub)
+            Principal.MenuEliminarNulos.PerformClick()
+            Return U.Mensajes
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub EjecutarConsultaSqlEscrita()
+        Assert.Empty(ConsultaSql("UPDATE Iva SET descripcion='SUPERREDUCIDO' WHERE codigoiva=4"))
+        Assert.Equal("SUPERREDUCIDO", CStr(Leer("SELECT descripcion FROM Iva WHERE codigoiva=4")))
+        ' What the prompt asks for, a table name, is no statement: the engine's error is shown.
+        Assert.Single(ConsultaSql("Articulos"))
+    End Sub
+
+    Private Function Herramienta(ByVal Menu As MenuItem) As List(Of String)
+        Using U As New Usuario
+            Menu.PerformClick()
+            Return U.Mensajes
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub TraspasarCatalogoAArticulos()
+        Ejecutar("INSERT INTO Catalogo2013 (codigoarticulo, articulo, descripcion, codigoiva, aportesergas) VALUES ('OTC000A', 'SOPORTE LUMBOSACRO', 'Faja', 10, 100)")
+        Ejecutar("INSERT INTO Catalogo2013 (codigoarticulo, articulo, descripcion, codigoiva, aportesergas) VALUES ('PRE010A', 'PRENDA', 'Manga', 21, 120.75)")
+
+        Assert.Contains("Finalizada la importación.", Herramienta(Principal.MenuITraspaso).Single)
+        Assert.Equal(110.0, CDbl(Leer("SELECT precio FROM Articulos WHERE codigoarticulo='OTC000A'")))
+        Assert.Equal(100.0, CDbl(Leer("SELECT pvp2 FROM Articulos WHERE codigoarticulo='OTC000A'")))
+        Assert.Equal(146.1075, CDbl(Leer("SELECT precio FROM Articulos WHERE codigoarticulo='PRE010A'")), 4)
+        Assert.Equal("PRENDA", CStr(Leer("SELECT articulo FROM Articulos WHERE codigoarticulo='PRE010A'")))
+        Assert.Equal(21, CInt(Leer("SELECT codigoiva FROM Articulos WHERE codigoarticulo='PRE010A'")))
+        Assert.True(CBool(Leer("SELECT recuento FROM Articulos WHERE codigoarticulo='PRE010A'")))
+
+        ' Again: each article already there is refused with its own message; nothing doubles.
+        Assert.Equal(3, Herramienta(Principal.MenuITraspaso).Count)
+        Assert.Equal(2, CInt(Leer("SELECT COUNT(*) FROM Articulos WHERE codigoarticulo IN ('OTC000A', 'PRE010A')")))
+    End Sub
+
+    <Fact>
+    Public Sub CrearFichasTecnicas()
+        Ejecutar("INSERT INTO Catalogo2013 (codigoarticulo, articulo) VALUES ('OTC000A', ?)", "SOPORTE" & vbLf & "LUMBOSACRO")
+        Ejecutar("INSERT INTO Catalogo2013 (codigoarticulo, articulo) VALUES ('PRE010A', 'PRENDA')")
+        Ejecutar("INSERT INTO FichaTecnica (codigoarticulo, fichatecnica) VALUES ('PRE010A', 'PROPIA')")
+        Ejecutar("INSERT INTO CabeceraAlbaran (serie, serief, albaran) VALUES ('A', NULL, 1)")
+
+        Assert.Contains("Fichas creadas.", Herramienta(Principal.MenuCrearFichasTc).Single)
+        Dim Ficha As String = CStr(Leer("SELECT fichatecnica FROM FichaTecnica WHERE codigoarticulo='OTC000A'"))
+        Assert.StartsWith("{\rtf", Ficha)
+        Assert.Contains("SOPORTE LUMBOSACRO", Ficha)
+        Assert.Equal("PROPIA", CStr(Leer("SELECT fichatecnica FROM FichaTecnica WHERE codigoarticulo='PRE010A'")))
+        Assert.Equal("", CStr(Leer("SELECT serief FROM CabeceraAlbaran WHERE albaran=1")))
+    End Sub
+
+    <Fact>
+    Public Sub ImportarCatalogo2022()
+        Ejecutar("DELETE FROM FamiliasCatalogo2013")
+        Ejecutar("INSERT INTO Catalogo2013 (codigoarticulo, articulo, aportesergas) VALUES ('OTC000A', 'ANTIGUO', 1)")
+
+        Assert.Contains("Importación finalizada", Herramienta(Principal.MenuImportarCatalogo).Single)
+        Assert.Equal(6, CInt(Leer("SELECT COUNT(*) FROM FamiliasCatalogo2013")))
+        Assert.Equal(10, CInt(Leer("SELECT COUNT(*) FROM Catalogo2013")))
+        Assert.Equal(10, CInt(Leer("SELECT COUNT(*) FROM FichaTecnica")))
+        ' The code is subgrupo and tipogrupo without spaces; the row there before is replaced.
+        Assert.Equal("SOPORTE LUMBOSACRO ELÁSTICO", CStr(Leer("SELECT articulo FROM Catalogo2013 WHERE codigoarticulo='OTC000A'")))
+        Assert.Equal(45.08, CDbl(Leer("SELECT aportesergas FROM Catalogo2013 WHERE codigoarticulo='OTC000A'")))
+        Assert.Equal(10, CInt(Leer("SELECT codigoiva FROM Catalogo2013 WHERE codigoarticulo='SRM020A'")))
+        Assert.Equal(30.0, CDbl(Leer("SELECT aporteusuario FROM Catalogo2013 WHERE codigoarticulo='SRM020A'")))
+        Assert.Equal("SI", CStr(Leer("SELECT tejidoplano FROM Catalogo2013 WHERE codigoarticulo='OTC010B'")))
+        Assert.Equal("1.100,00 €", CStr(Leer("SELECT detallesimporte FROM Catalogo2013 WHERE codigoarticulo='PMS010B'")))
+        Assert.Contains("ORTESIS DE RODILLA ARTICULADA", CStr(Leer("SELECT fichatecnica FROM FichaTecnica WHERE codigoarticulo='OMI020A'")))
+    End Sub
+End Class
