@@ -13,6 +13,8 @@ Public Class SergasHerramientasTests
 
     Public Sub New()
         Nueva()
+        ' The main window opens the database again in its Load.
+        ConexionSql.Close()
         Using U As New Usuario
             Principal = New MDIGestion
             Principal.Show()
