@@ -413,6 +413,30 @@ Module Tablas
                  "lote", "referencia", "lado", "descuento", "fichatecnica")
         Columnas(0, "aporte_u")
 
+        ' Bancos.Designer.vb, TablaBancos
+        NuevoGrid("Bancos")
+        Columnas(75, "codigobanco", "banco", "cuenta")
+
+        ' Familias.Designer.vb, TablaFamilias
+        NuevoGrid("Familias")
+        Columnas(75, "codigofamilia", "familia")
+
+        ' Iva.Designer.vb, TablaIva
+        NuevoGrid("Iva")
+        Columnas(75, "codigoiva", "descripcion")
+
+        ' Medicos.Designer.vb, TablaMedicos
+        NuevoGrid("Medicos")
+        Columnas(75, "codigomedico", "medico", "centro", "ncolegiado")
+
+        ' Provincias.Designer.vb, TablaProvincias
+        NuevoGrid("Provincias")
+        Columnas(75, "provincia")
+
+        ' Vendedor.Designer.vb, TablaVendedor (sin la contraseña)
+        NuevoGrid("Vendedor")
+        Columnas(75, "codigovendedor", "nombre", "permisos", "domicilio", "cif", "tecnico", "nombretecnico", "baja")
+
         Return CerrarLista()
     End Function
 

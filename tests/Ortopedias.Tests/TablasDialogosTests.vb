@@ -1,0 +1,323 @@
+' The Tablas dialogs (Provincias, Iva, Familias, Bancos, Medicos, Vendedor) and the login
+' Autentificar, driven as a user drives them on a database made by the program: Inicio creates
+' it, the Tablas module creates the tables and Grids rows, ComprobarDatosMinimos seeds them.
+Imports System.IO
+Imports System.Windows.Forms
+
+Public Class TablasDialogosTests
+    Implements IDisposable
+
+    Private Shared ReadOnly Ruta As String = Path.Combine(Application.StartupPath, "Ortopedias.accdb")
+    Private Shared ReadOnly RutaConcellos As String = Path.Combine(Application.StartupPath, "Concellos.accdb")
+
+    Public Sub New()
+        File.Delete(Ruta)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Concellos.accdb"), RutaConcellos, True)
+        Using Formulario As New Inicio()
+            Formulario.Show()
+            Formulario.Boton1.PerformClick()
+        End Using
+        ConexionSql = Activator.CreateInstance(GetType(Module1).GetField("ConexionSql").FieldType)
+        ConexionSql.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Ortopedias.accdb;"
+        ConexionSql.Open()
+        ActualizarEstructuraTablas(True)
+        ComprobarDatosMinimos()
+        VentanasAbiertas = 0
+        Permisos = 0
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ConexionSql.Close()
+        File.Delete(Ruta)
+        File.Delete(RutaConcellos)
+    End Sub
+
+    ''' <summary>The first row of a query on ConexionSql, its values joined with "|"; "" if none.</summary>
+    Private Shared Function Leer(ByVal Sql As String) As String
+        Using Comando = ConexionSql.CreateCommand()
+            Comando.CommandText = Sql
+            Using Lector = Comando.ExecuteReader()
+                If Not Lector.Read() Then Return ""
+                Dim Valores As New List(Of String)
+                For i As Integer = 0 To Lector.FieldCount - 1
+                    Valores.Add(Lector(i).ToString)
+                Next
+                Return String.Join("|", Valores)
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Answers the next message boxes as the user would, in order, clicking the button for each
+    ''' answer (Mono's message box names its buttons after the answer). Gives back the answers not
+    ''' given yet.
+    ''' </summary>
+    Private Shared Function ResponderMensajes(ByVal ParamArray Respuestas() As DialogResult) As Queue(Of DialogResult)
+        Dim Pendientes As New Queue(Of DialogResult)(Respuestas)
+        Dim Reloj As New Timer With {.Interval = 50}
+        AddHandler Reloj.Tick,
+            Sub()
+                If Pendientes.Count = 0 Then
+                    Reloj.Stop()
+                    Return
+                End If
+                For Each Ventana As Form In Application.OpenForms
+                    If Ventana.Modal AndAlso Ventana.GetType.Name.Contains("MessageBox") Then
+                        For Each Control As Control In Ventana.Controls
+                            Dim Boton = TryCast(Control, Button)
+                            If Boton IsNot Nothing AndAlso (Boton.DialogResult = Pendientes.Peek OrElse Boton.Text.Replace("&", "") = Pendientes.Peek.ToString) Then
+                                Pendientes.Dequeue()
+                                Boton.PerformClick()
+                                Return
+                            End If
+                        Next
+                    End If
+                Next
+            End Sub
+        Reloj.Start()
+        Return Pendientes
+    End Function
+
+    Private Shared Sub ElegirFila(ByVal Grid As DataGrid, ByVal Fila As Integer)
+        Grid.CurrentRowIndex = Fila
+    End Sub
+
+    <Fact>
+    Public Sub BancosGrabaCambiaYNoBorraElBancoNoOperativo()
+        VentanasAbiertas = 16384
+        Using Formulario As New Bancos()
+            Formulario.Show()
+            Formulario.BotonNuevo.PerformClick()
+            Assert.Equal("1", Formulario.TextCodigo.Text)
+            Formulario.TextBanco.Text = "ABANCA"
+            Formulario.TextCuenta.Text = "ES1220800000000000000000"
+            Formulario.BotonGrabar.PerformClick()
+            Assert.Equal("ABANCA|ES1220800000000000000000", Leer("SELECT banco, cuenta FROM Bancos WHERE codigobanco=1"))
+
+            ElegirFila(Formulario.DataGridBancos, 1)
+            Assert.Equal("ABANCA", Formulario.TextBanco.Text)
+            Formulario.TextBanco.Text = "ABANCA CORPORACION"
+            Formulario.BotonGrabar.PerformClick()
+            Assert.Equal("ABANCA CORPORACION|ES1220800000000000000000", Leer("SELECT banco, cuenta FROM Bancos WHERE codigobanco=1"))
+
+            ElegirFila(Formulario.DataGridBancos, 0)
+            Dim Pendientes = ResponderMensajes(DialogResult.Yes, DialogResult.OK)
+            Formulario.BotonEliminar.PerformClick()
+            Assert.Empty(Pendientes)
+            Assert.Equal("NO OPERATIVO", Leer("SELECT banco FROM Bancos WHERE codigobanco=0"))
+            Formulario.Close()
+        End Using
+        Assert.Equal(0, VentanasAbiertas)
+    End Sub
+
+    <Fact>
+    Public Sub FamiliasGrabaCambiaYNoBorraOtros()
+        VentanasAbiertas = 256
+        Using Formulario As New Familias()
+            Formulario.Show()
+            Formulario.BotonNuevo.PerformClick()
+            Assert.Equal("2", Formulario.TextCodigo.Text)
+            Formulario.TextFamilia.Text = "PLANTILLAS"
+            Formulario.BotonGrabar.PerformClick()
+            Assert.Equal("PLANTILLAS", Leer("SELECT familia FROM Familias WHERE codigofamilia=2"))
+
+            ElegirFila(Formulario.DataGridFamilias, 1)
+            Formulario.TextFamilia.Text = "PLANTILLAS A MEDIDA"
+            Formulario.BotonGrabar.PerformClick()
+            Assert.Equal("PLANTILLAS A MEDIDA", Leer("SELECT familia FROM Familias WHERE codigofamilia=2"))
+
+            ElegirFila(Formulario.DataGridFamilias, 0)
+            Dim Pendientes = ResponderMensajes(DialogResult.Yes, DialogResult.OK)
+            Formulario.BotonEliminar.PerformClick()
+            Assert.Empty(Pendientes)
+            Assert.Equal("OTROS", Leer("SELECT familia FROM Familias WHERE codigofamilia=1"))
+            Formulario.Close()
+        End Using
+        Assert.Equal(0, VentanasAbiertas)
+    End Sub
+
+    <Fact>
+    Public Sub IvaGrabaCambiaYNoBorraElIvaDeMinusvalia()
+        VentanasAbiertas = 64
+        Using Formulario As New Iva()
+            Formulario.Show()
+            Formulario.BotonNuevo.PerformClick()
+            Formulario.TextCodigo.Text = "5"
+            Formulario.TextDescripcion.Text = "IVA AL 5"
+            Formulario.BotonGrabar.PerformClick()
+            Assert.Equal("IVA AL 5", Leer("SELECT descripcion FROM Iva WHERE codigoiva=5"))
+
+            ' 0, 4, 5, 10, 21
+            ElegirFila(Formulario.DataGridIva, 2)
+            Formulario.TextDescripcion.Text = "IVA AL 5%"
+            Formulario.BotonGrabar.PerformClick()
+            Assert.Equal("IVA AL 5%", Leer("SELECT descripcion FROM Iva WHERE codigoiva=5"))
+
+            ElegirFila(Formulario.DataGridIva, 1)
+            Assert.Equal(CStr(IvaMinusvalia), Formulario.TextCodigo.Text)
+            Dim Pendientes = ResponderMensajes(DialogResult.Yes, DialogResult.OK)
+            Formulario.BotonEliminar.PerformClick()
+            Assert.Empty(Pendientes)
+            Assert.Equal("IVA AL 4%", Leer("SELECT descripcion FROM Iva WHERE codigoiva=4"))
+            Formulario.Close()
+        End Using
+        Assert.Equal(0, VentanasAbiertas)
+    End Sub
+
+    <Fact>
+    Public Sub MedicosGrabaCambiaYNoBorraElMedicoND()
+        VentanasAbiertas = 8192
+        Using Formulario As New Medicos()
+            Formulario.Show()
+            Formulario.BotonNuevo.PerformClick()
+            Assert.Equal("1", Formulario.TextCodigo.Text)
+            Formulario.TextMedico.Text = "ANA PEREZ"
+            Formulario.TextCentro.Text = "CHUAC"
+            Formulario.TextColegiado.Text = "151234"
+            Formulario.BotonGrabar.PerformClick()
+            Assert.Equal("ANA PEREZ|CHUAC|151234", Leer("SELECT medico, centro, ncolegiado FROM Medicos WHERE codigomedico=1"))
+
+            ElegirFila(Formulario.DataGridMedicos, 1)
+            Formulario.TextCentro.Text = "CHUS"
+            Formulario.BotonGrabar.PerformClick()
+            Assert.Equal("ANA PEREZ|CHUS|151234", Leer("SELECT medico, centro, ncolegiado FROM Medicos WHERE codigomedico=1"))
+
+            ElegirFila(Formulario.DataGridMedicos, 0)
+            Dim Pendientes = ResponderMensajes(DialogResult.Yes, DialogResult.OK)
+            Formulario.BotonEliminar.PerformClick()
+            Assert.Empty(Pendientes)
+            Assert.Equal(" N/D", Leer("SELECT medico FROM Medicos WHERE codigomedico=0"))
+            Formulario.Close()
+        End Using
+        Assert.Equal(0, VentanasAbiertas)
+    End Sub
+
+    <Fact>
+    Public Sub ProvinciasGrabaRenombraYNoBorraLaUltima()
+        VentanasAbiertas = 2
+        Using Formulario As New Provincias()
+            Formulario.Show()
+            Formulario.BotonNuevo.PerformClick()
+            Formulario.TextProvincia.Text = "MADRID"
+            Formulario.BotonGrabar.PerformClick()
+            Assert.Equal("5", Leer("SELECT COUNT(provincia) FROM Provincias"))
+
+            ' A CORUÑA, LUGO, MADRID, OURENSE, PONTEVEDRA
+            ElegirFila(Formulario.DataGridProvincias, 2)
+            Formulario.TextProvincia.Text = "LEON"
+            Formulario.BotonGrabar.PerformClick()
+            Assert.Equal("5|1|0", Leer("SELECT COUNT(provincia), SUM(IIF(provincia='LEON',1,0)), SUM(IIF(provincia='MADRID',1,0)) FROM Provincias"))
+            Formulario.Close()
+        End Using
+        Assert.Equal(0, VentanasAbiertas)
+
+        Using Comando = ConexionSql.CreateCommand()
+            Comando.CommandText = "DELETE FROM Provincias WHERE provincia<>'LUGO'"
+            Comando.ExecuteNonQuery()
+        End Using
+        Using Formulario As New Provincias()
+            Formulario.Show()
+            ElegirFila(Formulario.DataGridProvincias, 0)
+            Dim Pendientes = ResponderMensajes(DialogResult.Yes, DialogResult.OK)
+            Formulario.BotonEliminar.PerformClick()
+            Assert.Empty(Pendientes)
+            Assert.Equal("LUGO", Leer("SELECT provincia FROM Provincias"))
+            Formulario.Close()
+        End Using
+    End Sub
+
+    ''' <summary>Adds a user through the Vendedor dialog, as the administrator does.</summary>
+    Private Shared Sub DarDeAltaUsuario(ByVal Nombre As String, ByVal Contraseña As String, ByVal PermisosUsuario As String, ByVal Baja As Boolean)
+        Using Formulario As New Vendedor()
+            Formulario.Show()
+            Formulario.BotonNuevo.PerformClick()
+            Formulario.TextNombre.Text = Nombre
+            Formulario.TextContraseña.Text = Contraseña
+            Formulario.TextPermisos.Text = PermisosUsuario
+            Formulario.CheckBaja.Checked = Baja
+            Formulario.BotonGrabar.PerformClick()
+            Formulario.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub VendedorGrabaCambiaSinEnsenarLaContrasenaYNoBorraSinTecnico()
+        VentanasAbiertas = 32
+        Using Formulario As New Vendedor()
+            Formulario.Show()
+            Formulario.BotonNuevo.PerformClick()
+            Assert.Equal("1", Formulario.TextCodigo.Text)
+            Formulario.TextNombre.Text = "ana"
+            Formulario.TextContraseña.Text = "clave1"
+            Formulario.TextPermisos.Text = "255"
+            Formulario.TextDomicilio.Text = "RUA NOVA 1"
+            Formulario.TextCif.Text = "12345678-Z"
+            Formulario.CheckTecnico.Checked = True
+            Formulario.TextNombreTecnico.Text = "ANA LOPEZ"
+            Formulario.BotonGrabar.PerformClick()
+            Assert.Equal("ana|255|RUA NOVA 1|12345678-Z|True|ANA LOPEZ|False",
+                         Leer("SELECT nombre, permisos, domicilio, cif, tecnico, nombretecnico, baja FROM Vendedor WHERE codigovendedor=1"))
+            Dim Guardada As String = Leer("SELECT contraseña FROM Vendedor WHERE codigovendedor=1")
+            Assert.Equal(Vendedor.ContraseñaGuardada("clave1"), Guardada)
+            Dim Datos = CType(Formulario.DataGridVendedor.DataSource, DataSet).Tables("TablaVendedor")
+            Assert.False(Datos.Columns.Contains("contraseña"))
+
+            ' The password box comes empty from the grid; left empty, the password stays.
+            ElegirFila(Formulario.DataGridVendedor, 1)
+            Assert.Equal("ana", Formulario.TextNombre.Text)
+            Assert.Equal("", Formulario.TextContraseña.Text)
+            Formulario.TextNombreTecnico.Text = "ANA LOPEZ RUIZ"
+            Formulario.BotonGrabar.PerformClick()
+            Assert.Equal("ANA LOPEZ RUIZ", Leer("SELECT nombretecnico FROM Vendedor WHERE codigovendedor=1"))
+            Assert.Equal(Guardada, Leer("SELECT contraseña FROM Vendedor WHERE codigovendedor=1"))
+
+            ElegirFila(Formulario.DataGridVendedor, 0)
+            Dim Pendientes = ResponderMensajes(DialogResult.Yes, DialogResult.OK)
+            Formulario.BotonEliminar.PerformClick()
+            Assert.Empty(Pendientes)
+            Assert.Equal(" SIN TECNICO", Leer("SELECT nombretecnico FROM Vendedor WHERE codigovendedor=0"))
+            Formulario.Close()
+        End Using
+        Assert.Equal(0, VentanasAbiertas)
+    End Sub
+
+    <Fact>
+    Public Sub AutentificarConLaContrasenaBuenaDaLosPermisosDelUsuario()
+        DarDeAltaUsuario("ana", "clave1", "255", False)
+        Using Formulario As New Autentificar()
+            Formulario.Show()
+            Formulario.TextUsuario.Text = "ana"
+            Formulario.TextContraseña.Text = "clave1"
+            Formulario.BotonAceptar.PerformClick()
+            Assert.Equal(255, Permisos)
+            Assert.Equal("ana", UsuarioActual)
+            Assert.Equal(1, CodigoUsuarioActual)
+            Assert.False(Formulario.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AutentificarConOtraContrasenaOUnUsuarioDeBajaDejaPermisos0()
+        DarDeAltaUsuario("ana", "clave1", "255", False)
+        DarDeAltaUsuario("luis", "clave2", "255", True)
+        Using Formulario As New Autentificar()
+            Formulario.Show()
+            Formulario.TextUsuario.Text = "ana"
+            Formulario.TextContraseña.Text = "clave2"
+            Formulario.BotonAceptar.PerformClick()
+            Assert.Equal(0, Permisos)
+            Assert.True(Formulario.Visible)
+            Assert.Equal("", Formulario.TextContraseña.Text)
+
+            Formulario.TextUsuario.Text = "luis"
+            Formulario.TextContraseña.Text = "clave2"
+            Formulario.BotonAceptar.PerformClick()
+            Assert.Equal(0, Permisos)
+
+            Formulario.BotonCancelar.PerformClick()
+            Assert.Equal(0, Permisos)
+            Assert.False(Formulario.Visible)
+        End Using
+    End Sub
+
+End Class
