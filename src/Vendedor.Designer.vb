@@ -152,7 +152,7 @@ Partial Class Vendedor
         Me.Label7.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.Desktop
-        Me.Label7.Location = New System.Drawing.Point(104, 349)
+        Me.Label7.Location = New System.Drawing.Point(104, 360)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(250, 19)
         Me.Label7.Text = "Nombre técnico"
@@ -222,7 +222,7 @@ Partial Class Vendedor
         '
         Me.CheckTecnico.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.CheckTecnico.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.CheckTecnico.Location = New System.Drawing.Point(14, 372)
+        Me.CheckTecnico.Location = New System.Drawing.Point(14, 383)
         Me.CheckTecnico.Name = "CheckTecnico"
         Me.CheckTecnico.Size = New System.Drawing.Size(80, 23)
         Me.CheckTecnico.TabIndex = 6
@@ -232,7 +232,7 @@ Partial Class Vendedor
         '
         Me.TextNombreTecnico.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.TextNombreTecnico.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TextNombreTecnico.Location = New System.Drawing.Point(104, 372)
+        Me.TextNombreTecnico.Location = New System.Drawing.Point(104, 383)
         Me.TextNombreTecnico.MaxLength = 50
         Me.TextNombreTecnico.Name = "TextNombreTecnico"
         Me.TextNombreTecnico.Size = New System.Drawing.Size(250, 23)
@@ -242,7 +242,7 @@ Partial Class Vendedor
         '
         Me.CheckBaja.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.CheckBaja.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.CheckBaja.Location = New System.Drawing.Point(374, 372)
+        Me.CheckBaja.Location = New System.Drawing.Point(374, 383)
         Me.CheckBaja.Name = "CheckBaja"
         Me.CheckBaja.Size = New System.Drawing.Size(80, 23)
         Me.CheckBaja.TabIndex = 8
