@@ -1,35 +1,19 @@
 ' The Tablas dialogs (Provincias, Iva, Familias, Bancos, Medicos, Vendedor) and the login
-' Autentificar, driven as a user drives them on a database made by the program: Inicio creates
-' it, the Tablas module creates the tables and Grids rows, ComprobarDatosMinimos seeds them.
-Imports System.IO
+' Autentificar, driven as a user drives them on a new database made as the first start makes it
+' (BaseDatosPrueba.Nueva: the seed rows, and IvaUsado 10 from Configuracion).
 Imports System.Windows.Forms
 
 Public Class TablasDialogosTests
     Implements IDisposable
 
-    Private Shared ReadOnly Ruta As String = Path.Combine(Application.StartupPath, "Ortopedias.accdb")
-    Private Shared ReadOnly RutaConcellos As String = Path.Combine(Application.StartupPath, "Concellos.accdb")
-
     Public Sub New()
-        File.Delete(Ruta)
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Concellos.accdb"), RutaConcellos, True)
-        Using Formulario As New Inicio()
-            Formulario.Show()
-            Formulario.Boton1.PerformClick()
-        End Using
-        ConexionSql = Activator.CreateInstance(GetType(Module1).GetField("ConexionSql").FieldType)
-        ConexionSql.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Ortopedias.accdb;"
-        ConexionSql.Open()
-        ActualizarEstructuraTablas(True)
-        ComprobarDatosMinimos()
+        Nueva()
         VentanasAbiertas = 0
         Permisos = 0
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         ConexionSql.Close()
-        File.Delete(Ruta)
-        File.Delete(RutaConcellos)
     End Sub
 
     ''' <summary>The first row of a query on ConexionSql, its values joined with "|"; "" if none.</summary>
@@ -48,24 +32,20 @@ Public Class TablasDialogosTests
     End Function
 
     ''' <summary>
-    ''' Answers the next message boxes as the user would, in order, clicking the button for each
-    ''' answer (Mono's message box names its buttons after the answer). Gives back the answers not
-    ''' given yet.
+    ''' Runs Accion and answers the message boxes it shows as the user would, in order, clicking the
+    ''' button for each answer (Mono's message box names its buttons after the answer). Gives back
+    ''' how many answers were left ungiven.
     ''' </summary>
-    Private Shared Function ResponderMensajes(ByVal ParamArray Respuestas() As DialogResult) As Queue(Of DialogResult)
+    Private Shared Function Respondiendo(ByVal Accion As Action, ByVal ParamArray Respuestas() As DialogResult) As Integer
         Dim Pendientes As New Queue(Of DialogResult)(Respuestas)
         Dim Reloj As New Timer With {.Interval = 50}
         AddHandler Reloj.Tick,
             Sub()
-                If Pendientes.Count = 0 Then
-                    Reloj.Stop()
-                    Return
-                End If
-                For Each Ventana As Form In Application.OpenForms
-                    If Ventana.Modal AndAlso Ventana.GetType.Name.Contains("MessageBox") Then
-                        For Each Control As Control In Ventana.Controls
-                            Dim Boton = TryCast(Control, Button)
-                            If Boton IsNot Nothing AndAlso (Boton.DialogResult = Pendientes.Peek OrElse Boton.Text.Replace("&", "") = Pendientes.Peek.ToString) Then
+                If Pendientes.Count = 0 Then Return
+                For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    If Ventana.GetType.Name = "MessageBoxForm" Then
+                        For Each Boton As Button In Ventana.Controls.OfType(Of Button)()
+                            If Boton.DialogResult = Pendientes.Peek OrElse Boton.Text.Replace("&", "") = Pendientes.Peek.ToString Then
                                 Pendientes.Dequeue()
                                 Boton.PerformClick()
                                 Return
@@ -75,12 +55,14 @@ Public Class TablasDialogosTests
                 Next
             End Sub
         Reloj.Start()
-        Return Pendientes
+        Try
+            Accion()
+        Finally
+            Reloj.Stop()
+            Reloj.Dispose()
+        End Try
+        Return Pendientes.Count
     End Function
-
-    Private Shared Sub ElegirFila(ByVal Grid As DataGrid, ByVal Fila As Integer)
-        Grid.CurrentRowIndex = Fila
-    End Sub
 
     <Fact>
     Public Sub BancosGrabaCambiaYNoBorraElBancoNoOperativo()
@@ -94,16 +76,14 @@ Public Class TablasDialogosTests
             Formulario.BotonGrabar.PerformClick()
             Assert.Equal("ABANCA|ES1220800000000000000000", Leer("SELECT banco, cuenta FROM Bancos WHERE codigobanco=1"))
 
-            ElegirFila(Formulario.DataGridBancos, 1)
+            Formulario.DataGridBancos.CurrentRowIndex = 1
             Assert.Equal("ABANCA", Formulario.TextBanco.Text)
             Formulario.TextBanco.Text = "ABANCA CORPORACION"
             Formulario.BotonGrabar.PerformClick()
             Assert.Equal("ABANCA CORPORACION|ES1220800000000000000000", Leer("SELECT banco, cuenta FROM Bancos WHERE codigobanco=1"))
 
-            ElegirFila(Formulario.DataGridBancos, 0)
-            Dim Pendientes = ResponderMensajes(DialogResult.Yes, DialogResult.OK)
-            Formulario.BotonEliminar.PerformClick()
-            Assert.Empty(Pendientes)
+            Formulario.DataGridBancos.CurrentRowIndex = 0
+            Assert.Equal(0, Respondiendo(AddressOf Formulario.BotonEliminar.PerformClick, DialogResult.Yes, DialogResult.OK))
             Assert.Equal("NO OPERATIVO", Leer("SELECT banco FROM Bancos WHERE codigobanco=0"))
             Formulario.Close()
         End Using
@@ -121,15 +101,13 @@ Public Class TablasDialogosTests
             Formulario.BotonGrabar.PerformClick()
             Assert.Equal("PLANTILLAS", Leer("SELECT familia FROM Familias WHERE codigofamilia=2"))
 
-            ElegirFila(Formulario.DataGridFamilias, 1)
+            Formulario.DataGridFamilias.CurrentRowIndex = 1
             Formulario.TextFamilia.Text = "PLANTILLAS A MEDIDA"
             Formulario.BotonGrabar.PerformClick()
             Assert.Equal("PLANTILLAS A MEDIDA", Leer("SELECT familia FROM Familias WHERE codigofamilia=2"))
 
-            ElegirFila(Formulario.DataGridFamilias, 0)
-            Dim Pendientes = ResponderMensajes(DialogResult.Yes, DialogResult.OK)
-            Formulario.BotonEliminar.PerformClick()
-            Assert.Empty(Pendientes)
+            Formulario.DataGridFamilias.CurrentRowIndex = 0
+            Assert.Equal(0, Respondiendo(AddressOf Formulario.BotonEliminar.PerformClick, DialogResult.Yes, DialogResult.OK))
             Assert.Equal("OTROS", Leer("SELECT familia FROM Familias WHERE codigofamilia=1"))
             Formulario.Close()
         End Using
@@ -148,16 +126,14 @@ Public Class TablasDialogosTests
             Assert.Equal("IVA AL 5", Leer("SELECT descripcion FROM Iva WHERE codigoiva=5"))
 
             ' 0, 4, 5, 10, 21
-            ElegirFila(Formulario.DataGridIva, 2)
+            Formulario.DataGridIva.CurrentRowIndex = 2
             Formulario.TextDescripcion.Text = "IVA AL 5%"
             Formulario.BotonGrabar.PerformClick()
             Assert.Equal("IVA AL 5%", Leer("SELECT descripcion FROM Iva WHERE codigoiva=5"))
 
-            ElegirFila(Formulario.DataGridIva, 1)
+            Formulario.DataGridIva.CurrentRowIndex = 1
             Assert.Equal(CStr(IvaMinusvalia), Formulario.TextCodigo.Text)
-            Dim Pendientes = ResponderMensajes(DialogResult.Yes, DialogResult.OK)
-            Formulario.BotonEliminar.PerformClick()
-            Assert.Empty(Pendientes)
+            Assert.Equal(0, Respondiendo(AddressOf Formulario.BotonEliminar.PerformClick, DialogResult.Yes, DialogResult.OK))
             Assert.Equal("IVA AL 4%", Leer("SELECT descripcion FROM Iva WHERE codigoiva=4"))
             Formulario.Close()
         End Using
@@ -177,15 +153,13 @@ Public Class TablasDialogosTests
             Formulario.BotonGrabar.PerformClick()
             Assert.Equal("ANA PEREZ|CHUAC|151234", Leer("SELECT medico, centro, ncolegiado FROM Medicos WHERE codigomedico=1"))
 
-            ElegirFila(Formulario.DataGridMedicos, 1)
+            Formulario.DataGridMedicos.CurrentRowIndex = 1
             Formulario.TextCentro.Text = "CHUS"
             Formulario.BotonGrabar.PerformClick()
             Assert.Equal("ANA PEREZ|CHUS|151234", Leer("SELECT medico, centro, ncolegiado FROM Medicos WHERE codigomedico=1"))
 
-            ElegirFila(Formulario.DataGridMedicos, 0)
-            Dim Pendientes = ResponderMensajes(DialogResult.Yes, DialogResult.OK)
-            Formulario.BotonEliminar.PerformClick()
-            Assert.Empty(Pendientes)
+            Formulario.DataGridMedicos.CurrentRowIndex = 0
+            Assert.Equal(0, Respondiendo(AddressOf Formulario.BotonEliminar.PerformClick, DialogResult.Yes, DialogResult.OK))
             Assert.Equal(" N/D", Leer("SELECT medico FROM Medicos WHERE codigomedico=0"))
             Formulario.Close()
         End Using
@@ -203,7 +177,7 @@ Public Class TablasDialogosTests
             Assert.Equal("5", Leer("SELECT COUNT(provincia) FROM Provincias"))
 
             ' A CORUÑA, LUGO, MADRID, OURENSE, PONTEVEDRA
-            ElegirFila(Formulario.DataGridProvincias, 2)
+            Formulario.DataGridProvincias.CurrentRowIndex = 2
             Formulario.TextProvincia.Text = "LEON"
             Formulario.BotonGrabar.PerformClick()
             Assert.Equal("5|1|0", Leer("SELECT COUNT(provincia), SUM(IIF(provincia='LEON',1,0)), SUM(IIF(provincia='MADRID',1,0)) FROM Provincias"))
@@ -217,10 +191,8 @@ Public Class TablasDialogosTests
         End Using
         Using Formulario As New Provincias()
             Formulario.Show()
-            ElegirFila(Formulario.DataGridProvincias, 0)
-            Dim Pendientes = ResponderMensajes(DialogResult.Yes, DialogResult.OK)
-            Formulario.BotonEliminar.PerformClick()
-            Assert.Empty(Pendientes)
+            Formulario.DataGridProvincias.CurrentRowIndex = 0
+            Assert.Equal(0, Respondiendo(AddressOf Formulario.BotonEliminar.PerformClick, DialogResult.Yes, DialogResult.OK))
             Assert.Equal("LUGO", Leer("SELECT provincia FROM Provincias"))
             Formulario.Close()
         End Using
@@ -263,7 +235,7 @@ Public Class TablasDialogosTests
             Assert.False(Datos.Columns.Contains("contraseña"))
 
             ' The password box comes empty from the grid; left empty, the password stays.
-            ElegirFila(Formulario.DataGridVendedor, 1)
+            Formulario.DataGridVendedor.CurrentRowIndex = 1
             Assert.Equal("ana", Formulario.TextNombre.Text)
             Assert.Equal("", Formulario.TextContraseña.Text)
             Formulario.TextNombreTecnico.Text = "ANA LOPEZ RUIZ"
@@ -271,10 +243,8 @@ Public Class TablasDialogosTests
             Assert.Equal("ANA LOPEZ RUIZ", Leer("SELECT nombretecnico FROM Vendedor WHERE codigovendedor=1"))
             Assert.Equal(Guardada, Leer("SELECT contraseña FROM Vendedor WHERE codigovendedor=1"))
 
-            ElegirFila(Formulario.DataGridVendedor, 0)
-            Dim Pendientes = ResponderMensajes(DialogResult.Yes, DialogResult.OK)
-            Formulario.BotonEliminar.PerformClick()
-            Assert.Empty(Pendientes)
+            Formulario.DataGridVendedor.CurrentRowIndex = 0
+            Assert.Equal(0, Respondiendo(AddressOf Formulario.BotonEliminar.PerformClick, DialogResult.Yes, DialogResult.OK))
             Assert.Equal(" SIN TECNICO", Leer("SELECT nombretecnico FROM Vendedor WHERE codigovendedor=0"))
             Formulario.Close()
         End Using
