@@ -17,7 +17,7 @@ Public Class TablasDialogosTests
     End Sub
 
     ''' <summary>The first row of a query on ConexionSql, its values joined with "|"; "" if none.</summary>
-    Private Shared Function Leer(ByVal Sql As String) As String
+    Private Shared Function LeerFila(ByVal Sql As String) As String
         Using Comando = ConexionSql.CreateCommand()
             Comando.CommandText = Sql
             Using Lector = Comando.ExecuteReader()
@@ -31,39 +31,6 @@ Public Class TablasDialogosTests
         End Using
     End Function
 
-    ''' <summary>
-    ''' Runs Accion and answers the message boxes it shows as the user would, in order, clicking the
-    ''' button for each answer (Mono's message box names its buttons after the answer). Gives back
-    ''' how many answers were left ungiven.
-    ''' </summary>
-    Private Shared Function Respondiendo(ByVal Accion As Action, ByVal ParamArray Respuestas() As DialogResult) As Integer
-        Dim Pendientes As New Queue(Of DialogResult)(Respuestas)
-        Dim Reloj As New Timer With {.Interval = 50}
-        AddHandler Reloj.Tick,
-            Sub()
-                If Pendientes.Count = 0 Then Return
-                For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                    If Ventana.GetType.Name = "MessageBoxForm" Then
-                        For Each Boton As Button In Ventana.Controls.OfType(Of Button)()
-                            If Boton.DialogResult = Pendientes.Peek OrElse Boton.Text.Replace("&", "") = Pendientes.Peek.ToString Then
-                                Pendientes.Dequeue()
-                                Boton.PerformClick()
-                                Return
-                            End If
-                        Next
-                    End If
-                Next
-            End Sub
-        Reloj.Start()
-        Try
-            Accion()
-        Finally
-            Reloj.Stop()
-            Reloj.Dispose()
-        End Try
-        Return Pendientes.Count
-    End Function
-
     <Fact>
     Public Sub BancosGrabaCambiaYNoBorraElBancoNoOperativo()
         VentanasAbiertas = 16384
@@ -74,20 +41,24 @@ Public Class TablasDialogosTests
             Formulario.TextBanco.Text = "ABANCA"
             Formulario.TextCuenta.Text = "ES1220800000000000000000"
             Formulario.BotonGrabar.PerformClick()
-            Assert.Equal("ABANCA|ES1220800000000000000000", Leer("SELECT banco, cuenta FROM Bancos WHERE codigobanco=1"))
+            Assert.Equal("ABANCA|ES1220800000000000000000", LeerFila("SELECT banco, cuenta FROM Bancos WHERE codigobanco=1"))
 
             Formulario.DataGridBancos.CurrentRowIndex = 1
             Assert.Equal("ABANCA", Formulario.TextBanco.Text)
             Formulario.TextBanco.Text = "ABANCA CORPORACION"
             Formulario.BotonGrabar.PerformClick()
-            Assert.Equal("ABANCA CORPORACION|ES1220800000000000000000", Leer("SELECT banco, cuenta FROM Bancos WHERE codigobanco=1"))
+            Assert.Equal("ABANCA CORPORACION|ES1220800000000000000000", LeerFila("SELECT banco, cuenta FROM Bancos WHERE codigobanco=1"))
 
             Formulario.DataGridBancos.CurrentRowIndex = 0
-            Assert.Equal(0, Respondiendo(AddressOf Formulario.BotonEliminar.PerformClick, DialogResult.Yes, DialogResult.OK))
-            Assert.Equal("NO OPERATIVO", Leer("SELECT banco FROM Bancos WHERE codigobanco=0"))
+            Using Pantalla As New Usuario()
+                Formulario.BotonEliminar.PerformClick()
+                Assert.Equal(2, Pantalla.Mensajes.Count)
+                Assert.Contains("No se puede borrar el banco 'NO OPERATIVO'", Pantalla.Mensajes(1))
+            End Using
+            Assert.Equal("NO OPERATIVO", LeerFila("SELECT banco FROM Bancos WHERE codigobanco=0"))
             Formulario.Close()
         End Using
-        Assert.Equal(0, VentanasAbiertas)
+        Assert.Equal(0L, VentanasAbiertas)
     End Sub
 
     <Fact>
@@ -99,19 +70,23 @@ Public Class TablasDialogosTests
             Assert.Equal("2", Formulario.TextCodigo.Text)
             Formulario.TextFamilia.Text = "PLANTILLAS"
             Formulario.BotonGrabar.PerformClick()
-            Assert.Equal("PLANTILLAS", Leer("SELECT familia FROM Familias WHERE codigofamilia=2"))
+            Assert.Equal("PLANTILLAS", LeerFila("SELECT familia FROM Familias WHERE codigofamilia=2"))
 
             Formulario.DataGridFamilias.CurrentRowIndex = 1
             Formulario.TextFamilia.Text = "PLANTILLAS A MEDIDA"
             Formulario.BotonGrabar.PerformClick()
-            Assert.Equal("PLANTILLAS A MEDIDA", Leer("SELECT familia FROM Familias WHERE codigofamilia=2"))
+            Assert.Equal("PLANTILLAS A MEDIDA", LeerFila("SELECT familia FROM Familias WHERE codigofamilia=2"))
 
             Formulario.DataGridFamilias.CurrentRowIndex = 0
-            Assert.Equal(0, Respondiendo(AddressOf Formulario.BotonEliminar.PerformClick, DialogResult.Yes, DialogResult.OK))
-            Assert.Equal("OTROS", Leer("SELECT familia FROM Familias WHERE codigofamilia=1"))
+            Using Pantalla As New Usuario()
+                Formulario.BotonEliminar.PerformClick()
+                Assert.Equal(2, Pantalla.Mensajes.Count)
+                Assert.Contains("No se puede borrar la familia 'OTROS'", Pantalla.Mensajes(1))
+            End Using
+            Assert.Equal("OTROS", LeerFila("SELECT familia FROM Familias WHERE codigofamilia=1"))
             Formulario.Close()
         End Using
-        Assert.Equal(0, VentanasAbiertas)
+        Assert.Equal(0L, VentanasAbiertas)
     End Sub
 
     <Fact>
@@ -123,21 +98,25 @@ Public Class TablasDialogosTests
             Formulario.TextCodigo.Text = "5"
             Formulario.TextDescripcion.Text = "IVA AL 5"
             Formulario.BotonGrabar.PerformClick()
-            Assert.Equal("IVA AL 5", Leer("SELECT descripcion FROM Iva WHERE codigoiva=5"))
+            Assert.Equal("IVA AL 5", LeerFila("SELECT descripcion FROM Iva WHERE codigoiva=5"))
 
             ' 0, 4, 5, 10, 21
             Formulario.DataGridIva.CurrentRowIndex = 2
             Formulario.TextDescripcion.Text = "IVA AL 5%"
             Formulario.BotonGrabar.PerformClick()
-            Assert.Equal("IVA AL 5%", Leer("SELECT descripcion FROM Iva WHERE codigoiva=5"))
+            Assert.Equal("IVA AL 5%", LeerFila("SELECT descripcion FROM Iva WHERE codigoiva=5"))
 
             Formulario.DataGridIva.CurrentRowIndex = 1
             Assert.Equal(CStr(IvaMinusvalia), Formulario.TextCodigo.Text)
-            Assert.Equal(0, Respondiendo(AddressOf Formulario.BotonEliminar.PerformClick, DialogResult.Yes, DialogResult.OK))
-            Assert.Equal("IVA AL 4%", Leer("SELECT descripcion FROM Iva WHERE codigoiva=4"))
+            Using Pantalla As New Usuario()
+                Formulario.BotonEliminar.PerformClick()
+                Assert.Equal(2, Pantalla.Mensajes.Count)
+                Assert.Contains("No se puede borrar el iva de minusvalía (4%) ni el de la configuración (10%)", Pantalla.Mensajes(1))
+            End Using
+            Assert.Equal("IVA AL 4%", LeerFila("SELECT descripcion FROM Iva WHERE codigoiva=4"))
             Formulario.Close()
         End Using
-        Assert.Equal(0, VentanasAbiertas)
+        Assert.Equal(0L, VentanasAbiertas)
     End Sub
 
     <Fact>
@@ -151,19 +130,23 @@ Public Class TablasDialogosTests
             Formulario.TextCentro.Text = "CHUAC"
             Formulario.TextColegiado.Text = "151234"
             Formulario.BotonGrabar.PerformClick()
-            Assert.Equal("ANA PEREZ|CHUAC|151234", Leer("SELECT medico, centro, ncolegiado FROM Medicos WHERE codigomedico=1"))
+            Assert.Equal("ANA PEREZ|CHUAC|151234", LeerFila("SELECT medico, centro, ncolegiado FROM Medicos WHERE codigomedico=1"))
 
             Formulario.DataGridMedicos.CurrentRowIndex = 1
             Formulario.TextCentro.Text = "CHUS"
             Formulario.BotonGrabar.PerformClick()
-            Assert.Equal("ANA PEREZ|CHUS|151234", Leer("SELECT medico, centro, ncolegiado FROM Medicos WHERE codigomedico=1"))
+            Assert.Equal("ANA PEREZ|CHUS|151234", LeerFila("SELECT medico, centro, ncolegiado FROM Medicos WHERE codigomedico=1"))
 
             Formulario.DataGridMedicos.CurrentRowIndex = 0
-            Assert.Equal(0, Respondiendo(AddressOf Formulario.BotonEliminar.PerformClick, DialogResult.Yes, DialogResult.OK))
-            Assert.Equal(" N/D", Leer("SELECT medico FROM Medicos WHERE codigomedico=0"))
+            Using Pantalla As New Usuario()
+                Formulario.BotonEliminar.PerformClick()
+                Assert.Equal(2, Pantalla.Mensajes.Count)
+                Assert.Contains("No se puede borrar el médico 'N/D'", Pantalla.Mensajes(1))
+            End Using
+            Assert.Equal(" N/D", LeerFila("SELECT medico FROM Medicos WHERE codigomedico=0"))
             Formulario.Close()
         End Using
-        Assert.Equal(0, VentanasAbiertas)
+        Assert.Equal(0L, VentanasAbiertas)
     End Sub
 
     <Fact>
@@ -174,26 +157,27 @@ Public Class TablasDialogosTests
             Formulario.BotonNuevo.PerformClick()
             Formulario.TextProvincia.Text = "MADRID"
             Formulario.BotonGrabar.PerformClick()
-            Assert.Equal("5", Leer("SELECT COUNT(provincia) FROM Provincias"))
+            Assert.Equal("5", LeerFila("SELECT COUNT(provincia) FROM Provincias"))
 
             ' A CORUÑA, LUGO, MADRID, OURENSE, PONTEVEDRA
             Formulario.DataGridProvincias.CurrentRowIndex = 2
             Formulario.TextProvincia.Text = "LEON"
             Formulario.BotonGrabar.PerformClick()
-            Assert.Equal("5|1|0", Leer("SELECT COUNT(provincia), SUM(IIF(provincia='LEON',1,0)), SUM(IIF(provincia='MADRID',1,0)) FROM Provincias"))
+            Assert.Equal("5|1|0", LeerFila("SELECT COUNT(provincia), SUM(IIF(provincia='LEON',1,0)), SUM(IIF(provincia='MADRID',1,0)) FROM Provincias"))
             Formulario.Close()
         End Using
-        Assert.Equal(0, VentanasAbiertas)
+        Assert.Equal(0L, VentanasAbiertas)
 
-        Using Comando = ConexionSql.CreateCommand()
-            Comando.CommandText = "DELETE FROM Provincias WHERE provincia<>'LUGO'"
-            Comando.ExecuteNonQuery()
-        End Using
+        Ejecutar("DELETE FROM Provincias WHERE provincia<>'LUGO'")
         Using Formulario As New Provincias()
             Formulario.Show()
             Formulario.DataGridProvincias.CurrentRowIndex = 0
-            Assert.Equal(0, Respondiendo(AddressOf Formulario.BotonEliminar.PerformClick, DialogResult.Yes, DialogResult.OK))
-            Assert.Equal("LUGO", Leer("SELECT provincia FROM Provincias"))
+            Using Pantalla As New Usuario()
+                Formulario.BotonEliminar.PerformClick()
+                Assert.Equal(2, Pantalla.Mensajes.Count)
+                Assert.Contains("No se puede borrar la última provincia", Pantalla.Mensajes(1))
+            End Using
+            Assert.Equal("LUGO", LeerFila("SELECT provincia FROM Provincias"))
             Formulario.Close()
         End Using
     End Sub
@@ -228,8 +212,8 @@ Public Class TablasDialogosTests
             Formulario.TextNombreTecnico.Text = "ANA LOPEZ"
             Formulario.BotonGrabar.PerformClick()
             Assert.Equal("ana|255|RUA NOVA 1|12345678-Z|True|ANA LOPEZ|False",
-                         Leer("SELECT nombre, permisos, domicilio, cif, tecnico, nombretecnico, baja FROM Vendedor WHERE codigovendedor=1"))
-            Dim Guardada As String = Leer("SELECT contraseña FROM Vendedor WHERE codigovendedor=1")
+                         LeerFila("SELECT nombre, permisos, domicilio, cif, tecnico, nombretecnico, baja FROM Vendedor WHERE codigovendedor=1"))
+            Dim Guardada As String = LeerFila("SELECT contraseña FROM Vendedor WHERE codigovendedor=1")
             Assert.Equal(Vendedor.ContraseñaGuardada("clave1"), Guardada)
             Dim Datos = CType(Formulario.DataGridVendedor.DataSource, DataSet).Tables("TablaVendedor")
             Assert.False(Datos.Columns.Contains("contraseña"))
@@ -240,15 +224,19 @@ Public Class TablasDialogosTests
             Assert.Equal("", Formulario.TextContraseña.Text)
             Formulario.TextNombreTecnico.Text = "ANA LOPEZ RUIZ"
             Formulario.BotonGrabar.PerformClick()
-            Assert.Equal("ANA LOPEZ RUIZ", Leer("SELECT nombretecnico FROM Vendedor WHERE codigovendedor=1"))
-            Assert.Equal(Guardada, Leer("SELECT contraseña FROM Vendedor WHERE codigovendedor=1"))
+            Assert.Equal("ANA LOPEZ RUIZ", LeerFila("SELECT nombretecnico FROM Vendedor WHERE codigovendedor=1"))
+            Assert.Equal(Guardada, LeerFila("SELECT contraseña FROM Vendedor WHERE codigovendedor=1"))
 
             Formulario.DataGridVendedor.CurrentRowIndex = 0
-            Assert.Equal(0, Respondiendo(AddressOf Formulario.BotonEliminar.PerformClick, DialogResult.Yes, DialogResult.OK))
-            Assert.Equal(" SIN TECNICO", Leer("SELECT nombretecnico FROM Vendedor WHERE codigovendedor=0"))
+            Using Pantalla As New Usuario()
+                Formulario.BotonEliminar.PerformClick()
+                Assert.Equal(2, Pantalla.Mensajes.Count)
+                Assert.Contains("No se puede borrar el técnico 'SIN TECNICO'", Pantalla.Mensajes(1))
+            End Using
+            Assert.Equal(" SIN TECNICO", LeerFila("SELECT nombretecnico FROM Vendedor WHERE codigovendedor=0"))
             Formulario.Close()
         End Using
-        Assert.Equal(0, VentanasAbiertas)
+        Assert.Equal(0L, VentanasAbiertas)
     End Sub
 
     <Fact>
@@ -259,9 +247,9 @@ Public Class TablasDialogosTests
             Formulario.TextUsuario.Text = "ana"
             Formulario.TextContraseña.Text = "clave1"
             Formulario.BotonAceptar.PerformClick()
-            Assert.Equal(255, Permisos)
+            Assert.Equal(255, CInt(Permisos))
             Assert.Equal("ana", UsuarioActual)
-            Assert.Equal(1, CodigoUsuarioActual)
+            Assert.Equal(1, CInt(CodigoUsuarioActual))
             Assert.False(Formulario.Visible)
         End Using
     End Sub
@@ -275,17 +263,17 @@ Public Class TablasDialogosTests
             Formulario.TextUsuario.Text = "ana"
             Formulario.TextContraseña.Text = "clave2"
             Formulario.BotonAceptar.PerformClick()
-            Assert.Equal(0, Permisos)
+            Assert.Equal(0, CInt(Permisos))
             Assert.True(Formulario.Visible)
             Assert.Equal("", Formulario.TextContraseña.Text)
 
             Formulario.TextUsuario.Text = "luis"
             Formulario.TextContraseña.Text = "clave2"
             Formulario.BotonAceptar.PerformClick()
-            Assert.Equal(0, Permisos)
+            Assert.Equal(0, CInt(Permisos))
 
             Formulario.BotonCancelar.PerformClick()
-            Assert.Equal(0, Permisos)
+            Assert.Equal(0, CInt(Permisos))
             Assert.False(Formulario.Visible)
         End Using
     End Sub
