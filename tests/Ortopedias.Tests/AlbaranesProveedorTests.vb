@@ -25,20 +25,6 @@ Public Class AlbaranesProveedorTests
         ConexionSql.Close()
     End Sub
 
-    Private Shared Sub Ejecutar(ByVal Sql As String)
-        Using Comando = ConexionSql.CreateCommand()
-            Comando.CommandText = Sql
-            Comando.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Shared Function Leer(ByVal Sql As String) As Object
-        Using Comando = ConexionSql.CreateCommand()
-            Comando.CommandText = Sql
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
-
     ''' <summary>Types a new note for supplier 0 and saves it.</summary>
     Private Sub GrabarCabecera(ByVal Numeracion As String, ByVal FechaFactura As String)
         With Formulario

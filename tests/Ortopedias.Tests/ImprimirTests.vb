@@ -49,21 +49,10 @@ Public Class ImprimirTests
         Next
     End Sub
 
-    Private Function Ejecutar(ByVal Sql As String, ParamArray Valores() As Object) As Object
-        Dim Comando = ConexionSql.CreateCommand()
-        Comando.CommandText = Sql
-        For Each Valor In Valores
-            Dim Parametro = Comando.CreateParameter()
-            Parametro.Value = Valor
-            Comando.Parameters.Add(Parametro)
-        Next
-        Return Comando.ExecuteScalar()
-    End Function
-
     Private Function NuevoAlbaran(ByVal Albaran As Long, ByVal Fecha As Date, ByVal Factura As Long, ByVal MiFactura As String, ByVal ReintEndos As Integer) As Long
         Ejecutar("INSERT INTO CabeceraAlbaran (serie, serief, albaran, fechaalbaran, factura, fechafactura, mifactura, codigocliente, sergas, bitrep, reint_endos) VALUES ('B', 'B', ?, ?, ?, ?, ?, 1, True, True, ?)",
                  Albaran, Fecha, Factura, Fecha, MiFactura, ReintEndos)
-        Return CLng(Ejecutar("SELECT MAX(indice) FROM CabeceraAlbaran"))
+        Return CLng(Leer("SELECT MAX(indice) FROM CabeceraAlbaran"))
     End Function
 
     Private Function Informe() As List(Of Long)

@@ -48,18 +48,6 @@ Public Class MotorAccessTests
         Return Salida.ToString
     End Function
 
-    Private Shared Sub Ejecutar(ByVal Sql As String, ByVal ParamArray Valores() As Object)
-        Using Comando = ConexionSql.CreateCommand()
-            Comando.CommandText = Sql
-            For Each Valor As Object In Valores
-                Dim Parametro = Comando.CreateParameter()
-                Parametro.Value = Valor
-                Comando.Parameters.Add(Parametro)
-            Next
-            Comando.ExecuteNonQuery()
-        End Using
-    End Sub
-
     Private Shared Sub CrearArticulos()
         Ejecutar("CREATE TABLE Articulos (codigoarticulo TEXT(20) PRIMARY KEY, codigo1 TEXT(20), codigo2 TEXT(20), codigo3 TEXT(20), " &
                  "articulo TEXT(100), stockactual DOUBLE DEFAULT 0, stockminimo DOUBLE DEFAULT 0, stockmaximo DOUBLE DEFAULT 0, recuento YESNO)")

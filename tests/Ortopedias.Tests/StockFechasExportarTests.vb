@@ -15,25 +15,6 @@ Public Class StockFechasExportarTests
         ConexionSql.Close()
     End Sub
 
-    Private Shared Sub Ejecutar(ByVal Sql As String, ByVal ParamArray Valores() As Object)
-        Using Comando = ConexionSql.CreateCommand()
-            Comando.CommandText = Sql
-            For Each Valor As Object In Valores
-                Dim Parametro = Comando.CreateParameter()
-                Parametro.Value = Valor
-                Comando.Parameters.Add(Parametro)
-            Next
-            Comando.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Shared Function Leer(ByVal Sql As String) As Object
-        Using Comando = ConexionSql.CreateCommand()
-            Comando.CommandText = Sql
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
-
     ''' <summary>
     ''' Runs Accion and closes every message box the program shows meanwhile (RevisarStock tells
     ''' the stock in one after each write). Gives back how many it closed.

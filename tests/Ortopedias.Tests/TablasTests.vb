@@ -28,20 +28,6 @@ Public Class TablasTests
         File.Delete(Ruta)
     End Sub
 
-    Private Shared Sub Ejecutar(ByVal Sql As String)
-        Using Comando = ConexionSql.CreateCommand()
-            Comando.CommandText = Sql
-            Comando.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Shared Function Valor(ByVal Sql As String) As Object
-        Using Comando = ConexionSql.CreateCommand()
-            Comando.CommandText = Sql
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
-
     ''' <summary>Rows of a query, each as its values in column order.</summary>
     Private Shared Function Filas(ByVal Sql As String) As List(Of Object())
         Dim Lista As New List(Of Object())
@@ -76,19 +62,19 @@ Public Class TablasTests
 
         ' The seed rows of ComprobarDatosMinimos and the concellos of Concellos.accdb.
         Assert.Equal({0, 4, 10, 21}, Filas("SELECT codigoiva FROM Iva ORDER BY codigoiva").Select(Function(f) CInt(f(0))))
-        Assert.Equal(7, CInt(Valor("SELECT COUNT(codigoarea) FROM Areas WHERE activa=True")))
+        Assert.Equal(7, CInt(Leer("SELECT COUNT(codigoarea) FROM Areas WHERE activa=True")))
         Assert.Equal("01 - A BAÑA", BuscarAreaConcello("A BAÑA"))
         Assert.Equal(" N/D", Filas("SELECT * FROM Medicos")(0)(1))
         ' Columns the seed INSERTs leave out take their defaults.
-        Assert.Equal("", Valor("SELECT linea6 FROM Empresa"))
-        Assert.Equal(False, Valor("SELECT usarserief FROM Configuracion"))
-        Assert.Equal(0.0, Valor("SELECT stockultimo FROM Articulos WHERE codigoarticulo='_X_'"))
+        Assert.Equal("", Leer("SELECT linea6 FROM Empresa"))
+        Assert.Equal(False, Leer("SELECT usarserief FROM Configuracion"))
+        Assert.Equal(0.0, Leer("SELECT stockultimo FROM Articulos WHERE codigoarticulo='_X_'"))
         ' AutoNumber: an INSERT without indice numbers the delivery note and its line.
         Ejecutar("INSERT INTO CabeceraAlbaran (serie, albaran, codigocliente) VALUES ('A', 1, 0)")
         Ejecutar("INSERT INTO LineasAlbaran (indicealbaran, codigoarticulo, unidades) VALUES (1, '_X_', '1,5')")
-        Assert.Equal(1, Valor("SELECT MAX(indice) FROM CabeceraAlbaran"))
-        Assert.Equal(1, Valor("SELECT MAX(indice) FROM LineasAlbaran"))
-        Assert.Equal("", Valor("SELECT serief FROM CabeceraAlbaran"))
+        Assert.Equal(1, Leer("SELECT MAX(indice) FROM CabeceraAlbaran"))
+        Assert.Equal(1, Leer("SELECT MAX(indice) FROM LineasAlbaran"))
+        Assert.Equal("", Leer("SELECT serief FROM CabeceraAlbaran"))
         CargarParametros()
         Assert.Equal("A", SerieUsada)
         Assert.Equal(2014, EjercicioActual)
@@ -99,7 +85,7 @@ Public Class TablasTests
             ActualizarTabla(Lista(i))
             Assert.DoesNotContain(True, Lista(i).CamposTabla.Actualizado)
         Next
-        Assert.Equal(4, CInt(Valor("SELECT COUNT(codigoiva) FROM Iva")))
+        Assert.Equal(4, CInt(Leer("SELECT COUNT(codigoiva) FROM Iva")))
     End Sub
 
     <Fact>
@@ -117,7 +103,7 @@ Public Class TablasTests
         ActualizarEstructuraTablas(False)
 
         Assert.Equal({"banco", "cuenta", "bic", "minusvalia"}, LeerColumnasTabla("Clientes").Skip(20))
-        Assert.Equal(2, CInt(Valor("SELECT COUNT(codigocliente) FROM Clientes")))
+        Assert.Equal(2, CInt(Leer("SELECT COUNT(codigocliente) FROM Clientes")))
         Dim Cliente As Object() = Filas("SELECT nombre, apellido1, cif, precio, banco, cuenta, minusvalia FROM Clientes WHERE codigocliente=7")(0)
         Assert.Equal(New Object() {"XOSÉ", "PÉREZ", "12345678Z", CByte(2), "", "", False}, Cliente)
         Assert.Equal({"codigoiva", "descripcion"}, LeerColumnasTabla("Iva"))
@@ -130,8 +116,8 @@ Public Class TablasTests
 
         ' The new and the old tables take the seed rows, and ComprobarDatosMinimos keeps the clients.
         ComprobarDatosMinimos()
-        Assert.Equal(4, CInt(Valor("SELECT COUNT(codigoiva) FROM Iva")))
-        Assert.Equal(2, CInt(Valor("SELECT COUNT(codigocliente) FROM Clientes")))
+        Assert.Equal(4, CInt(Leer("SELECT COUNT(codigoiva) FROM Iva")))
+        Assert.Equal(2, CInt(Leer("SELECT COUNT(codigocliente) FROM Clientes")))
 
         ' "Actualizar Tablas y anchos" (PrimerUso): every width goes back to the designer's.
         ActualizarEstructuraTablas(True)
@@ -215,13 +201,13 @@ Public Class TablasTests
         Assert.Equal(2, Medicos.Count)
         Assert.Equal(New Object() {12, "DRA. OTERO", "CHUAC", "151234"}, Medicos(1))
         ' Clientes keeps its seed row and its grid goes back to the designer's widths.
-        Assert.Equal("CONTADO", Valor("SELECT nombre FROM Clientes WHERE codigocliente=0"))
+        Assert.Equal("CONTADO", Leer("SELECT nombre FROM Clientes WHERE codigocliente=0"))
         Campos = Nothing
         LeerCampos("Clientes", Campos)
         Assert.Equal(24, Campos.Length)
         Assert.Equal(75S, Campos.Single(Function(c) c.NombreCampo = "nombre").AnchoCampo)
         ' What was not ticked is left as it was.
-        Assert.Equal(5, CInt(Valor("SELECT COUNT(codigoiva) FROM Iva")))
+        Assert.Equal(5, CInt(Leer("SELECT COUNT(codigoiva) FROM Iva")))
     End Sub
 
 End Class
