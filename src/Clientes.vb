@@ -50,11 +50,11 @@ Public Class Clientes
     Private Sub AbrirFichero_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles AbrirFichero.FileOk
         If AbrirFichero.FileName <> "" Then
             Dim LongitudRuta As Integer
-            LongitudRuta = Len(Application.StartupPath & "\Documentos")
+            LongitudRuta = Len(IO.Path.Combine(Application.StartupPath, "Documentos"))
             ' Only files under the application's Documentos folder are accepted, because
             ' ListaFichas_DoubleClick rebuilds the full path from that folder plus the stored
             ' name.
-            If Microsoft.VisualBasic.Left(AbrirFichero.FileName, LongitudRuta) = Application.StartupPath & "\Documentos" Then
+            If Microsoft.VisualBasic.Left(AbrirFichero.FileName, LongitudRuta) = IO.Path.Combine(Application.StartupPath, "Documentos") Then
                 Dim NombreArchivo As String
                 ' The stored name is relative to the Documentos folder, without the leading
                 ' backslash, hence the extra -1. For example, with prefix "C:\App\Documentos" (17
@@ -753,11 +753,11 @@ Public Class Clientes
             Dim Cocello As String
             Cocello = CStr(DataReader("concello"))
 
-            BuscarAreaConcello(Cocello)
-            ' ComboArea.Text is read after BuscarAreaConcello, so the two-digit prefix rebuilt
-            ' here reflects whatever area that call leaves selected. Any area change refills
-            ' ComboConcellos through SelectedIndexChanged, so its text is set only afterwards.
-            ComboConcellos.Text = Microsoft.VisualBasic.Left(CStr(ComboArea.Text), 2) & " - " & Cocello
+            ' The concello's own area is selected first: that refills ComboConcellos through
+            ' SelectedIndexChanged with the area's concellos, so its text is set only afterwards.
+            Dim AreaConcello As String = BuscarAreaConcello(Cocello)
+            If ComboArea.FindString(Microsoft.VisualBasic.Left(AreaConcello, 2)) >= 0 Then ComboArea.SelectedIndex = ComboArea.FindString(Microsoft.VisualBasic.Left(AreaConcello, 2))
+            ComboConcellos.Text = AreaConcello
 
             ' Banco y minusvalia
             TextBanco.Text = DataReader("banco")
@@ -827,10 +827,11 @@ Public Class Clientes
         Dim Cocello As String
         Cocello = CStr(DataGridClientes.Item(DataGridClientes.CurrentRowIndex, 17))
 
-        BuscarAreaConcello(Cocello)
-        ' Same rebuild of the "NN - name" text as in BuscarCliente, and for the same reason it
-        ' comes after BuscarAreaConcello.
-        ComboConcellos.Text = Microsoft.VisualBasic.Left(CStr(ComboArea.Text), 2) & " - " & Cocello
+        ' Same selection of the concello's area as in BuscarCliente, and for the same reason the
+        ' concello's text comes after it.
+        Dim AreaConcello As String = BuscarAreaConcello(Cocello)
+        If ComboArea.FindString(Microsoft.VisualBasic.Left(AreaConcello, 2)) >= 0 Then ComboArea.SelectedIndex = ComboArea.FindString(Microsoft.VisualBasic.Left(AreaConcello, 2))
+        ComboConcellos.Text = AreaConcello
 
         ' Banco y minusvalia
         TextBanco.Text = DataGridClientes.Item(DataGridClientes.CurrentRowIndex, 18)
@@ -881,8 +882,8 @@ Public Class Clientes
     End Sub
 
     Private Sub BotonEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BotonEliminar.Click
-        ' Deletion is refused when the grid shows exactly one row.
-        If DataGridClientes.VisibleRowCount <> 1 Then
+        ' Deletion is refused when this is the only client left.
+        If New OleDb.OleDbCommand("SELECT COUNT(codigocliente) FROM Clientes", ConexionSql).ExecuteScalar <> 1 Then
             If MsgBox("¿Desea dar de baja el cliente de código '" & TextCodigo.Text & "'?", MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
                 ' This check runs only after the user confirms. A client with rows in
                 ' CabeceraAlbaran is kept.

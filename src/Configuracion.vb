@@ -112,6 +112,7 @@ Public Class Configuracion
         CheckMiFactura.Checked = ChequearCampo(DataReaderConfiguracion("usarmifactura"))
         CheckLote.Checked = ChequearCampo(DataReaderConfiguracion("gridsensible"))
         CheckStock.Checked = ChequearCampo(DataReaderConfiguracion("usarstocksergas"))
+        CheckPedirUsuario.Checked = ChequearCampo(DataReaderConfiguracion("pedirusuario"))
         CheckSerieFactura.Checked = ChequearCampo(DataReaderConfiguracion("ivaventas"))
         TextPorcentaje.Text = DataReaderConfiguracion("porcentaje")
         TextRuta.Text = DataReaderConfiguracion("ruta")

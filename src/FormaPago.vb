@@ -241,8 +241,9 @@ Public Class FormaPago
         Respuesta = MsgBox("¿Desea dar de baja la forma de pago de código '" & TextCodigo.Text & "'?", MsgBoxStyle.DefaultButton2 + MsgBoxStyle.YesNo)
 
         If Respuesta = MsgBoxResult.Yes Then
-            ' These three codes are never deleted; the check runs only after the user confirms.
-            If TextCodigo.Text = "CO" Or TextCodigo.Text = "EN" Or TextCodigo.Text = "TPV" Then
+            ' These three codes are never deleted, in any case, as the DELETE matches them in any
+            ' case; the check runs only after the user confirms.
+            If UCase(TextCodigo.Text) = "CO" Or UCase(TextCodigo.Text) = "EN" Or UCase(TextCodigo.Text) = "TPV" Then
                 MsgBox("No se puede borrar las formas de pago 'CONTADO', 'ENDOSO' y 'TPV'")
             Else
                 EliminarFormaPago()

@@ -255,12 +255,12 @@ Public Class Proveedores
         If CInt(Comando.ExecuteScalar.ToString) = 1 Then
             'Si ya existe, modificarlo
             Sql = "UPDATE Proveedores SET nombre=?, calle=?, ciudad=?, cp=?, cif=?, web=?, codigoiva=" & CByte(ComboIva.Text) & _
-                    ", provincia=?, fax=?, telefono=?, formapago=?" & _
+                    ", provincia=?, fax=?, telefono=?, formapago=?, email=?" & _
                     " WHERE codigoProveedor=" & CInt(TextCodigo.Text)
             ' OleDb binds "?" parameters by position, so this array must follow the order of the
             ' placeholders in the UPDATE text, not the column order of the table.
             For Each Valor As String In New String() {TextProveedor.Text, TextCalle.Text, TextCiudad.Text, TextCP.Text, TextCIF.Text, TextWeb.Text, _
-                                                       ComboProvincia.Text, TextFax.Text, TextTelefono.Text, ComboFormaPago.Text}
+                                                       ComboProvincia.Text, TextFax.Text, TextTelefono.Text, ComboFormaPago.Text, TextEmail.Text}
                 Comando.Parameters.AddWithValue("?", Valor)
             Next
         Else
@@ -300,8 +300,8 @@ Public Class Proveedores
     End Sub
 
     Private Sub BotonEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BotonEliminar.Click
-        ' Deletion is refused when the grid shows exactly one row.
-        If DataGridProveedores.VisibleRowCount <> 1 Then
+        ' Deletion is refused when this is the only supplier left.
+        If New OleDb.OleDbCommand("SELECT COUNT(codigoproveedor) FROM Proveedores", ConexionSql).ExecuteScalar <> 1 Then
             If MsgBox("¿Desea dar de baja el proveedor de código '" & TextCodigo.Text & "'?", MsgBoxStyle.DefaultButton2 + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 ' Suppliers with delivery note headers are never deleted. The check runs after the
                 ' user confirms.
