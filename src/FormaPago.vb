@@ -89,6 +89,7 @@ Public Class FormaPago
         ' Throws if Bancos returned no rows, so CargarBancos must run before this and the table
         ' needs at least one bank.
         ComboBanco.Text = ComboBanco.Items(0).ToString
+        CheckBanco.Checked = False
         ComboBanco.Enabled = False
     End Sub
 

@@ -214,8 +214,13 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
             Assert.Equal({"0", "1"}, Codigos(Formulario.DataGridClientes))
             Assert.Equal("ANA RIOS VAL GA5555 VIGO 2", Leer("SELECT nombre & ' ' & apellido1 & ' ' & apellido2 & ' ' & tarjeta & ' ' & concello & ' ' & codigorepresentacion FROM Clientes WHERE codigocliente=1"))
             Assert.True(CBool(Leer("SELECT bitrep FROM Clientes WHERE codigocliente=1")))
+        End Using
 
-            ' Shown again from the grid: a concello outside the shop's area shows with its own area.
+        ' Opened again (on the shop's area) and shown from the grid: a concello outside the shop's
+        ' area shows with its own area, and is saved unchanged.
+        Using Formulario As New Clientes
+            Formulario.Show()
+            Assert.StartsWith("01 - ", Formulario.ComboArea.Text)
             Seleccionar(Formulario.DataGridClientes, "0")
             Assert.Equal("CONTADO", Formulario.TextNombre.Text)
             Seleccionar(Formulario.DataGridClientes, "1")
@@ -478,9 +483,20 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
             Pulsar(Formulario.CheckBanco)
             Assert.False(Formulario.ComboBanco.Enabled)
             Formulario.BotonGrabar.PerformClick()
+
+            ' A new one after a bank-paid one starts without a bank.
+            Seleccionar(Formulario.DataGridFormaPago, "VI")
+            Pulsar(Formulario.CheckBanco)
+            Formulario.BotonNuevo.PerformClick()
+            Assert.False(Formulario.CheckBanco.Checked)
+            Assert.False(Formulario.ComboBanco.Enabled)
+            Formulario.TextCodigo.Text = "CH"
+            Formulario.TextFormaPago.Text = "CHEQUE"
+            Formulario.BotonGrabar.PerformClick()
         End Using
         Assert.Equal("VISA ORO", Leer("SELECT descripcion FROM FormaPago WHERE codigopago='VI'"))
         Assert.False(CBool(Leer("SELECT cobrado FROM FormaPago WHERE codigopago='VI'")))
+        Assert.False(CBool(Leer("SELECT cobrado FROM FormaPago WHERE codigopago='CH'")))
     End Sub
 
     <Fact>
