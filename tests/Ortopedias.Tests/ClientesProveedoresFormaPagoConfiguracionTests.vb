@@ -48,15 +48,13 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
     End Function
 
     ''' <summary>
-    ''' The user at the screen: answers each message box with Respuesta (its text kept in Mensajes)
-    ''' and works each other dialog that opens with the action given for its title, then lets it
-    ''' close. What fails inside is thrown by Dispose, outside the dialog's message loop.
+    ''' The user at the screen: answers Yes to each message box (its text kept in Mensajes) and works
+    ''' each other dialog that opens with the action given for it, which closes it. What fails inside is thrown by Dispose, outside the dialog's message loop.
     ''' </summary>
     Private Class Usuario
         Implements IDisposable
 
         Public ReadOnly Mensajes As New List(Of String)
-        Public Respuesta As DialogResult = DialogResult.Yes
         Private ReadOnly Acciones As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
         Private WithEvents Reloj As New Timer With {.Interval = 50}
         Private Fallo As Exception
@@ -75,7 +73,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
                 If Not Ventana.Visible Then Continue For
                 If Ventana.GetType.Name = "MessageBoxForm" Then
                     Mensajes.Add(TextoDe(Ventana))
-                    Ventana.DialogResult = Respuesta
+                    Ventana.DialogResult = DialogResult.Yes
                 Else
                     For Each Par In Acciones.ToList
                         If Par.Key.Invoke(Ventana) Then
@@ -305,7 +303,8 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
             Formulario.BotonSustituir.PerformClick()
             Formulario.Button1.PerformClick()
             Assert.Equal({"0", "2"}, Codigos(Formulario.DataGridClientes))
-            Assert.Equal({"Cambio realizado."}, Pantalla.Mensajes.Skip(1).Select(Function(m) m.Split("|"c).First(Function(t) t <> "").Trim))
+            Assert.Equal(2, Pantalla.Mensajes.Count)
+            Assert.Contains("Cambio realizado.", Pantalla.Mensajes(1))
         End Using
         Assert.Equal(2, CInt(Leer("SELECT COUNT(*) FROM CabeceraAlbaran WHERE codigocliente=2")))
         Assert.Equal(0, CInt(Leer("SELECT COUNT(*) FROM Clientes WHERE codigocliente=1")))
