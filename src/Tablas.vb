@@ -109,17 +109,22 @@ Module Tablas
 
         ' Compras: la cabecera no lleva unidades ni precio y las líneas no llevan fechafactura,
         ' porque Albaranes.3 los nombra sin tabla en el LEFT JOIN de las dos.
+        ' numeracion es el número del albarán del proveedor, texto (Beneficios lo copia como texto a
+        ' Consulta.numeracion); factura es el número de la factura del proveedor, también texto.
         NuevaTabla("CabeceraAlbaranProveedor")
-        Campo("numeracion", "COUNTER", Clave:=True)
+        Campo("numeracion", "TEXT(20)", Clave:=True)
         Campo("codigoproveedor", "LONG")
-        Campo("factura", "LONG", "0")
+        Campo("factura", "TEXT(20)", "")
         Campo("fechafactura", "DATETIME")
         Campo("mifactura", "TEXT(20)", "")
         Campo("mifechafactura", "DATETIME")
+        Campo("fechaalbaran", "DATETIME")
+        Campo("codigopago", "TEXT(3)")
+        Campo("detalles", "TEXT(255)", "")
 
         NuevaTabla("LineasAlbaranProveedor")
         Campo("indice", "COUNTER", Clave:=True)
-        Campo("numeracion", "LONG")
+        Campo("numeracion", "TEXT(20)")
         Campo("codigoarticulo", "TEXT(25)")
         Campo("articulo", "MEMO")
         Campo("unidades", "DOUBLE", "0")
@@ -228,7 +233,8 @@ Module Tablas
         NuevaTabla("Consulta")
         Campo("indice", "LONG")
         Campo("fechafin", "DATETIME")
-        Campo("numeracion", "LONG")
+        ' Beneficios copia aquí como texto la numeracion de CabeceraAlbaranProveedor.
+        Campo("numeracion", "TEXT(20)")
         Campo("codigoarticulo", "TEXT(25)")
         Campo("unidades", "DOUBLE")
         Campo("codigocliente", "LONG")
@@ -413,6 +419,67 @@ Module Tablas
                  "lote", "referencia", "lado", "descuento", "fichatecnica")
         Columnas(0, "aporte_u")
 
+        ' AlbaranesProveedor.Designer.vb, TablaAlbaranes (nombre viene de Proveedores en la consulta)
+        NuevoGrid("CabeceraAlbaranProveedor")
+        Columnas(75, "numeracion", "fechaalbaran", "codigoproveedor")
+        Columnas(200, "nombre")
+        Columnas(75, "factura", "fechafactura", "mifactura", "mifechafactura", "codigopago")
+        Columnas(200, "detalles")
+
+        ' AlbaranesProveedor.Designer.vb, TablaLineas
+        NuevoGrid("LineasAlbaranProveedor")
+        Columnas(0, "indice", "numeracion")
+        Columnas(75, "codigoarticulo")
+        Columnas(200, "articulo")
+        Columnas(75, "unidades", "precio", "descuento", "codigoiva")
+
+        ' Articulos.Designer.vb, TablaArticulos
+        NuevoGrid("Articulos")
+        Columnas(75, "codigoarticulo")
+        Columnas(200, "articulo")
+        Columnas(75, "precio", "pvp2", "pvp3", "preciocompra", "codigoiva", "codigofamilia", "codigoseccion", "stockactual", _
+                 "stockminimo", "stockmaximo", "recuento", "codigo1", "codigo2", "codigo3")
+        Columnas(200, "descripcion")
+        Columnas(75, "comision", "ganancia", "garantia", "mostrarentpv", "duracion", "adaptacion")
+
+        ' Catalogo.Designer.vb, TablaCatalogo
+        NuevoGrid("Catalogo")
+        Columnas(75, "codigoarticulo")
+        Columnas(200, "articulo")
+        Columnas(75, "codigofamilia", "codigoiva", "aportesergas", "aporteusuario", "duracion", "tejidoplano", "articulopropio")
+        Columnas(200, "descripcion")
+        Columnas(75, "adaptacion")
+
+        ' Stock.Designer.vb, TablaStock
+        NuevoGrid("Stock")
+        Columnas(75, "codigoarticulo")
+        Columnas(200, "articulo")
+        Columnas(75, "stockactual")
+
+        ' Bancos.Designer.vb, TablaBancos
+        NuevoGrid("Bancos")
+        Columnas(75, "codigobanco", "banco", "cuenta")
+
+        ' Familias.Designer.vb, TablaFamilias
+        NuevoGrid("Familias")
+        Columnas(75, "codigofamilia", "familia")
+
+        ' Iva.Designer.vb, TablaIva
+        NuevoGrid("Iva")
+        Columnas(75, "codigoiva", "descripcion")
+
+        ' Medicos.Designer.vb, TablaMedicos
+        NuevoGrid("Medicos")
+        Columnas(75, "codigomedico", "medico", "centro", "ncolegiado")
+
+        ' Provincias.Designer.vb, TablaProvincias
+        NuevoGrid("Provincias")
+        Columnas(75, "provincia")
+
+        ' Vendedor.Designer.vb, TablaVendedor (sin la contraseña)
+        NuevoGrid("Vendedor")
+        Columnas(75, "codigovendedor", "nombre", "permisos", "domicilio", "cif", "tecnico", "nombretecnico", "baja")
+
         Return CerrarLista()
     End Function
 
@@ -520,7 +587,7 @@ Module Tablas
     End Sub
 
     ''' <summary>
-    ''' Texto DDL de una columna: nombre, tipo, DEFAULT y, en CREATE TABLE, NOT NULL y PRIMARY KEY.
+    ''' Texto DDL de una columna: nombre, tipo, DEFAULT y, en CREATE TABLE, PRIMARY KEY o NOT NULL.
     ''' </summary>
     Private Function DefinicionColumna(ByVal Campos As CamposTablaX, ByVal i As Integer, ByVal Completa As Boolean) As String
         Dim Texto As String = Campos.Campo(i) & " "
