@@ -49,9 +49,13 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
 
     ''' <summary>
     ''' The user at the screen: answers Yes to each message box (its text kept in Mensajes) and works
-    ''' each other dialog that opens with the action given for it, which closes it. What fails inside is thrown by Dispose, outside the dialog's message loop.
+    ''' each other dialog that opens with the action given for it, which closes it. What fails
+    ''' inside is thrown by Dispose, outside the dialog's message loop. Unlike the shared Usuario it
+    ''' finds a window by a test on it rather than by its type, since the file, folder and printer
+    ''' dialogs are all Mono's internal CommonDialog+DialogForm and the InputBox a plain Form, and it
+    ''' leaves the closing to the dialog's own buttons.
     ''' </summary>
-    Private Class Usuario
+    Private Class UsuarioConDialogos
         Implements IDisposable
 
         Public ReadOnly Mensajes As New List(Of String)
@@ -243,7 +247,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
         NuevoCliente(1, "GARCIA", "PEREZ", "", "", "A BAÑA")
         NuevoCliente(2, "LOPEZ", "RIOS", "", "", "A BAÑA")
         NuevoAlbaran(1)
-        Using Pantalla As New Usuario, Formulario As New Clientes
+        Using Pantalla As New UsuarioConDialogos, Formulario As New Clientes
             Formulario.Show()
             Teclear(Formulario.TextCampoBuscado, "LOPEZ")
             Seleccionar(Formulario.DataGridClientes, "2")
@@ -269,7 +273,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
     Public Sub LectorDeTarjetaRellenaElNombreYMuestraAlClienteQueYaLaTiene()
         NuevoCliente(1, "JUAN", "PEREZ", "GA123456789012", "", "A BAÑA")
         NuevoCliente(2, "ANA", "RIOS", "GA999999999999", "", "A BAÑA")
-        Using Pantalla As New Usuario, Formulario As New Clientes
+        Using Pantalla As New UsuarioConDialogos, Formulario As New Clientes
             Formulario.Show()
             Formulario.BotonNuevo.PerformClick()
             ' The reader types the card's track into the InputBox, then Enter.
@@ -293,7 +297,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
         NuevoCliente(2, "JUAN", "PEREZ LOPEZ", "", "", "A BAÑA")
         NuevoAlbaran(1)
         NuevoAlbaran(1)
-        Using Pantalla As New Usuario, Formulario As New Clientes
+        Using Pantalla As New UsuarioConDialogos, Formulario As New Clientes
             Formulario.Show()
             Formulario.TextCod1.Text = "1"
             Formulario.TextCod2.Text = "2"
@@ -319,7 +323,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
         File.WriteAllText(Informe, "%PDF-1.4")
         File.WriteAllText(Fuera, "%PDF-1.4")
         NuevoCliente(1, "JUAN", "PEREZ", "", "", "A BAÑA")
-        Using Pantalla As New Usuario, Formulario As New Clientes
+        Using Pantalla As New UsuarioConDialogos, Formulario As New Clientes
             Formulario.Show()
             Seleccionar(Formulario.DataGridClientes, "1")
             For Each Fichero In {Informe, Informe, Fuera}
@@ -435,7 +439,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
         NuevoProveedor(1, "ORTOPEDIA NORTE")
         NuevoProveedor(2, "SUMINISTROS SUR")
         Ejecutar("INSERT INTO CabeceraAlbaranProveedor (codigoproveedor, factura) VALUES (1, 7)")
-        Using Pantalla As New Usuario, Formulario As New Proveedores
+        Using Pantalla As New UsuarioConDialogos, Formulario As New Proveedores
             Formulario.Show()
             Teclear(Formulario.TextCampoBuscado, "SUMI")
             Seleccionar(Formulario.DataGridProveedores, "2")
@@ -503,7 +507,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
         ' The first start seeds CO and EN; TPV is the one the shop's till uses.
         Ejecutar("INSERT INTO FormaPago (codigopago, descripcion, cobrado, codigobanco) VALUES ('TPV', 'TARJETA', 0, 0)")
         Ejecutar("INSERT INTO FormaPago (codigopago, descripcion, cobrado, codigobanco) VALUES ('TR', 'TRANSFERENCIA', 0, 0)")
-        Using Pantalla As New Usuario, Formulario As New FormaPago
+        Using Pantalla As New UsuarioConDialogos, Formulario As New FormaPago
             Formulario.Show()
             For Each Codigo In {"co", "En", "tpv", "tr"}
                 Formulario.TextCodigo.Text = Codigo
@@ -527,7 +531,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
     Public Sub ConfiguracionCargaYGuardaSusPestanasConTecnicoConcelloYPedirPassword()
         Ejecutar("UPDATE Configuracion SET pedirusuario=True, serie='A'")
         Ejecutar("INSERT INTO Vendedor (codigovendedor, nombre, contraseña, permisos, domicilio, cif, tecnico, nombretecnico, baja) VALUES (3, 'maria', '', 0, '', '', True, 'MARIA', False)")
-        Using Pantalla As New Usuario, Formulario As New Configuracion
+        Using Pantalla As New UsuarioConDialogos, Formulario As New Configuracion
             Formulario.Show()
             Assert.True(Formulario.CheckPedirUsuario.Checked)
             Assert.Equal("A", Formulario.TextSerie.Text)
@@ -573,7 +577,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
             Dibujo.Save(Imagen, Drawing.Imaging.ImageFormat.Bmp)
         End Using
         Dim Personal As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
-        Using Pantalla As New Usuario, Formulario As New Configuracion
+        Using Pantalla As New UsuarioConDialogos, Formulario As New Configuracion
             Formulario.Show()
             Formulario.TabConf.SelectedTab = Formulario.TabParametros
             ' The ticket printer: the printer dialog lists CUPS' PDF printer; it is saved at once.
