@@ -335,15 +335,12 @@ Public Class Beneficios
                             cond_serie = " serief=? AND "
                         End If
 
-                        If CheckFPago.Checked Then
-                            cond_formapago = "codigopago=? AND "
-                        End If
-
                         cond_reint_endos = cond_reint_endos & cond_serie
 
                     End If
-                    ' cond_formapago is only set inside the TextSerie check, so with an empty
-                    ' serie neither the serie filter nor the payment filter is applied.
+                    If CheckFPago.Checked Then
+                        cond_formapago = "codigopago=? AND "
+                    End If
                     cond_reint_endos = cond_reint_endos & cond_formapago
                 End If
 
@@ -527,14 +524,14 @@ Public Class Beneficios
 
 
             Case 2  'Trimestral
-                ' Quarter start month is (month + 2) \ 3 * 3 - 2, so May gives 7 \ 3 = 2 and 2 * 3
+                ' Quarter start month is ((month + 2) \ 3) * 3 - 2, so May gives 7 \ 3 = 2 and 2 * 3
                 ' - 2 = 4, which is April. The end is the first day of the next quarter minus one
                 ' day: 2 * 3 + 1 = 7, so 1 July minus one day is 30 June.
-                FechaInicio = CDate("1/" & (Calendario.Value.Month + 2) \ 3 * 3 - 2 & "/" & Calendario.Value.Year)
+                FechaInicio = CDate("1/" & ((Calendario.Value.Month + 2) \ 3) * 3 - 2 & "/" & Calendario.Value.Year)
                 ' Quarter 4 (months 10 to 12) would need month 13 for the next quarter start, so
                 ' it takes 31 December directly.
                 If (Calendario.Value.Month + 2) \ 3 < 4 Then
-                    FechaFin = DateAdd(DateInterval.Day, -1, CDate("1/" & (Calendario.Value.Month + 2) \ 3 * 3 + 1 & "/" & Calendario.Value.Year))
+                    FechaFin = DateAdd(DateInterval.Day, -1, CDate("1/" & ((Calendario.Value.Month + 2) \ 3) * 3 + 1 & "/" & Calendario.Value.Year))
                 Else
                     FechaFin = CDate("31/12/" & Calendario.Value.Year)
                 End If
