@@ -1,0 +1,177 @@
+' Ventas > Albaranes, the header half: the list, the document, invoicing, the Sergas marks and the
+' grid widths. The window is opened from MDIGestion's menu on a database made by the program as on
+' its first start (BaseDatosPrueba), and driven as a user drives it; what it writes is read back
+' through the window itself, or through the SQL of the screens that read it.
+Imports System.Reflection
+Imports System.Windows.Forms
+
+Public Class AlbaranesDocumentoTests
+    Implements IDisposable
+
+    Private Principal As MDIGestion
+    Private Formulario As Albaranes
+
+    Public Sub New()
+        Nueva()
+        ' The document types dialog, invoices numbered by the program, this year's exercise.
+        Ejecutar("UPDATE Configuracion SET usarsergaspordefecto=0, usarmifactura=0, pedirusuario=0, ejercicioactual=?", Today.Year)
+        Ejecutar("INSERT INTO Clientes (codigocliente, nombre, apellido1, apellido2, cif, formapago, codigoiva, precio, minusvalia) VALUES (7, 'ANA', 'GARCIA', 'LOPEZ', '11111111H', 'EN', 21, 2, True)")
+        Ejecutar("INSERT INTO Clientes (codigocliente, nombre, apellido1, apellido2, cif, formapago, codigoiva, precio, minusvalia) VALUES (9, 'LUIS', 'PEREZ', 'SOTO', '22222222J', 'CO', 21, 1, False)")
+        Ejecutar("INSERT INTO Medicos (codigomedico, medico, centro, ncolegiado) VALUES (12, 'LOPEZ PEREZ', 'CHUS', '1')")
+        Ejecutar("INSERT INTO Articulos (codigoarticulo, codigo1, codigo2, codigo3, articulo, precio, codigoiva, stockactual, recuento) VALUES ('000001', '', '', '', 'PLANTILLA', 12.1, 21, 8, True)")
+
+        Principal = New MDIGestion
+        Principal.Show()
+        Principal.MenuAlbaranesVenta.PerformClick()
+        Formulario = Principal.MdiChildren.OfType(Of Albaranes).Single()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Formulario.Close()
+        Principal.Close()
+        Principal.Dispose()
+    End Sub
+
+    ''' <summary>A key typed into a control, as the keyboard hands it to the KeyPress handlers.</summary>
+    Private Shared Sub Teclear(ByVal Control As Control, ByVal Tecla As Char)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Control, {New KeyPressEventArgs(Tecla)})
+    End Sub
+
+    ''' <summary>A mouse click on a control (a check box ticks or unticks first), or its focus leaving.</summary>
+    Private Shared Sub Lanzar(ByVal Control As Control, ByVal Evento As String)
+        GetType(Control).GetMethod(Evento, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Control, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' A button that opens a modal form, worked as Accion says. Inside another modal form's work
+    ''' it takes a Usuario of its own: a Usuario's clock does not tick again inside its own tick.
+    ''' </summary>
+    Private Shared Sub Abrir(Of T As Form)(ByVal Boton As Button, ByVal Accion As Action(Of T))
+        Using U As New Usuario
+            U.AlAbrirse(Of T)(Accion)
+            Boton.PerformClick()
+        End Using
+    End Sub
+
+    ''' <summary>New document of the type chosen in DialogAlbaran.</summary>
+    Private Sub Nuevo(ByVal Elegir As Action(Of DialogAlbaran))
+        Abrir(Of DialogAlbaran)(Formulario.BotonNuevo, Elegir)
+    End Sub
+
+    ''' <summary>The list's rows, each as its number (column ALBARAN).</summary>
+    Private Function Numeros() As List(Of String)
+        Dim Tabla As DataTable = DirectCast(Formulario.DataGridAlbaranes.DataSource, Data.DataSet).Tables("TablaAlbaranes")
+        Return Tabla.Rows.Cast(Of DataRow).Select(Function(r) r("serie").ToString & r("albaran").ToString).ToList()
+    End Function
+
+    ''' <summary>Moves to the list's row of the note, as a click on the list does.</summary>
+    Private Sub Abrir(ByVal SerieYNumero As String)
+        Dim Fila As Integer = Numeros().IndexOf(SerieYNumero)
+        Assert.NotEqual(-1, Fila)
+        Formulario.DataGridAlbaranes.CurrentCell = New DataGridCell(Fila, 1)
+        Formulario.DataGridAlbaranes.CurrentCell = New DataGridCell(Fila, 2)
+    End Sub
+
+    <Fact>
+    Public Sub AlbaranNormalSeGrabaSeAbreDesdeLaListaYSeElimina()
+        Ejecutar("INSERT INTO CabeceraAlbaran (serie, albaran, fechaalbaran, factura, mifactura, codigocliente) VALUES ('B', 57, ?, 0, '', 0)", Today)
+        With Formulario
+            Nuevo(Sub(d) d.BotonAlbaran.PerformClick())
+            Assert.Equal("A", .TextSerie.Text)
+            Assert.Equal("1", .TextAlbaran.Text)
+            Assert.False(.CheckSergas.Checked)
+
+            ' The series: unlocked, a new number for it when the box is left.
+            .BotonSerie.PerformClick()
+            .TextSerie.Text = "B"
+            Lanzar(.TextSerie, "OnLostFocus")
+            Assert.Equal("58", .TextAlbaran.Text)
+
+            ' The client through Buscar, whose Nuevo opens Clientes; a new note takes the
+            ' client's VAT, price list, payment and minusvalía.
+            Dim ClientesAbierto As Boolean
+            Using U As New Usuario
+                U.AlAbrirse(Of Buscar)(Sub(b)
+                                           Abrir(Of Clientes)(b.BotonNuevo, Sub(c) ClientesAbierto = True)
+                                           b.TextBuscar.Text = "GARCIA"
+                                           b.ClickGrid()
+                                       End Sub)
+                .BotonBuscarCliente1.PerformClick()
+                Assert.True(ClientesAbierto)
+                Assert.Contains(U.Mensajes, Function(m) m.Contains("certificado de minusvalía"))
+            End Using
+            Assert.Equal("7", .TextCodigoCliente.Text)
+            Assert.Equal("ANA GARCIA LOPEZ", .LabelNombre.Text)
+            Assert.True(.CheckMinusvalia.Checked)
+            Assert.Equal("4", .ComboIva.Text)
+            Assert.Equal("PVP2", .ComboPVP.Text)
+            Assert.Equal("EN", .ComboFormaPago.Text)
+
+            ' The doctor through Buscar.
+            Abrir(Of Buscar)(.BotonMedicos, Sub(b)
+                                                b.TextBuscar.Text = "LOPEZ"
+                                                b.ClickGrid()
+                                            End Sub)
+            Assert.Equal("012 - LOPEZ PEREZ", .ComboMedicos.Text)
+
+            .TextDetalles.Text = "PLANTILLAS"
+            .BotonGrabar.PerformClick()
+            Assert.True(.GrupoLineas.Enabled)
+            Ejecutar("INSERT INTO LineasAlbaran (indicealbaran, codigoarticulo, articulo, unidades, precio, codigoiva, descuento, lado) VALUES (?, '000001', 'PLANTILLA', 2, 12.1, 21, 0, 0)", Leer("SELECT MAX(indice) FROM CabeceraAlbaran"))
+
+            ' A new document clears the header; the list opens the note again.
+            Nuevo(Sub(d) d.BotonAlbaran.PerformClick())
+            Assert.Equal("", .TextCodigoCliente.Text)
+            Abrir("B58")
+            Assert.Equal("B", .TextSerie.Text)
+            Assert.Equal("58", .TextAlbaran.Text)
+            Assert.Equal(Format(Today, "dd/MM/yyyy"), .TextFecha.Text)
+            Assert.Equal("7", .TextCodigoCliente.Text)
+            Assert.Equal("ANA GARCIA LOPEZ", .LabelNombre.Text)
+            Assert.Equal("012 - LOPEZ PEREZ", .ComboMedicos.Text)
+            Assert.Equal("EN", .ComboFormaPago.Text)
+            Assert.Equal("Endoso", .ComboDoc.Text)
+            Assert.Equal("PLANTILLAS", .TextDetalles.Text)
+            Assert.True(.CheckMinusvalia.Checked)
+            Assert.Equal("", .TextFactura.Text)
+            Assert.True(.BotonFacturar.Enabled)
+            Assert.Equal("TOTAL: 24,20", .BarraEstado.Panels(4).Text)
+
+            ' The patient's history lays over the list, and hides again.
+            .BotonHistorico.PerformClick()
+            Assert.True(.InformeHistorico.Visible)
+            Assert.Contains("Albarán: 58", .InformeHistorico.Text)
+            Assert.Contains("000001 - PLANTILLA", .InformeHistorico.Text)
+            .BotonHistorico.PerformClick()
+            Assert.False(.InformeHistorico.Visible)
+
+            ' Another client by code; unticking minusvalía only changes the VAT shown, ticking it
+            ' writes it on the client.
+            .TextCodigoCliente.Text = "9"
+            Teclear(.TextCodigoCliente, ChrW(13))
+            Assert.Equal("LUIS PEREZ SOTO", .LabelNombre.Text)
+            Using U As New Usuario
+                Lanzar(.CheckMinusvalia, "OnClick")
+                Assert.False(.CheckMinusvalia.Checked)
+                Assert.Equal("10", .ComboIva.Text)
+                Lanzar(.CheckMinusvalia, "OnClick")
+                Assert.Equal(2, U.Mensajes.Count)
+            End Using
+            Assert.True(CBool(Leer("SELECT minusvalia FROM Clientes WHERE codigocliente=9")))
+            Assert.Equal(4, CInt(Leer("SELECT codigoiva FROM Clientes WHERE codigocliente=9")))
+            .BotonGrabar.PerformClick()
+            Abrir("B58")
+            Assert.Equal("LUIS PEREZ SOTO", .LabelNombre.Text)
+
+            ' Deleting gives the lines' units back to the stock.
+            Using U As New Usuario
+                .BotonEliminar.PerformClick()
+                Assert.Equal({"¿Desea eliminar el albaran nº '58'?", "Albarán eliminado."}, U.Mensajes.Select(Function(m) m.Split("|"c)(0).Trim()))
+            End Using
+            Assert.DoesNotContain("B58", Numeros())
+            Assert.Equal(10.0, DevolverStock("000001"))
+            Assert.Equal(0, CInt(Leer("SELECT COUNT(indice) FROM LineasAlbaran")))
+        End With
+    End Sub
+
+End Class
