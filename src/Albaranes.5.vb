@@ -294,15 +294,15 @@ Partial Public Class Albaranes
             MsgBox("Las facturas enviadas al Sergas deben llevar cumplimentado el campo 'Expediente' (Nº de prescripción).")
         End If
         Dim Cuantos As Object
-        ' An empty expediente is excluded. Only more than one matching header is rejected, so a
-        ' single match (the header itself, once stored) passes.
+        ' An empty expediente is excluded. A stored header finds itself once, so it is rejected
+        ' from two matches; a new header from the first one.
         Sql = "SELECT COUNT(indice) FROM CabeceraAlbaran WHERE expediente<>'' AND expediente=?"
         Comando.CommandText = Sql
         Comando.Parameters.Clear()
         Comando.Parameters.AddWithValue("@expediente", TextExpediente.Text)
         Cuantos = Comando.ExecuteScalar
         Comando.Parameters.Clear()
-        If Cuantos > 1 Then
+        If Cuantos > 1 Or (Cuantos = 1 And IndiceGeneral = -1) Then
             Ta = "El número de expediente ya está asociado a otra factura."
         End If
         BuscarErrores = Ta

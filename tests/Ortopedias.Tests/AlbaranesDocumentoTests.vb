@@ -174,4 +174,60 @@ Public Class AlbaranesDocumentoTests
         End With
     End Sub
 
+    <Fact>
+    Public Sub AlbaranSergasConRepresentanteYFechasSergas()
+        With Formulario
+            Nuevo(Sub(d) d.BotonSergas.PerformClick())
+            Assert.True(.CheckSergas.Checked)
+            Assert.True(.BotonRepresentante.Enabled)
+
+            .TextExpediente.Text = "E1"
+            .TextCodigoCliente.Text = "7"
+            Teclear(.TextCodigoCliente, ChrW(13))
+            Assert.Equal("ANA GARCIA LOPEZ", .LabelNombre.Text)
+
+            ' The representative through Buscar, then ticked.
+            Abrir(Of Buscar)(.BotonRepresentante, Sub(b)
+                                                      b.TextBuscar.Text = "PEREZ"
+                                                      b.ClickGrid()
+                                                  End Sub)
+            Assert.Equal("9", .LabelCodRepresentante.Text)
+            Assert.Equal("LUIS PEREZ SOTO", .LabelRepresentante.Text)
+            Lanzar(.CheckRepresentante, "OnClick")
+
+            ' No prescription date: a warning, and the note is saved.
+            Using U As New Usuario
+                .BotonGrabar.PerformClick()
+                Assert.Contains(U.Mensajes, Function(m) m.Contains("30 días"))
+            End Using
+
+            ' The Sergas dates, saved and shown again.
+            Abrir(Of FechasSergas)(.BotonFechas, Sub(f)
+                                                     f.TextFechaCece.Text = "05/03/2026"
+                                                     f.BotonGrabar.PerformClick()
+                                                 End Sub)
+            Dim Cesion As String = ""
+            Abrir(Of FechasSergas)(.BotonFechas, Sub(f) Cesion = f.TextFechaCece.Text)
+            Assert.Equal("05/03/2026", Cesion)
+
+            ' Another Sergas note with the same expediente is refused.
+            Nuevo(Sub(d) d.BotonSergas.PerformClick())
+            .TextExpediente.Text = "E1"
+            .TextCodigoCliente.Text = "9"
+            Using U As New Usuario
+                .BotonGrabar.PerformClick()
+                Assert.Contains("El número de expediente ya está asociado a otra factura.", U.Mensajes.Last())
+            End Using
+            Assert.Equal({"A1"}, Numeros())
+
+            Abrir("A1")
+            Assert.True(.CheckSergas.Checked)
+            Assert.Equal("E1", .TextExpediente.Text)
+            Assert.True(.CheckRepresentante.Checked)
+            Assert.Equal("9", .LabelCodRepresentante.Text)
+            Assert.Equal("LUIS PEREZ SOTO", .LabelRepresentante.Text)
+            Assert.True(.BotonRepresentante.Enabled)
+        End With
+    End Sub
+
 End Class
