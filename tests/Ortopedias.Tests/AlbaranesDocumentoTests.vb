@@ -230,4 +230,67 @@ Public Class AlbaranesDocumentoTests
         End With
     End Sub
 
+    ''' <summary>A new normal note for client 9 in invoice series F, saved and then invoiced.</summary>
+    Private Sub FacturarNuevoAlbaran()
+        With Formulario
+            Nuevo(Sub(d) d.BotonAlbaran.PerformClick())
+            .BotonSerie.PerformClick()
+            .TextSerieF.Text = "F"
+            .TextCodigoCliente.Text = "9"
+            .BotonGrabar.PerformClick()
+            Assert.True(.BotonFacturar.Enabled)
+            .BotonFacturar.PerformClick()
+            Assert.False(.BotonFacturar.Enabled)
+            Assert.Equal(Format(Today, "dd/MM/yyyy"), .TextFechaFactura.Text)
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub FacturaNumeradaPorSerieOEnUnaSolaYPresupuestoConvertidoEnAlbaran()
+        ' This year's last invoices: 12 in series F, 30 in series G.
+        Ejecutar("INSERT INTO CabeceraAlbaran (serie, serief, albaran, fechaalbaran, factura, fechafactura, mifactura, codigocliente) VALUES ('A', 'F', 101, ?, 12, ?, '', 0)", Today, Today)
+        Ejecutar("INSERT INTO CabeceraAlbaran (serie, serief, albaran, fechaalbaran, factura, fechafactura, mifactura, codigocliente) VALUES ('A', 'G', 102, ?, 30, ?, '', 0)", Today, Today)
+        Dim Opciones As String = Application.StartupPath & "\Opciones.txt"
+
+        ' Opciones.txt "0": numbered within the invoice series.
+        IO.File.WriteAllText(Opciones, "0" & vbCrLf)
+        FacturarNuevoAlbaran()
+        Assert.Equal("13", Formulario.TextFactura.Text)
+        ' Otherwise one sequence for every series.
+        IO.File.WriteAllText(Opciones, "1" & vbCrLf)
+        FacturarNuevoAlbaran()
+        Assert.Equal("31", Formulario.TextFactura.Text)
+        ' The list shows both invoices.
+        Dim Tabla As DataTable = DirectCast(Formulario.DataGridAlbaranes.DataSource, Data.DataSet).Tables("TablaAlbaranes")
+        Assert.Equal({"A103 F13", "A104 F31"}, Tabla.Rows.Cast(Of DataRow).Where(Function(r) r("albaran") > 102).Select(Function(r) "A" & r("albaran").ToString & " " & r("serief").ToString & r("factura").ToString))
+
+        With Formulario
+            ' A quote: no invoice fields; saved, its line added, and listed among the quotes.
+            Nuevo(Sub(d) d.BotonPresupuesto.PerformClick())
+            Assert.Equal("P", .TextSerie.Text)
+            Assert.Equal("1", .TextAlbaran.Text)
+            Assert.Equal("Presup.", .LabelAlbaran.Text)
+            Assert.False(.TextFactura.Enabled)
+            .TextCodigoCliente.Text = "9"
+            .BotonGrabar.PerformClick()
+            Ejecutar("INSERT INTO LineasAlbaran (indicealbaran, codigoarticulo, articulo, unidades, precio, codigoiva, descuento, lado) VALUES (?, '000001', 'PLANTILLA', 2, 12.1, 21, 0, 0)", Leer("SELECT MAX(indice) FROM CabeceraAlbaran"))
+            Assert.DoesNotContain("P1", Numeros())
+            Lanzar(.OpcionPresup, "OnClick")
+            Assert.Equal("PRESUPUESTO", .DataGridAlbaranes.TableStyles(0).GridColumnStyles(2).HeaderText)
+            Assert.Equal({"P1"}, Numeros())
+
+            ' Turned into the next note of the series, with its line and the stock taken.
+            Abrir("P1")
+            Using U As New Usuario
+                .BotonFacturar.PerformClick()
+                Assert.Contains(U.Mensajes, Function(m) m.StartsWith("Presupuesto convertido en albarán."))
+            End Using
+            Assert.True(.OpcionAlbaran.Checked)
+            Abrir("A105")
+            Assert.Equal("9", .TextCodigoCliente.Text)
+            Assert.Equal("TOTAL: 24,20", .BarraEstado.Panels(4).Text)
+            Assert.Equal(6.0, DevolverStock("000001"))
+        End With
+    End Sub
+
 End Class
