@@ -178,8 +178,8 @@ Partial Public Class Albaranes
                     ElseIf OpcionCliente.Checked Then
                         Sql = "SELECT CabeceraAlbaran.*, (trim(nombre) & ' ' & trim(apellido1) & ' ' & trim(apellido2)) as nombre" & _
                             " FROM CabeceraAlbaran LEFT JOIN Clientes ON (CabeceraAlbaran.codigocliente=Clientes.codigocliente)" & _
-                            " WHERE serie<>'P' AND fechafactura BETWEEN #" & Año & "/" & Format(ComboMes.SelectedIndex + 1, "00") & "/01# AND #" & FechaMax & "#" & _
-                            " ORDER BY fechafactura,factura"
+                            " WHERE serie<>'P' AND fechaalbaran BETWEEN #" & Año & "/" & Format(ComboMes.SelectedIndex + 1, "00") & "/01# AND #" & FechaMax & "#" & _
+                            " ORDER BY nombre"
                     Else
                         Sql = "SELECT CabeceraAlbaran.*, (trim(nombre) & ' ' & trim(apellido1) & ' ' & trim(apellido2)) as nombre" & _
                             " FROM CabeceraAlbaran LEFT JOIN Clientes ON (CabeceraAlbaran.codigocliente=Clientes.codigocliente)" & _
@@ -324,7 +324,7 @@ Partial Public Class Albaranes
             ' P is purchases from supplier delivery notes, summed by their invoice date.
             Sql = "SELECT SUM(unidades*precio*(1-LineasAlbaranProveedor.descuento/100.0)) FROM CabeceraAlbaranProveedor LEFT JOIN LineasAlbaranProveedor ON" & _
                     " CabeceraAlbaranProveedor.numeracion=LineasAlbaranProveedor.numeracion" & _
-                    " WHERE fechafactura BETWEEN #01/" & Format(ComboMes.SelectedIndex + 1, "00") & "/" & Año & "# AND #" & FechaMax & "#"
+                    " WHERE fechafactura BETWEEN #" & Año & "/" & Format(ComboMes.SelectedIndex + 1, "00") & "/01# AND #" & FechaMax & "#"
             Comando.CommandText = Sql
             ' SUM yields DBNull when no line matches, and its text is empty, so the panel shows
             ' 0.00. Each use re-runs the query.
@@ -340,7 +340,7 @@ Partial Public Class Albaranes
             ' A is sales by delivery-note date; F below is sales by invoice date.
             Sql = "SELECT SUM(unidades*precio*(1-LineasAlbaran.descuento/100.0)) FROM CabeceraAlbaran LEFT JOIN LineasAlbaran ON" & _
                     " CabeceraAlbaran.indice=LineasAlbaran.indicealbaran" & _
-                    " WHERE fechaalbaran BETWEEN #01/" & Format(ComboMes.SelectedIndex + 1, "00") & "/" & Año & "# AND #" & FechaMax & "#"
+                    " WHERE fechaalbaran BETWEEN #" & Año & "/" & Format(ComboMes.SelectedIndex + 1, "00") & "/01# AND #" & FechaMax & "#"
             Comando.CommandText = Sql
             If IsNumeric(Comando.ExecuteScalar().ToString()) Then
                 BarraEstado.Panels(7).Text = "A: " & CDbl(Comando.ExecuteScalar()).ToString(MiFormato)
@@ -350,7 +350,7 @@ Partial Public Class Albaranes
 
             Sql = "SELECT SUM(unidades*precio*(1-LineasAlbaran.descuento/100.0)) FROM CabeceraAlbaran LEFT JOIN LineasAlbaran ON" & _
                     " CabeceraAlbaran.indice=LineasAlbaran.indicealbaran" & _
-                    " WHERE fechafactura BETWEEN #01/" & Format(ComboMes.SelectedIndex + 1, "00") & "/" & Año & "# AND #" & FechaMax & "#"
+                    " WHERE fechafactura BETWEEN #" & Año & "/" & Format(ComboMes.SelectedIndex + 1, "00") & "/01# AND #" & FechaMax & "#"
             Comando.CommandText = Sql
             If IsNumeric(Comando.ExecuteScalar().ToString()) Then
                 BarraEstado.Panels(8).Text = "F: " & CDbl(Comando.ExecuteScalar()).ToString(MiFormato)
@@ -363,7 +363,7 @@ Partial Public Class Albaranes
             ' (factura=0).
             Sql = "SELECT SUM(unidades*precio*(1-LineasAlbaran.descuento/100.0)) FROM CabeceraAlbaran LEFT JOIN LineasAlbaran ON" & _
                     " CabeceraAlbaran.indice=LineasAlbaran.indicealbaran" & _
-                    " WHERE factura=0 AND fechaalbaran BETWEEN #01/" & Format(ComboMes.SelectedIndex + 1, "00") & "/" & Año & "# AND #" & FechaMax & "#"
+                    " WHERE factura=0 AND fechaalbaran BETWEEN #" & Año & "/" & Format(ComboMes.SelectedIndex + 1, "00") & "/01# AND #" & FechaMax & "#"
             Comando.CommandText = Sql
             If IsNumeric(Comando.ExecuteScalar().ToString()) Then
                 BarraEstado.Panels(9).Text = "S/F:" & CDbl(Comando.ExecuteScalar()).ToString(MiFormato)

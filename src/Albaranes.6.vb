@@ -254,8 +254,8 @@ Partial Public Class Albaranes
         CargarTecnico(DataGridAlbaranes(DataGridAlbaranes.CurrentRowIndex, 15))
         ComboTecnico.Text = Format(CodigoTecnicoActual, "00") & " - " & TecnicoActual
         ' If the combo did not accept the text, the technician list is reloaded with the current
-        ' technician included.
-        If ComboTecnico.Text <> Format(CodigoTecnicoActual, "00") & " - " & TecnicoActual Then CargarTecnicos(False, CodigoTecnicoActual)
+        ' technician included, and the note's technician is shown again (the reload shows the default).
+        If ComboTecnico.Text <> Format(CodigoTecnicoActual, "00") & " - " & TecnicoActual Then CargarTecnicos(False, CodigoTecnicoActual) : ComboTecnico.Text = Format(CodigoTecnicoActual, "00") & " - " & TecnicoActual
 
         ' Forces the client lookup to return the first match, not continue an earlier browse.
         Bandera = Bandera Or 1
@@ -398,7 +398,8 @@ Partial Public Class Albaranes
         If Me.Tag.ToString <> "NOCARGAR" Then CargarAlbaranes()
     End Sub
     Private Sub TextAño_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextAño.TextChanged
-        If Me.Tag.ToString <> "NOCARGAR" Then CargarAlbaranes()
+        ' A box cleared to type another year reloads nothing until it holds a number.
+        If Me.Tag.ToString <> "NOCARGAR" And IsNumeric(TextAño.Text) Then CargarAlbaranes()
     End Sub
     Private Sub BotonMas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BotonMas.Click
         ' Changing the year text fires TextChanged, which reloads the list. Non-numeric text

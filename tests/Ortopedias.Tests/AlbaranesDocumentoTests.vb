@@ -293,4 +293,86 @@ Public Class AlbaranesDocumentoTests
         End With
     End Sub
 
+    ''' <summary>A note of 2024 with one line of Importe at 21 % VAT.</summary>
+    Private Shared Sub Nota(ByVal Serie As String, ByVal Numero As Integer, ByVal Fecha As Date, ByVal Cliente As Integer, ByVal Factura As Integer, ByVal FechaFactura As Date, ByVal Expediente As String, ByVal Importe As Double)
+        Ejecutar("INSERT INTO CabeceraAlbaran (serie, albaran, fechaalbaran, factura, fechafactura, mifactura, mifechafactura, codigocliente, expediente, codigopago, detalles, codigovendedor, codigomedico, fechaprescripcion, fechaentrada) VALUES (?, ?, ?, ?, ?, '', #01/01/1900#, ?, ?, 'CO', '', 0, 0, #01/01/1900#, ?)", Serie, Numero, Fecha, Factura, FechaFactura, Cliente, Expediente, Fecha)
+        Ejecutar("INSERT INTO LineasAlbaran (indicealbaran, codigoarticulo, articulo, unidades, precio, codigoiva, descuento, lado) VALUES (?, '000001', 'PLANTILLA', 1, ?, 21, 0, 0)", Leer("SELECT MAX(indice) FROM CabeceraAlbaran"), Importe)
+    End Sub
+
+    <Fact>
+    Public Sub ListaPorPeriodoTipoYBusquedaConLosTotalesDelMes()
+        Dim SinFactura As Date = #1/1/1900#
+        Nota("A", 1, #1/15/2024#, 9, 0, SinFactura, "", 100)
+        Nota("A", 2, #3/10/2024#, 9, 5, #3/20/2024#, "X-ABC-1", 50)
+        Nota("A", 3, #3/12/2024#, 7, 0, SinFactura, "", 20)
+        Nota("P", 1, #3/5/2024#, 7, 0, SinFactura, "", 7)
+
+        With Formulario
+            ' Clearing the year box to type another one.
+            .TextAño.Text = ""
+            .TextAño.Text = "2024"
+            .ComboMes.SelectedIndex = 2
+            Assert.Equal({"A2", "A3"}, Numeros())
+            ' This month's sales by note date and by invoice date, those not invoiced, and the
+            ' invoiced less the purchases.
+            Assert.Equal("A: 77,0000", .BarraEstado.Panels(7).Text)
+            Assert.Equal("F: 50,0000", .BarraEstado.Panels(8).Text)
+            Assert.Equal("S/F:27,0000", .BarraEstado.Panels(9).Text)
+            Assert.Equal("DF: 50,0000", .BarraEstado.Panels(10).Text)
+
+            ' The list types: by invoice date, by client's name, the quotes.
+            Lanzar(.OpcionFactura, "OnClick")
+            Assert.Equal({"A2"}, Numeros())
+            Lanzar(.OpcionCliente, "OnClick")
+            Assert.Equal({"A3", "A2"}, Numeros())
+            Lanzar(.OpcionPresup, "OnClick")
+            Assert.Equal({"P1"}, Numeros())
+            Lanzar(.OpcionAlbaran, "OnClick")
+
+            ' The whole year, then no period at all.
+            Lanzar(.CheckMes, "OnClick")
+            Assert.Equal({"A1", "A2", "A3"}, Numeros())
+            Lanzar(.CheckAño, "OnClick")
+            Assert.False(.CheckMes.Checked)
+            Assert.Equal({"A1", "A2", "A3"}, Numeros())
+            Lanzar(.CheckAño, "OnClick")
+            Lanzar(.CheckMes, "OnClick")
+
+            ' Search by invoice number (in the year shown), client code and expediente; Reset
+            ' gives the month back.
+            .TextFiltro.Text = "5"
+            Teclear(.TextFiltro, ChrW(13))
+            Assert.Equal({"A2"}, Numeros())
+            .ComboBuscar.SelectedIndex = 1
+            .TextFiltro.Text = "9"
+            Teclear(.TextFiltro, ChrW(13))
+            Assert.Equal({"A1", "A2"}, Numeros())
+            .ComboBuscar.SelectedIndex = 2
+            .TextFiltro.Text = "ABC"
+            Teclear(.TextFiltro, ChrW(13))
+            Assert.Equal({"A2"}, Numeros())
+            .BotonReset.PerformClick()
+            Assert.Equal({"A2", "A3"}, Numeros())
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub UnAlbaranDeUnTecnicoDeBajaConservaSuTecnico()
+        Ejecutar("INSERT INTO Vendedor (codigovendedor, nombre, contraseña, permisos, domicilio, cif, tecnico, nombretecnico, baja) VALUES (5, 'pepe', '', 0, '', '', True, 'PEPE', True)")
+        Nota("A", 1, Today, 9, 0, #1/1/1900#, "", 10)
+        Nota("A", 2, Today, 9, 0, #1/1/1900#, "", 10)
+        Ejecutar("UPDATE CabeceraAlbaran SET codigovendedor=5 WHERE albaran=2")
+        With Formulario
+            Lanzar(.OpcionFactura, "OnClick")
+            Lanzar(.OpcionAlbaran, "OnClick")
+            ' A new document lists the active technicians only; the arrow key moves to the note.
+            Nuevo(Sub(d) d.BotonAlbaran.PerformClick())
+            .DataGridAlbaranes.CurrentCell = New DataGridCell(1, 0)
+            Assert.Equal("2", .TextAlbaran.Text)
+            Assert.Equal("05 - PEPE", .ComboTecnico.Text)
+            .BotonGrabar.PerformClick()
+            Assert.Equal(5, CInt(Leer("SELECT codigovendedor FROM CabeceraAlbaran WHERE albaran=2")))
+        End With
+    End Sub
+
 End Class
