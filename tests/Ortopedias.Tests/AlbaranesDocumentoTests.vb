@@ -296,7 +296,7 @@ Public Class AlbaranesDocumentoTests
     ''' <summary>A note of 2024 with one line of Importe at 21 % VAT.</summary>
     Private Shared Sub Nota(ByVal Serie As String, ByVal Numero As Integer, ByVal Fecha As Date, ByVal Cliente As Integer, ByVal Factura As Integer, ByVal FechaFactura As Date, ByVal Expediente As String, ByVal Importe As Double)
         Ejecutar("INSERT INTO CabeceraAlbaran (serie, albaran, fechaalbaran, factura, fechafactura, mifactura, mifechafactura, codigocliente, expediente, codigopago, detalles, codigovendedor, codigomedico, fechaprescripcion, fechaentrada) VALUES (?, ?, ?, ?, ?, '', #01/01/1900#, ?, ?, 'CO', '', 0, 0, #01/01/1900#, ?)", Serie, Numero, Fecha, Factura, FechaFactura, Cliente, Expediente, Fecha)
-        Ejecutar("INSERT INTO LineasAlbaran (indicealbaran, codigoarticulo, articulo, unidades, precio, codigoiva, descuento, lado) VALUES (?, '000001', 'PLANTILLA', 1, ?, 21, 0, 0)", Leer("SELECT MAX(indice) FROM CabeceraAlbaran"), Importe)
+        Ejecutar("INSERT INTO LineasAlbaran (indicealbaran, codigoarticulo, articulo, unidades, precio, aportesergas, codigoiva, lote, referencia, lado, descuento) VALUES (?, '000001', 'PLANTILLA', 1, ?, 0, 21, '', '', 0, 0)", Leer("SELECT MAX(indice) FROM CabeceraAlbaran"), Importe)
     End Sub
 
     <Fact>
@@ -372,6 +372,83 @@ Public Class AlbaranesDocumentoTests
             Assert.Equal("05 - PEPE", .ComboTecnico.Text)
             .BotonGrabar.PerformClick()
             Assert.Equal(5, CInt(Leer("SELECT codigovendedor FROM CabeceraAlbaran WHERE albaran=2")))
+        End With
+    End Sub
+
+    ''' <summary>A click on the SEL cell of a row of the list.</summary>
+    Private Sub MarcarFila(ByVal Fila As Integer)
+        Formulario.DataGridAlbaranes.CurrentCell = New DataGridCell(Fila, 4)
+        Lanzar(Formulario.DataGridAlbaranes, "OnClick")
+    End Sub
+
+    <Fact>
+    Public Sub FacturasSergasMarcadasParaElEnvioYDesmarcadas()
+        ' Invoiced Sergas notes of any year not yet sent; one already sent, one not invoiced.
+        Nota("A", 1, #3/10/2024#, 9, 5, #3/20/2024#, "E1", 50)
+        Nota("A", 2, Today, 9, 6, Today, "E2", 50)
+        Nota("A", 3, Today, 9, 7, Today, "E3", 50)
+        Nota("A", 4, Today, 9, 0, #1/1/1900#, "E4", 50)
+        Ejecutar("UPDATE CabeceraAlbaran SET sergas=True, enviada=(albaran=3)")
+        ' GenerarSergas' selection.
+        Const Seleccionadas As String = "SELECT COUNT(indice) FROM CabeceraAlbaran WHERE sergas=true AND enviada=false AND seleccionada=true"
+
+        With Formulario
+            .BotonMarcar.PerformClick()
+            Assert.Equal(30, .DataGridAlbaranes.TableStyles(0).GridColumnStyles(4).Width)
+            Assert.Equal({"A1", "A2"}, Numeros())
+            MarcarFila(0)
+            MarcarFila(1)
+            Assert.Equal(2, CInt(Leer(Seleccionadas)))
+            Assert.True(CBool(.DataGridAlbaranes(0, 4)))
+            ' A second click unmarks.
+            MarcarFila(0)
+            Assert.False(CBool(.DataGridAlbaranes(0, 4)))
+            Assert.Equal(1, CInt(Leer(Seleccionadas)))
+            MarcarFila(0)
+
+            .BotonMarcar.PerformClick()
+            Assert.Equal(0, .DataGridAlbaranes.TableStyles(0).GridColumnStyles(4).Width)
+            Assert.Equal({"A2", "A3", "A4"}, Numeros())
+
+            Using U As New Usuario
+                .BotonDesmarcarTodo.PerformClick()
+                Assert.Equal("Hecho.", U.Mensajes.Last().Split("|"c)(0).Trim())
+            End Using
+            Assert.Equal(0, CInt(Leer(Seleccionadas)))
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub AnchosDeColumnaGuardadosYPorDefecto()
+        Nota("A", 1, Today, 9, 0, #1/1/1900#, "", 10)
+        Lanzar(Formulario.OpcionAlbaran, "OnClick")
+        With Formulario
+            ' The list's widths, saved from its menu after a click on it; below 10 hides.
+            Lanzar(.DataGridAlbaranes, "OnClick")
+            .DataGridAlbaranes.TableStyles(0).GridColumnStyles("nombre").Width = 250
+            .DataGridAlbaranes.TableStyles(0).GridColumnStyles("expediente").Width = 5
+            .MenuGuardar.PerformClick()
+            ' The lines' widths after a click on the lines.
+            Lanzar(.DataGridLineas, "OnClick")
+            .DataGridLineas.TableStyles(0).GridColumnStyles("articulo").Width = 300
+            .MenuGuardar.PerformClick()
+            ' Ancho por defecto sets the lines' columns to 75 on screen only.
+            .MenuAnchoPorDefecto.PerformClick()
+            Assert.Equal(75, .DataGridLineas.TableStyles(0).GridColumnStyles("articulo").Width)
+            Lanzar(.DataGridAlbaranes, "OnClick")
+            .MenuAnchoPorDefecto.PerformClick()
+            Assert.Equal(75, .DataGridAlbaranes.TableStyles(0).GridColumnStyles("nombre").Width)
+            Assert.Equal(75, .DataGridAlbaranes.TableStyles(0).GridColumnStyles("expediente").Width)
+        End With
+
+        ' Closed, and opened again from the menu: the saved widths.
+        Formulario.Close()
+        Principal.MenuAlbaranesVenta.PerformClick()
+        Formulario = Principal.MdiChildren.OfType(Of Albaranes).Single(Function(f) f.Visible)
+        With Formulario
+            Assert.Equal(250, .DataGridAlbaranes.TableStyles(0).GridColumnStyles("nombre").Width)
+            Assert.Equal(0, .DataGridAlbaranes.TableStyles(0).GridColumnStyles("expediente").Width)
+            Assert.Equal(300, .DataGridLineas.TableStyles(0).GridColumnStyles("articulo").Width)
         End With
     End Sub
 
