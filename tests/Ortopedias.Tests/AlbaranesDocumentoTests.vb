@@ -452,4 +452,46 @@ Public Class AlbaranesDocumentoTests
         End With
     End Sub
 
+    <Fact>
+    Public Sub OtroEjercicioFacturaAl31DeDiciembreDelAñoTecleado()
+        Dim Anterior As Integer = Today.Year - 1
+        Ejecutar("INSERT INTO CabeceraAlbaran (serie, serief, albaran, fechaalbaran, factura, fechafactura, mifactura, codigocliente) VALUES ('A', '', 101, ?, 40, ?, '', 0)", New Date(Anterior, 6, 15), New Date(Anterior, 6, 15))
+        ' The exercise stored in Configuracion is not this year.
+        Ejecutar("UPDATE Configuracion SET ejercicioactual=2014")
+        CargarParametros()
+        IO.File.WriteAllText(Application.StartupPath & "\Opciones.txt", "1" & vbCrLf)
+
+        With Formulario
+            Nuevo(Sub(d) d.BotonAlbaran.PerformClick())
+            .TextCodigoCliente.Text = "9"
+            .BotonGrabar.PerformClick()
+            ' The year is asked in an InputBox (a plain Form under Mono).
+            Abrir(Of Form)(.BotonFacturar, Sub(f)
+                                               f.Controls.OfType(Of TextBox).Single().Text = Anterior.ToString
+                                               f.DialogResult = DialogResult.OK
+                                           End Sub)
+            Assert.Equal("41", .TextFactura.Text)
+            Assert.Equal("31/12/" & Anterior, .TextFechaFactura.Text)
+        End With
+        Assert.Equal(New Date(Anterior, 12, 31), CDate(Leer("SELECT fechafactura FROM CabeceraAlbaran WHERE factura=41")))
+    End Sub
+
+    <Fact>
+    Public Sub IntroPasaDeCampoEnLaCabecera()
+        With Formulario
+            Assert.False(.BotonTicket.Visible)
+            Assert.StartsWith("VEND: ", .BarraEstado.Panels(0).Text)
+            Nuevo(Sub(d) d.BotonSergas.PerformClick())
+            ' (Mono's MaskedTextBox raises no KeyPress while it has a mask: the date boxes are left out.)
+            For Each Paso In {(.TextSerie, .TextAlbaran), (.TextAlbaran, .TextFecha), (.TextExpediente, .TextCodigoCliente),
+                              (.ComboMedicos, .ComboTecnico), (.ComboTecnico, .BotonGrabar)}
+                Teclear(Paso.Item1, ChrW(13))
+                Assert.True(Paso.Item2.Focused, Paso.Item2.Name)
+            Next
+            .TextCodigoCliente.Text = "7"
+            Teclear(.TextCodigoCliente, ChrW(13))
+            Assert.True(.TextPrescripcion.Focused)
+        End With
+    End Sub
+
 End Class
