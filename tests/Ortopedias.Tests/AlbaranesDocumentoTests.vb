@@ -107,11 +107,14 @@ Public Class AlbaranesDocumentoTests
             Assert.Equal("PVP2", .ComboPVP.Text)
             Assert.Equal("EN", .ComboFormaPago.Text)
 
-            ' The doctor through Buscar.
+            ' The doctor through Buscar, whose Nuevo opens Medicos.
+            Dim MedicosAbierto As Boolean
             Abrir(Of Buscar)(.BotonMedicos, Sub(b)
+                                                Abrir(Of Medicos)(b.BotonNuevo, Sub(m) MedicosAbierto = True)
                                                 b.TextBuscar.Text = "LOPEZ"
                                                 b.ClickGrid()
                                             End Sub)
+            Assert.True(MedicosAbierto)
             Assert.Equal("012 - LOPEZ PEREZ", .ComboMedicos.Text)
 
             .TextDetalles.Text = "PLANTILLAS"
