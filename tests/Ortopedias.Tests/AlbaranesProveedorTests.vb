@@ -168,7 +168,7 @@ Public Class AlbaranesProveedorTests
         Dim FechaMax As String = LeerFecha(DateAdd(DateInterval.Day, -1, CDate("1/" & SelectedIndex + 2 & "/" & Año)))
         Dim Sql As String = "SELECT SUM(unidades*precio*(1-LineasAlbaranProveedor.descuento/100.0)) FROM CabeceraAlbaranProveedor LEFT JOIN LineasAlbaranProveedor ON" & _
                     " CabeceraAlbaranProveedor.numeracion=LineasAlbaranProveedor.numeracion" & _
-                    " WHERE fechafactura BETWEEN #01/" & Format(SelectedIndex + 1, "00") & "/" & Año & "# AND #" & FechaMax & "#"
+                    " WHERE fechafactura BETWEEN #" & Año & "/" & Format(SelectedIndex + 1, "00") & "/01# AND #" & FechaMax & "#"
         Assert.Equal(24.2, CDbl(Leer(Sql)), 6)
 
         ' Beneficios' "F" selection, daily and monthly, and the copy of numeracion into Consulta.
