@@ -417,7 +417,7 @@ Partial Public Class Albaranes
             End If
 
             If CheckSergas.Checked = True Then
-                tmp_articulo = DataReaderAlbaranes("fichatecnica")
+                tmp_articulo = DataReaderAlbaranes("fichatecnica").ToString
                 If DataReaderAlbaranes("tejidoplano") = "SI" Then
                     ' Flat fabric adds 15% to the Sergas amount: 100 becomes 115.00, and with 10%
                     ' VAT the PVP is 126.5000.

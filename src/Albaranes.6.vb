@@ -318,7 +318,7 @@ Partial Public Class Albaranes
         TextSergas.Text = DataGridLineas(DataGridLineas.CurrentRowIndex, 6)
         TextLote.Text = DataGridLineas(DataGridLineas.CurrentRowIndex, 8)
         TextReferencia.Text = DataGridLineas(DataGridLineas.CurrentRowIndex, 9)
-        ComboLado.Text = DataGridLineas(DataGridLineas.CurrentRowIndex, 10)
+        ComboLado.SelectedIndex = DataGridLineas(DataGridLineas.CurrentRowIndex, 10)
         TextDescuento.Text = DataGridLineas(DataGridLineas.CurrentRowIndex, 11)
 
         If CheckSergas.Checked = True Then

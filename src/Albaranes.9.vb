@@ -184,8 +184,8 @@ Partial Public Class Albaranes
                         ' the percentage rate, so the base is taken back out of the gross line
                         ' amount. Example: 2 units at 12.10 with codigoiva 21 add 24.20 to Total
                         ' and 24.20 / 1.21 = 20.00 to TotalBase.
-                        TotalBase = TotalBase + (DataReaderAlbaranes.Item("unidades") * DataReaderAlbaranes.Item("precio")) / (1 + (DataReaderAlbaranes.Item("codigoiva") / 100))
-                        Total = Total + (DataReaderAlbaranes.Item("unidades") * DataReaderAlbaranes.Item("precio"))
+                        TotalBase = TotalBase + (DataReaderAlbaranes.Item("unidades") * DataReaderAlbaranes.Item("precio") * (1 - DataReaderAlbaranes.Item("descuento") / 100)) / (1 + (DataReaderAlbaranes.Item("codigoiva") / 100))
+                        Total = Total + (DataReaderAlbaranes.Item("unidades") * DataReaderAlbaranes.Item("precio") * (1 - DataReaderAlbaranes.Item("descuento") / 100))
 
                         tmp_y = tmp_y + (tmp_x + tmp_cd)
                         tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, Articulo & " " & Iva & " " & Unidades & " " & PVP)
@@ -322,8 +322,8 @@ Partial Public Class Albaranes
                             PVP = " " & PVP
                         Next
 
-                        Total = Total + (DataReaderAlbaranes.Item("unidades") * DataReaderAlbaranes.Item("precio"))
-                        TotalBase = TotalBase + (DataReaderAlbaranes.Item("unidades") * DataReaderAlbaranes.Item("precio")) / (1 + (DataReaderAlbaranes.Item("codigoiva") / 100))
+                        Total = Total + (DataReaderAlbaranes.Item("unidades") * DataReaderAlbaranes.Item("precio") * (1 - DataReaderAlbaranes.Item("descuento") / 100))
+                        TotalBase = TotalBase + (DataReaderAlbaranes.Item("unidades") * DataReaderAlbaranes.Item("precio") * (1 - DataReaderAlbaranes.Item("descuento") / 100)) / (1 + (DataReaderAlbaranes.Item("codigoiva") / 100))
 
                         tmp_ticket = tmp_ticket & Articulo & " " & Iva & " " & Unidades & " " & PVP & vbCrLf
                     End While
