@@ -161,9 +161,13 @@ Public Class AlbaranesLineasTests
         NuevoAlbaran(True)
         Dim Log As Integer = LineasDelLog()
         Using U As New Usuario
-            ' Flat fabric: yes to the 15 % extra.
-            Ventana.TextCodigoArticulo.Text = "SC01"
-            Teclear(Ventana.TextCodigoArticulo, ChrW(13))
+            ' Buscar lists the catalogue on a Sergas note. Flat fabric: yes to the 15 % extra.
+            U.AlAbrirse(Of Buscar)(Sub(b)
+                                       b.TextBuscar.Text = "MEDIA DE"
+                                       Teclear(b.TextBuscar, ChrW(13))
+                                   End Sub)
+            Ventana.BotonBuscarArticulo.PerformClick()
+            Assert.Equal("SC01", Ventana.TextCodigoArticulo.Text)
             Assert.Equal("115,00", Ventana.TextSergas.Text)
             Assert.Equal("126,5000", Ventana.TextPVP.Text)
             Assert.Equal("10,0000", Ventana.TextAporte.Text)
