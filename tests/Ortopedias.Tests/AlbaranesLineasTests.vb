@@ -229,6 +229,26 @@ Public Class AlbaranesLineasTests
     End Sub
 
     <Fact>
+    Public Sub LineasQueNoSePuedenGrabar()
+        Using U As New Usuario
+            ' No note chosen yet.
+            Ventana.BotonTicket.PerformClick()
+            Assert.Equal("No ha sido seleccionado ningún albarán o no ha sido guardado el actual.", U.Mensajes.Last.Split("|"c)(0).Trim)
+            NuevoAlbaran(False)
+            Ventana.TextCodigoArticulo.Text = "999"
+            Teclear(Ventana.TextCodigoArticulo, ChrW(13))
+            Assert.Equal("No existen artículos con código 999.", U.Mensajes.Last.Split("|"c)(0).Trim)
+            Ventana.TextArticulo.Text = "SIN FICHA"
+            Ventana.BotonGrabar.PerformClick()
+            Assert.Equal("El artículo 999 no se encuentra en la base de datos.", U.Mensajes.Last.Split("|"c)(0).Trim)
+            Ventana.BotonNuevaLinea.PerformClick()
+            Ventana.BotonLote.PerformClick()
+            Assert.Equal("Guarde el producto en el albarán antes de generar el lote.", U.Mensajes.Last.Split("|"c)(0).Trim)
+        End Using
+        Assert.Equal(0, Leer("SELECT COUNT(*) FROM LineasAlbaran"))
+    End Sub
+
+    <Fact>
     Public Sub LoteDeUnaLineaGrabada()
         NuevoAlbaran(False)
         Using U As New Usuario
