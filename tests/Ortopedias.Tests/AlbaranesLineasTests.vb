@@ -74,7 +74,7 @@ Public Class AlbaranesLineasTests
         Ventana.DataGridLineas.CurrentCell = New DataGridCell(Fila, 3)
     End Sub
 
-    ''' <summary>Answers the next InputBox with the given text and OK.</summary>
+    ''' <summary>Answers the next InputBox (a plain Form under Mono) with the given text and OK.</summary>
     Private Shared Sub ResponderInputBox(ByVal U As Usuario, ByVal Texto As String)
         U.AlAbrirse(Of Form)(Sub(f)
                                  f.Controls.OfType(Of TextBox).Single.Text = Texto
@@ -294,11 +294,13 @@ Public Class AlbaranesLineasTests
     <Fact>
     Public Sub TicketBixolonFacturaAlVueloConLineasYTotales()
         Ejecutar("UPDATE Empresa SET linea1='ORTOPEDIA CALDAS', linea2='RUA NOVA 1'")
+        ' The ticket printer as Configuración saves it and reloads the parameters.
+        Ejecutar("UPDATE Configuracion SET impresora_t='BIXOLON SRP-350'")
+        CargarParametros()
         NuevoAlbaran(False)
         Using U As New Usuario
             AñadirLinea("123", "2")
             AñadirLinea("200", "1", "10")
-            tmp_impresora_tickets = "BIXOLON SRP-350"
             Ventana.BotonTicket.PerformClick()
         End Using
         Assert.Equal(1, CInt(Leer("SELECT factura FROM CabeceraAlbaran")))
@@ -318,10 +320,11 @@ Public Class AlbaranesLineasTests
     Public Sub TicketEnLaImpresoraCups()
         Dim Carpeta As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Dim Antes = Directory.GetFiles(Carpeta)
+        Ejecutar("UPDATE Configuracion SET impresora_t='PDF'")
+        CargarParametros()
         NuevoAlbaran(False)
         Using U As New Usuario
             AñadirLinea("123", "2")
-            tmp_impresora_tickets = "PDF"
             Ventana.BotonTicket.PerformClick()
         End Using
         Dim Pdf As String = Nothing
