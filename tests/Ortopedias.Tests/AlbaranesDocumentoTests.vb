@@ -30,8 +30,6 @@ Public Class AlbaranesDocumentoTests
         Formulario.Close()
         Principal.Close()
         Principal.Dispose()
-        ' The invoicing tests write Opciones.txt: the next start makes it anew, as on a first start.
-        IO.File.Delete(Application.StartupPath & "\Opciones.txt")
     End Sub
 
     ''' <summary>A key typed into a control, as the keyboard hands it to the KeyPress handlers.</summary>

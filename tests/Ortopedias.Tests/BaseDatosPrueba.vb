@@ -38,13 +38,14 @@ Public Module BaseDatosPrueba
 
     ''' <summary>
     ''' A new program database as the first start makes it (DAO, then the tables, the seed rows and
-    ''' the parameters), with ConexionSql open on it.
+    ''' the parameters; no Opciones.txt yet), with ConexionSql open on it.
     ''' </summary>
     Public Sub Nueva()
         PrepararCarpeta()
         If ConexionSql IsNot Nothing Then ConexionSql.Close()
         Dim Ruta As String = Application.StartupPath & "\Ortopedias.accdb"
         File.Delete(Path.Combine(Application.StartupPath, "Ortopedias.accdb"))
+        File.Delete(Path.Combine(Application.StartupPath, "Opciones.txt"))
         Dim Motor As New Microsoft.Office.Interop.Access.Dao.DBEngine
         Motor.CreateDatabase(Ruta, ";LANGID=0x0409;CP=1252;COUNTRY=0", Microsoft.Office.Interop.Access.Dao.DatabaseTypeEnum.dbVersion120).Close()
         ' The field's own type, so the test names no OleDb type (the test project also sees System.Data's).
