@@ -23,94 +23,6 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
         ConexionSql.Close()
     End Sub
 
-    Private Shared Sub Ejecutar(ByVal Sql As String, ByVal ParamArray Valores() As Object)
-        Dim Comando = ConexionSql.CreateCommand()
-        Comando.CommandText = Sql
-        For Each Valor As Object In Valores
-            Dim Parametro = Comando.CreateParameter()
-            Parametro.Value = Valor
-            Comando.Parameters.Add(Parametro)
-        Next
-        Comando.ExecuteNonQuery()
-        Comando.Dispose()
-    End Sub
-
-    Private Shared Function Leer(ByVal Sql As String, ByVal ParamArray Valores() As Object) As Object
-        Dim Comando = ConexionSql.CreateCommand()
-        Comando.CommandText = Sql
-        For Each Valor As Object In Valores
-            Dim Parametro = Comando.CreateParameter()
-            Parametro.Value = Valor
-            Comando.Parameters.Add(Parametro)
-        Next
-        Leer = Comando.ExecuteScalar()
-        Comando.Dispose()
-    End Function
-
-    ''' <summary>
-    ''' The user at the screen: answers Yes to each message box (its text kept in Mensajes) and works
-    ''' each other dialog that opens with the action given for it, which closes it. What fails
-    ''' inside is thrown by Dispose, outside the dialog's message loop. Unlike the shared Usuario it
-    ''' finds a window by a test on it rather than by its type, since the file, folder and printer
-    ''' dialogs are all Mono's internal CommonDialog+DialogForm and the InputBox a plain Form, and it
-    ''' leaves the closing to the dialog's own buttons.
-    ''' </summary>
-    Private Class UsuarioConDialogos
-        Implements IDisposable
-
-        Public ReadOnly Mensajes As New List(Of String)
-        Private ReadOnly Acciones As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
-        Private WithEvents Reloj As New Timer With {.Interval = 50}
-        Private Fallo As Exception
-
-        Public Sub New()
-            Reloj.Start()
-        End Sub
-
-        ''' <summary>The next window that Cumple is worked with Accion (once).</summary>
-        Public Sub AlAbrirse(ByVal Cumple As Func(Of Form, Boolean), ByVal Accion As Action(Of Form))
-            Acciones.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(Cumple, Accion))
-        End Sub
-
-        Private Sub Reloj_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Reloj.Tick
-            For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If Not Ventana.Visible Then Continue For
-                If Ventana.GetType.Name = "MessageBoxForm" Then
-                    Mensajes.Add(TextoDe(Ventana))
-                    Ventana.DialogResult = DialogResult.Yes
-                Else
-                    For Each Par In Acciones.ToList
-                        If Par.Key.Invoke(Ventana) Then
-                            Acciones.Remove(Par)
-                            Try
-                                Par.Value.Invoke(Ventana)
-                            Catch ex As Exception
-                                Fallo = ex
-                                Ventana.DialogResult = DialogResult.Cancel
-                            End Try
-                            Exit For
-                        End If
-                    Next
-                End If
-            Next
-        End Sub
-
-        ''' <summary>The message of a message box: its text fields, joined.</summary>
-        Private Shared Function TextoDe(ByVal Ventana As Form) As String
-            Dim Textos As New List(Of String)
-            For Each Campo In Ventana.GetType.GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                If Campo.FieldType Is GetType(String) Then Textos.Add(CStr(Campo.GetValue(Ventana)))
-            Next
-            Return String.Join(" | ", Textos)
-        End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Reloj.Stop()
-            Reloj.Dispose()
-            If Fallo IsNot Nothing Then Throw New Exception("Fallo en una ventana", Fallo)
-        End Sub
-    End Class
-
     ''' <summary>Every control of a window, nested ones included.</summary>
     Private Shared Function Controles(ByVal Padre As Control) As IEnumerable(Of Control)
         Return Padre.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Controles(c)))
@@ -247,7 +159,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
         NuevoCliente(1, "GARCIA", "PEREZ", "", "", "A BAÑA")
         NuevoCliente(2, "LOPEZ", "RIOS", "", "", "A BAÑA")
         NuevoAlbaran(1)
-        Using Pantalla As New UsuarioConDialogos, Formulario As New Clientes
+        Using Pantalla As New Usuario, Formulario As New Clientes
             Formulario.Show()
             Teclear(Formulario.TextCampoBuscado, "LOPEZ")
             Seleccionar(Formulario.DataGridClientes, "2")
@@ -273,7 +185,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
     Public Sub LectorDeTarjetaRellenaElNombreYMuestraAlClienteQueYaLaTiene()
         NuevoCliente(1, "JUAN", "PEREZ", "GA123456789012", "", "A BAÑA")
         NuevoCliente(2, "ANA", "RIOS", "GA999999999999", "", "A BAÑA")
-        Using Pantalla As New UsuarioConDialogos, Formulario As New Clientes
+        Using Pantalla As New Usuario, Formulario As New Clientes
             Formulario.Show()
             Formulario.BotonNuevo.PerformClick()
             ' The reader types the card's track into the InputBox, then Enter.
@@ -297,7 +209,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
         NuevoCliente(2, "JUAN", "PEREZ LOPEZ", "", "", "A BAÑA")
         NuevoAlbaran(1)
         NuevoAlbaran(1)
-        Using Pantalla As New UsuarioConDialogos, Formulario As New Clientes
+        Using Pantalla As New Usuario, Formulario As New Clientes
             Formulario.Show()
             Formulario.TextCod1.Text = "1"
             Formulario.TextCod2.Text = "2"
@@ -323,7 +235,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
         File.WriteAllText(Informe, "%PDF-1.4")
         File.WriteAllText(Fuera, "%PDF-1.4")
         NuevoCliente(1, "JUAN", "PEREZ", "", "", "A BAÑA")
-        Using Pantalla As New UsuarioConDialogos, Formulario As New Clientes
+        Using Pantalla As New Usuario, Formulario As New Clientes
             Formulario.Show()
             Seleccionar(Formulario.DataGridClientes, "1")
             For Each Fichero In {Informe, Informe, Fuera}
@@ -439,7 +351,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
         NuevoProveedor(1, "ORTOPEDIA NORTE")
         NuevoProveedor(2, "SUMINISTROS SUR")
         Ejecutar("INSERT INTO CabeceraAlbaranProveedor (codigoproveedor, factura) VALUES (1, 7)")
-        Using Pantalla As New UsuarioConDialogos, Formulario As New Proveedores
+        Using Pantalla As New Usuario, Formulario As New Proveedores
             Formulario.Show()
             Teclear(Formulario.TextCampoBuscado, "SUMI")
             Seleccionar(Formulario.DataGridProveedores, "2")
@@ -507,7 +419,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
         ' The first start seeds CO and EN; TPV is the one the shop's till uses.
         Ejecutar("INSERT INTO FormaPago (codigopago, descripcion, cobrado, codigobanco) VALUES ('TPV', 'TARJETA', 0, 0)")
         Ejecutar("INSERT INTO FormaPago (codigopago, descripcion, cobrado, codigobanco) VALUES ('TR', 'TRANSFERENCIA', 0, 0)")
-        Using Pantalla As New UsuarioConDialogos, Formulario As New FormaPago
+        Using Pantalla As New Usuario, Formulario As New FormaPago
             Formulario.Show()
             For Each Codigo In {"co", "En", "tpv", "tr"}
                 Formulario.TextCodigo.Text = Codigo
@@ -531,7 +443,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
     Public Sub ConfiguracionCargaYGuardaSusPestanasConTecnicoConcelloYPedirPassword()
         Ejecutar("UPDATE Configuracion SET pedirusuario=True, serie='A'")
         Ejecutar("INSERT INTO Vendedor (codigovendedor, nombre, contraseña, permisos, domicilio, cif, tecnico, nombretecnico, baja) VALUES (3, 'maria', '', 0, '', '', True, 'MARIA', False)")
-        Using Pantalla As New UsuarioConDialogos, Formulario As New Configuracion
+        Using Pantalla As New Usuario, Formulario As New Configuracion
             Formulario.Show()
             Assert.True(Formulario.CheckPedirUsuario.Checked)
             Assert.Equal("A", Formulario.TextSerie.Text)
@@ -577,7 +489,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
             Dibujo.Save(Imagen, Drawing.Imaging.ImageFormat.Bmp)
         End Using
         Dim Personal As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
-        Using Pantalla As New UsuarioConDialogos, Formulario As New Configuracion
+        Using Pantalla As New Usuario, Formulario As New Configuracion
             Formulario.Show()
             Formulario.TabConf.SelectedTab = Formulario.TabParametros
             ' The ticket printer: the printer dialog lists CUPS' PDF printer; it is saved at once.

@@ -12,6 +12,7 @@ Public Class Usuario
     Public ReadOnly Mensajes As New List(Of String)
     Public Respuesta As DialogResult = DialogResult.Yes
     Private ReadOnly Acciones As New Dictionary(Of Type, Action(Of Form))
+    Private ReadOnly AccionesPorPrueba As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
     Private WithEvents Reloj As New Timer With {.Interval = 50}
     Private Fallo As Exception
 
@@ -21,6 +22,15 @@ Public Class Usuario
 
     Public Sub AlAbrirse(Of T As Form)(ByVal Accion As Action(Of T))
         Acciones(GetType(T)) = Sub(f As Form) Accion(DirectCast(f, T))
+    End Sub
+
+    ''' <summary>
+    ''' The next window that Cumple is worked with Accion, which closes it with the window's own
+    ''' buttons: for the windows a type does not tell apart (Mono's file, folder and printer
+    ''' dialogs are all its internal DialogForm; an InputBox is a plain Form).
+    ''' </summary>
+    Public Sub AlAbrirse(ByVal Cumple As Func(Of Form, Boolean), ByVal Accion As Action(Of Form))
+        AccionesPorPrueba.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(Cumple, Accion))
     End Sub
 
     Private Sub Reloj_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Reloj.Tick
@@ -38,6 +48,16 @@ Public Class Usuario
                     Fallo = ex
                 End Try
                 Ventana.Close()
+            Else
+                Dim Par = AccionesPorPrueba.FirstOrDefault(Function(p) p.Key.Invoke(Ventana))
+                If Par.Value Is Nothing Then Continue For
+                AccionesPorPrueba.Remove(Par)
+                Try
+                    Par.Value.Invoke(Ventana)
+                Catch ex As Exception
+                    Fallo = ex
+                    Ventana.DialogResult = DialogResult.Cancel
+                End Try
             End If
         Next
     End Sub
