@@ -32,11 +32,6 @@ Public Class AlbaranesDocumentoTests
         Principal.Dispose()
     End Sub
 
-    ''' <summary>A key typed into a control, as the keyboard hands it to the KeyPress handlers.</summary>
-    Private Shared Sub Teclear(ByVal Control As Control, ByVal Tecla As Char)
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Control, {New KeyPressEventArgs(Tecla)})
-    End Sub
-
     ''' <summary>A mouse click on a control (a check box ticks or unticks first), or its focus leaving.</summary>
     Private Shared Sub Lanzar(ByVal Control As Control, ByVal Evento As String)
         GetType(Control).GetMethod(Evento, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Control, {EventArgs.Empty})

@@ -30,11 +30,6 @@ Public Class AlbaranesLineasTests
         Principal.Dispose()
     End Sub
 
-    ''' <summary>A key typed into a box, as the keyboard raises it.</summary>
-    Private Shared Sub Teclear(ByVal Caja As Control, ByVal Tecla As Char)
-        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Caja, {New KeyPressEventArgs(Tecla)})
-    End Sub
-
     ''' <summary>New note of the kind chosen in DialogAlbaran, for client 1, saved.</summary>
     Private Sub NuevoAlbaran(ByVal Sergas As Boolean)
         Using U As New Usuario

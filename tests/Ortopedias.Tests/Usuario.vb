@@ -77,3 +77,10 @@ Public Class Usuario
         If Fallo IsNot Nothing Then Throw New Exception("Fallo en una ventana", Fallo)
     End Sub
 End Class
+
+Public Module Teclado
+    ''' <summary>A key typed into a control, as the keyboard hands it to the KeyPress handlers.</summary>
+    Public Sub Teclear(ByVal Control As Control, ByVal Tecla As Char)
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Control, {New KeyPressEventArgs(Tecla)})
+    End Sub
+End Module
