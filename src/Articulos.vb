@@ -131,15 +131,6 @@ Public Class Articulos
     End Sub
 
     ''' <summary>
-    ''' The code in front of " - " in a family or section item; 0 when there is none.
-    ''' </summary>
-    Private Function CodigoCombo(ByVal Combo As ComboBox) As Integer
-        Dim Texto As String = Trim(Split(Combo.Text & " - ", " - ")(0))
-        If IsNumeric(Texto) Then Return CInt(Texto)
-        Return 0
-    End Function
-
-    ''' <summary>
     ''' Selects the item of the given code, or none when the code is not in the list.
     ''' </summary>
     Private Sub SeleccionarCodigo(ByVal Combo As ComboBox, ByVal Codigo As String)
@@ -156,14 +147,6 @@ Public Class Articulos
     Private Sub ComboIva_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboIva.Click
         CargarIvas()
     End Sub
-
-    ''' <summary>
-    ''' Text of a price or quantity box as a number; what is not a number counts as 0.
-    ''' </summary>
-    Private Function Numero(ByVal Texto As String) As Double
-        If IsNumeric(Texto) Then Return CDbl(Texto)
-        Return 0
-    End Function
 
     ''' <summary>
     ''' With "% de beneficio asociado al PVD" (Configuracion, bit 32) the price is the cost plus

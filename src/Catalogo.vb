@@ -95,7 +95,7 @@ Public Class Catalogo
         End Try
     End Sub
 
-    ' Items are "01 - NAME"; FamiliaElegida reads the code back.
+    ' Items are "01 - NAME"; CodigoCombo reads the code back.
     Private Sub CargarFamilias()
         ComboFamilia.Items.Clear()
         Sql = "SELECT codigofamilia, familia FROM FamiliasCatalogo2013 ORDER BY codigofamilia"
@@ -107,12 +107,6 @@ Public Class Catalogo
         DataReaderCatalogo.Close()
     End Sub
 
-    Private Function FamiliaElegida() As Integer
-        Dim Texto As String = Trim(Split(ComboFamilia.Text & " - ", " - ")(0))
-        If IsNumeric(Texto) Then Return CInt(Texto)
-        Return 0
-    End Function
-
     Private Sub SeleccionarFamilia(ByVal Codigo As String)
         ComboFamilia.SelectedIndex = -1
         If Not IsNumeric(Codigo) Then Exit Sub
@@ -123,14 +117,6 @@ Public Class Catalogo
             End If
         Next
     End Sub
-
-    ''' <summary>
-    ''' Text of an amount box as a number; what is not a number counts as 0.
-    ''' </summary>
-    Private Function Numero(ByVal Texto As String) As Double
-        If IsNumeric(Texto) Then Return CDbl(Texto)
-        Return 0
-    End Function
 
     Private Sub ComboIva_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboIva.Click
         CargarIvas()
@@ -216,7 +202,7 @@ Public Class Catalogo
         Dim Existe As Boolean = CInt(Comando.ExecuteScalar.ToString) = 1
         Comando.Parameters.Clear()
 
-        Dim Valores As Object() = {TextArticulo.Text, TextDescripcion.Text, FamiliaElegida(), CInt(Numero(ComboIva.Text)), _
+        Dim Valores As Object() = {TextArticulo.Text, TextDescripcion.Text, CodigoCombo(ComboFamilia), CInt(Numero(ComboIva.Text)), _
                                    Numero(TextAporteSergas.Text), Numero(TextAporteUsuario.Text), CInt(Numero(TextDuracion.Text)), _
                                    TextAdaptacion.Text, ComboTejidoPlano.Text}
         If Existe Then

@@ -753,11 +753,7 @@ Public Class Clientes
             Dim Cocello As String
             Cocello = CStr(DataReader("concello"))
 
-            ' The concello's own area is selected first: that refills ComboConcellos through
-            ' SelectedIndexChanged with the area's concellos, so its text is set only afterwards.
-            Dim AreaConcello As String = BuscarAreaConcello(Cocello)
-            If ComboArea.FindString(Microsoft.VisualBasic.Left(AreaConcello, 2)) >= 0 Then ComboArea.SelectedIndex = ComboArea.FindString(Microsoft.VisualBasic.Left(AreaConcello, 2))
-            ComboConcellos.Text = AreaConcello
+            SeleccionarConcello(Cocello)
 
             ' Banco y minusvalia
             TextBanco.Text = DataReader("banco")
@@ -827,11 +823,7 @@ Public Class Clientes
         Dim Cocello As String
         Cocello = CStr(DataGridClientes.Item(DataGridClientes.CurrentRowIndex, 17))
 
-        ' Same selection of the concello's area as in BuscarCliente, and for the same reason the
-        ' concello's text comes after it.
-        Dim AreaConcello As String = BuscarAreaConcello(Cocello)
-        If ComboArea.FindString(Microsoft.VisualBasic.Left(AreaConcello, 2)) >= 0 Then ComboArea.SelectedIndex = ComboArea.FindString(Microsoft.VisualBasic.Left(AreaConcello, 2))
-        ComboConcellos.Text = AreaConcello
+        SeleccionarConcello(Cocello)
 
         ' Banco y minusvalia
         TextBanco.Text = DataGridClientes.Item(DataGridClientes.CurrentRowIndex, 18)
@@ -1050,6 +1042,15 @@ Public Class Clientes
         Else
             MsgBox("Error, los dos códigos deben ser numéricos.")
         End If
+    End Sub
+
+    Private Sub SeleccionarConcello(ByVal Cocello As String)
+        ' The concello's own area is selected first: that refills ComboConcellos through
+        ' SelectedIndexChanged with the area's concellos, so its text is set only afterwards.
+        Dim AreaConcello As String = BuscarAreaConcello(Cocello)
+        Dim IndiceArea As Integer = ComboArea.FindString(Microsoft.VisualBasic.Left(AreaConcello, 2))
+        If IndiceArea >= 0 Then ComboArea.SelectedIndex = IndiceArea
+        ComboConcellos.Text = AreaConcello
     End Sub
 
 End Class

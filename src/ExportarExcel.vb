@@ -14,8 +14,7 @@ Public Class ExportarExcel
 
     Private Sub ExportarExcel_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        TextFechaDesde.Text = Format(DateSerial(Now.Year, Now.Month, 1), "dd/MM/yyyy")
-        TextFechaHasta.Text = Format(Now.Date, "dd/MM/yyyy")
+        ComprobarFechas()
 
     End Sub
 
@@ -58,6 +57,7 @@ Public Class ExportarExcel
         Dim Linea, Numero, Fecha As String
         Dim Bases(), Ivas() As Double
         Dim Total As Double
+        Dim Posicion As Integer
         Dim DataReaderIva, DataReaderFacturas, DataReaderLineas As OleDbDataReader
         Dim ComandoLineas As OleDbCommand
 
@@ -118,9 +118,10 @@ Public Class ExportarExcel
             ComandoLineas.Parameters.AddWithValue("@indicealbaran", DataReaderFacturas("indice"))
             DataReaderLineas = ComandoLineas.ExecuteReader
             While DataReaderLineas.Read
-                If Tipos.IndexOf(CInt(DataReaderLineas(0))) >= 0 Then
-                    Bases(Tipos.IndexOf(CInt(DataReaderLineas(0)))) = CDbl(DataReaderLineas(1))
-                    Ivas(Tipos.IndexOf(CInt(DataReaderLineas(0)))) = CDbl(DataReaderLineas(2))
+                Posicion = Tipos.IndexOf(CInt(DataReaderLineas(0)))
+                If Posicion >= 0 Then
+                    Bases(Posicion) = CDbl(DataReaderLineas(1))
+                    Ivas(Posicion) = CDbl(DataReaderLineas(2))
                 End If
                 Total = Total + CDbl(DataReaderLineas(3))
             End While

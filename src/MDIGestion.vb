@@ -124,21 +124,22 @@ Public Class MDIGestion
 
 
         'comprobar si existe la carpeta para el sergasPDF
-        Dim DI As New DirectoryInfo(Path.GetPathRoot(Application.StartupPath) & "Caldavex")
-        Dim DI2 As New DirectoryInfo(Path.GetPathRoot(Application.StartupPath) & "Caldavex\SergasPDF")
+        Dim Caldavex As String = Path.GetPathRoot(Application.StartupPath) & "Caldavex"
+        Dim DI As New DirectoryInfo(Caldavex)
+        Dim DI2 As New DirectoryInfo(Caldavex & "\SergasPDF")
         If Not DI.Exists Then
             Try
-                Directory.CreateDirectory(Path.GetPathRoot(Application.StartupPath) & "Caldavex")
+                Directory.CreateDirectory(Caldavex)
             Catch ex As Exception
                 MsgBox("Advertencia. Falta la carpeta 'C:\Caldavex'.")
             End Try
         End If
         If Not DI2.Exists Then
             Try
-                Directory.CreateDirectory(Path.GetPathRoot(Application.StartupPath) & "Caldavex\SergasPDF")
-                File.Copy(Application.StartupPath & "\endoso.pdf", Path.GetPathRoot(Application.StartupPath) & "Caldavex\SergasPDF\endoso.pdf")
-                File.Copy(Application.StartupPath & "\reintegro.pdf", Path.GetPathRoot(Application.StartupPath) & "Caldavex\SergasPDF\reintegro.pdf")
-                File.Copy(Application.StartupPath & "\representa.pdf", Path.GetPathRoot(Application.StartupPath) & "Caldavex\SergasPDF\representa.pdf")
+                Directory.CreateDirectory(Caldavex & "\SergasPDF")
+                File.Copy(Application.StartupPath & "\endoso.pdf", Caldavex & "\SergasPDF\endoso.pdf")
+                File.Copy(Application.StartupPath & "\reintegro.pdf", Caldavex & "\SergasPDF\reintegro.pdf")
+                File.Copy(Application.StartupPath & "\representa.pdf", Caldavex & "\SergasPDF\representa.pdf")
             Catch ex As Exception
                 MsgBox("Advertencia. Falta la carpeta 'C:\Caldavex\SergasPDF' o alguno de los archivos que contiene.")
             End Try

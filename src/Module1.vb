@@ -589,6 +589,23 @@ Module Module1
 
     End Function
 
+    ''' <summary>
+    ''' The code in front of " - " in a family or section item; 0 when there is none.
+    ''' </summary>
+    Public Function CodigoCombo(ByVal Combo As ComboBox) As Integer
+        Dim Texto As String = Trim(Split(Combo.Text & " - ", " - ")(0))
+        If IsNumeric(Texto) Then Return CInt(Texto)
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Text of a price or quantity box as a number; what is not a number counts as 0.
+    ''' </summary>
+    Public Function Numero(ByVal Texto As String) As Double
+        If IsNumeric(Texto) Then Return CDbl(Texto)
+        Return 0
+    End Function
+
     Public Structure ColumnaGrid
         Dim NombreCampo As String
         Dim AnchoCampo As Short

@@ -647,7 +647,7 @@ Module Tablas
         Dim Existentes As List(Of String)
         Dim Copiadas As New List(Of Integer)
         Dim Filas As New List(Of Object())
-        Dim Lista As String = "", Marcas As String = ""
+        Dim Lista As String = ""
         Dim miComando As OleDbCommand
         Dim miDReader As OleDbDataReader
 
@@ -658,16 +658,9 @@ Module Tablas
         If Existentes IsNot Nothing Then
             With Tabla.CamposTabla
                 For i As Integer = 0 To UBound(.Campo)
-                    If Existentes.Contains(LCase(.Campo(i))) Then
-                        Copiadas.Add(i)
-                        If Lista <> "" Then
-                            Lista = Lista & ", "
-                            Marcas = Marcas & ", "
-                        End If
-                        Lista = Lista & .Campo(i)
-                        Marcas = Marcas & "?"
-                    End If
+                    If Existentes.Contains(LCase(.Campo(i))) Then Copiadas.Add(i)
                 Next
+                Lista = String.Join(", ", Copiadas.Select(Function(k) Tabla.CamposTabla.Campo(k)))
             End With
 
             ' Copia de las filas
@@ -691,8 +684,9 @@ Module Tablas
         CrearTabla(Tabla)
 
         ' Vuelta de las filas; un NULL en una columna con valor por defecto toma ese valor.
+        miComando = New OleDbCommand("INSERT INTO " & Tabla.NombreTabla & " (" & Lista & ") VALUES (" & String.Join(", ", Enumerable.Repeat("?", Copiadas.Count)) & ")", ConexionSql)
         For Each Fila As Object() In Filas
-            miComando = New OleDbCommand("INSERT INTO " & Tabla.NombreTabla & " (" & Lista & ") VALUES (" & Marcas & ")", ConexionSql)
+            miComando.Parameters.Clear()
             For j As Integer = 0 To Copiadas.Count - 1
                 If IsDBNull(Fila(j)) And Tabla.CamposTabla.Valor(Copiadas(j)) IsNot Nothing Then
                     miComando.Parameters.AddWithValue("@p" & j, ValorPorDefecto(Tabla.CamposTabla, Copiadas(j)))
@@ -701,8 +695,8 @@ Module Tablas
                 End If
             Next
             miComando.ExecuteNonQuery()
-            miComando.Dispose()
         Next
+        miComando.Dispose()
 
         ' Filas de Grids de la tabla
         If LCase(Tabla.NombreTabla) = "grids" Then
@@ -778,7 +772,6 @@ Module Tablas
 
     Private Function CerrarLista() As ListaTablas()
         NuevaTabla(Nothing)
-        TablaActual = New ListaTablas
         Return TablasDefinidas.ToArray()
     End Function
 
@@ -788,12 +781,9 @@ Module Tablas
     ''' valor por defecto sin comillas, o Nothing.
     ''' </summary>
     Private Sub Campo(ByVal Nombre As String, ByVal Tipo As String, Optional ByVal Valor As String = Nothing, Optional ByVal Clave As Boolean = False)
-        Dim n As Integer = NumeroColumnas()
+        Dim n As Integer = NuevaColumna(Nombre)
 
         With TablaActual.CamposTabla
-            ReDim Preserve .Campo(n), .Tipo(n), .Clave(n), .Nulo(n), .Autom(n), .Valor(n), .Posicion(n), .Ancho(n), .Actualizado(n)
-            .Campo(n) = Nombre
-            .Posicion(n) = n + 1
             .Clave(n) = Clave
             .Valor(n) = Valor
             .Autom(n) = (Tipo = "COUNTER")
@@ -809,7 +799,6 @@ Module Tablas
             Else
                 .Nulo(n) = "NULL"
             End If
-            .Actualizado(n) = False
         End With
     End Sub
 
@@ -818,20 +807,25 @@ Module Tablas
     ''' </summary>
     Private Sub Columnas(ByVal Ancho As Byte, ByVal ParamArray Nombres() As String)
         For Each Nombre As String In Nombres
-            Dim n As Integer = NumeroColumnas()
-            With TablaActual.CamposTabla
-                ReDim Preserve .Campo(n), .Tipo(n), .Clave(n), .Nulo(n), .Autom(n), .Valor(n), .Posicion(n), .Ancho(n), .Actualizado(n)
-                .Campo(n) = Nombre
-                .Posicion(n) = n
-                .Ancho(n) = Ancho
-                .Actualizado(n) = False
-            End With
+            Dim n As Integer = NuevaColumna(Nombre)
+            TablaActual.CamposTabla.Ancho(n) = Ancho
         Next
     End Sub
 
-    Private Function NumeroColumnas() As Integer
-        If TablaActual.CamposTabla.Campo Is Nothing Then Return 0
-        Return TablaActual.CamposTabla.Campo.Length
+    ''' <summary>
+    ''' Añade a la tabla en definición una columna de nombre Nombre y devuelve su índice.
+    ''' </summary>
+    Private Function NuevaColumna(ByVal Nombre As String) As Integer
+        Dim n As Integer = 0
+        If TablaActual.CamposTabla.Campo IsNot Nothing Then n = TablaActual.CamposTabla.Campo.Length
+
+        With TablaActual.CamposTabla
+            ReDim Preserve .Campo(n), .Tipo(n), .Clave(n), .Nulo(n), .Autom(n), .Valor(n), .Posicion(n), .Ancho(n), .Actualizado(n)
+            .Campo(n) = Nombre
+            .Posicion(n) = n + 1
+            .Actualizado(n) = False
+        End With
+        Return n
     End Function
 
 End Module

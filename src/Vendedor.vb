@@ -322,17 +322,8 @@ Public Class Vendedor
             TextCif.Text = DataGridVendedor.Item(DataGridVendedor.CurrentRowIndex, 4).ToString
             TextNombreTecnico.Text = DataGridVendedor.Item(DataGridVendedor.CurrentRowIndex, 6).ToString
 
-            ' Un valor que CBool no lee, como una celda vacía, cuenta como no marcado.
-            Try
-                CheckTecnico.Checked = CBool(DataGridVendedor.Item(DataGridVendedor.CurrentRowIndex, 5).ToString)
-            Catch
-                CheckTecnico.Checked = False
-            End Try
-            Try
-                CheckBaja.Checked = CBool(DataGridVendedor.Item(DataGridVendedor.CurrentRowIndex, 7).ToString)
-            Catch
-                CheckBaja.Checked = False
-            End Try
+            CheckTecnico.Checked = ChequearCampo(DataGridVendedor.Item(DataGridVendedor.CurrentRowIndex, 5).ToString)
+            CheckBaja.Checked = ChequearCampo(DataGridVendedor.Item(DataGridVendedor.CurrentRowIndex, 7).ToString)
         End If
 
     End Sub
