@@ -1,8 +1,10 @@
 ' Stand-in for the Access database engine over SQLite, for Mono: the Access SQL dialect and the
-' Access data types. TraducirSql turns Access SQL into SQLite SQL; TraducirDdl turns Access DDL
-' into SQLite DDL with the column types that TipoDeColumna reads back; Convertir converts values
-' as Access does under the current culture; Registrar adds the functions and collations that the
-' translated SQL and the tables' triggers use to every new SQLite connection.
+' Access data types. Trocear splits a statement into tokens; TraducirSql turns the tokens of Access
+' SQL into SQLite SQL; TraducirDdl turns those of Access DDL into SQLite DDL with the column types
+' that TipoDeColumna reads back; Convertir converts values as Access does under the current
+' culture; Registrar adds the functions and collations that the translated SQL and the tables'
+' triggers use to every new SQLite connection.
+Imports System.Collections.Concurrent
 Imports System.Collections.Generic
 Imports System.Globalization
 Imports System.Text
@@ -133,11 +135,11 @@ Namespace Global.System.Data.OleDb
         Private ReadOnly Comparaciones As String() = {"=", "<>", "<", ">", "<=", ">=", "!="}
 
         ''' <summary>
-        ''' Translates one Access statement. Each parameter marker (?, @name) becomes @p1, @p2... in
-        ''' order of appearance; NumParametros tells how many.
+        ''' Translates one Access statement from its tokens (Trocear), which it changes. Each
+        ''' parameter marker (?, @name) becomes @p1, @p2... in order of appearance; NumParametros
+        ''' tells how many.
         ''' </summary>
-        Friend Function TraducirSql(ByVal sql As String, ByRef NumParametros As Integer) As String
-            Dim f As List(Of Ficha) = Trocear(sql)
+        Friend Function TraducirSql(ByVal f As List(Of Ficha), ByRef NumParametros As Integer) As String
             Dim limite As String = Nothing
             NumParametros = 0
             Dim k As Integer = 0
@@ -150,7 +152,7 @@ Namespace Global.System.Data.OleDb
                         NumParametros += 1
                         t.Texto = "@p" & NumParametros
                     Case Clase.Fecha
-                        t.Texto = Cadena(LiteralFecha(t.Texto).ToString(FormatoFecha, CultureInfo.InvariantCulture))
+                        t.Texto = CadenaFecha(t.Texto)
                         t.Tipo = Clase.Cadena
                     Case Clase.Palabra
                         Dim llamada As Boolean = siguiente IsNot Nothing AndAlso siguiente.Texto = "("
@@ -305,6 +307,11 @@ Namespace Global.System.Data.OleDb
             Throw New OleDbException("Syntax error in date in query expression '#" & texto & "#'.", "3075")
         End Function
 
+        ''' <summary>A #...# literal as a SQLite text literal in the stored date form.</summary>
+        Private Function CadenaFecha(ByVal texto As String) As String
+            Return Cadena(LiteralFecha(texto).ToString(FormatoFecha, CultureInfo.InvariantCulture))
+        End Function
+
         Private Function FechaValida(ByVal anio As Integer, ByVal mes As Integer, ByVal dia As Integer, ByRef fecha As DateTime) As Boolean
             If anio < 1 OrElse anio > 9999 OrElse mes < 1 OrElse mes > 12 OrElse dia < 1 OrElse dia > DateTime.DaysInMonth(anio, mes) Then Return False
             fecha = New DateTime(anio, mes, dia)
@@ -316,10 +323,10 @@ Namespace Global.System.Data.OleDb
         ''' <summary>
         ''' CREATE TABLE and ALTER TABLE ... ADD [COLUMN] in Access form into SQLite's, with the column
         ''' types stored as LONG, SMALLINT, TINYINT, DOUBLE, CURRENCY, VARCHAR(n), LONGTEXT, YESNO and
-        ''' DATETIME (AutoNumber: INTEGER PRIMARY KEY). Other statements: Nothing.
+        ''' DATETIME (AutoNumber: INTEGER PRIMARY KEY). Other statements: Nothing. It takes the
+        ''' statement's tokens (Trocear) and leaves them unchanged, for TraducirSql when it is no DDL.
         ''' </summary>
-        Friend Function TraducirDdl(ByVal sql As String, ByRef Tabla As String) As String
-            Dim f As List(Of Ficha) = Trocear(sql)
+        Friend Function TraducirDdl(ByVal f As List(Of Ficha), ByRef Tabla As String) As String
             If f.Count < 4 OrElse Not f(1).Es("TABLE") OrElse Not (f(0).Es("CREATE") OrElse f(0).Es("ALTER")) Then Return Nothing
             Tabla = f(2).Texto.Trim("["c, "]"c)
             If f(0).Es("ALTER") Then
@@ -379,7 +386,7 @@ Namespace Global.System.Data.OleDb
                     Dim texto As String = v.Texto
                     If v.Es("True") Then texto = "-1"
                     If v.Es("False") Then texto = "0"
-                    If v.Tipo = Clase.Fecha Then texto = Cadena(LiteralFecha(v.Texto).ToString(FormatoFecha, CultureInfo.InvariantCulture))
+                    If v.Tipo = Clase.Fecha Then texto = CadenaFecha(v.Texto)
                     If v.Texto = "-" AndAlso k + 2 < p.Count Then
                         texto = "-" & p(k + 2).Texto
                         k += 1
@@ -444,14 +451,14 @@ Namespace Global.System.Data.OleDb
                 Using r As SqliteDataReader = cmd.ExecuteReader()
                     While r.Read()
                         Dim tipo As Type = TipoDeColumna(r.GetString(2))
-                        If tipo IsNot Nothing AndAlso tipo IsNot GetType(String) AndAlso Not (r.GetInt32(5) > 0 AndAlso r.GetString(2).ToUpperInvariant = "INTEGER") Then
+                        If tipo IsNot Nothing AndAlso tipo IsNot GetType(String) Then
                             Dim col As String = """" & r.GetString(1).Replace("""", """""") & """"
                             columnas.Add(col & "=acc_valor(" & col & "," & Cadena(r.GetString(2)) & ")")
                         End If
                     End While
                 End Using
                 Dim t As String = """" & tabla.Replace("""", """""") & """"
-                Dim sql As String = "DROP TRIGGER IF EXISTS ""acc_ins_" & tabla & """; DROP TRIGGER IF EXISTS ""acc_upd_" & tabla & """;"
+                Dim sql As String = QuitarDisparadores(tabla)
                 If columnas.Count > 0 Then
                     Dim cuerpo As String = " BEGIN UPDATE " & t & " SET " & String.Join(", ", columnas) & " WHERE rowid=NEW.rowid; END;"
                     sql &= " CREATE TRIGGER ""acc_ins_" & tabla & """ AFTER INSERT ON " & t & cuerpo &
@@ -461,6 +468,11 @@ Namespace Global.System.Data.OleDb
                 cmd.ExecuteNonQuery()
             End Using
         End Sub
+
+        ''' <summary>The SQL that drops the table's two triggers (see RehacerDisparadores).</summary>
+        Friend Function QuitarDisparadores(ByVal tabla As String) As String
+            Return "DROP TRIGGER IF EXISTS ""acc_ins_" & tabla & """; DROP TRIGGER IF EXISTS ""acc_upd_" & tabla & """;"
+        End Function
 
         ' ---------------------------------------------------------------- types and values
 
@@ -582,7 +594,14 @@ Namespace Global.System.Data.OleDb
             Return s
         End Function
 
+        ''' <summary>The regex of each LIKE pattern met, built once.</summary>
+        Private ReadOnly PatronesComo As New ConcurrentDictionary(Of String, Regex)
+
         Friend Function Como(ByVal patron As String, ByVal texto As String) As Boolean
+            Return PatronesComo.GetOrAdd(patron, AddressOf RegexComo).IsMatch(Plegar(texto))
+        End Function
+
+        Private Function RegexComo(ByVal patron As String) As Regex
             Dim p As String = Plegar(patron)
             Dim re As New StringBuilder("^")
             Dim k As Integer = 0
@@ -603,12 +622,19 @@ Namespace Global.System.Data.OleDb
                 End If
                 k += 1
             End While
-            Return Regex.IsMatch(Plegar(texto), re.Append("$").ToString, RegexOptions.Singleline)
+            Return New Regex(re.Append("$").ToString, RegexOptions.Singleline)
         End Function
 
         Private Function Fecha(ByVal v As Object) As Object
             If v Is Nothing OrElse v Is DBNull.Value Then Return Nothing
             Return Convertir(v, GetType(DateTime))
+        End Function
+
+        ''' <summary>A part of a value read once as a date (YEAR, MONTH); NULL gives NULL.</summary>
+        Private Function ParteFecha(ByVal v As Object, ByVal parte As Func(Of DateTime, Integer)) As Object
+            Dim d As Object = Fecha(v)
+            If d Is Nothing Then Return Nothing
+            Return parte(CDate(d))
         End Function
 
         Friend Sub Registrar(ByVal cnx As SqliteConnection)
@@ -619,8 +645,8 @@ Namespace Global.System.Data.OleDb
             cnx.CreateFunction(Of String, String, Object)("like",
                 Function(p, t) If(p Is Nothing OrElse t Is Nothing, Nothing, CObj(If(Como(p, t), 1L, 0L))), True)
             cnx.CreateFunction(Of Object, Long)("acc_esnulo", Function(v) If(v Is Nothing OrElse v Is DBNull.Value, -1L, 0L), True)
-            cnx.CreateFunction(Of Object, Object)("year", Function(v) If(Fecha(v) Is Nothing, Nothing, CObj(CDate(Fecha(v)).Year)), True)
-            cnx.CreateFunction(Of Object, Object)("month", Function(v) If(Fecha(v) Is Nothing, Nothing, CObj(CDate(Fecha(v)).Month)), True)
+            cnx.CreateFunction(Of Object, Object)("year", Function(v) ParteFecha(v, Function(d) d.Year), True)
+            cnx.CreateFunction(Of Object, Object)("month", Function(v) ParteFecha(v, Function(d) d.Month), True)
             Using cmd As SqliteCommand = cnx.CreateCommand()
                 cmd.CommandText = "PRAGMA busy_timeout=30000"
                 cmd.ExecuteNonQuery()

@@ -196,20 +196,21 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ''' <summary>
-        ''' Runs the statement on SQLite: DDL through TraducirDdl, anything else through TraducirSql,
-        ''' with the parameters bound by position whatever their names.
+        ''' Runs the statement on SQLite: tokenized once, DDL through TraducirDdl, anything else
+        ''' through TraducirSql, with the parameters bound by position whatever their names.
         ''' </summary>
         Private Function Ejecutar(Of T)(ByVal accion As Func(Of SqliteCommand, T)) As T
             Dim cnx As SqliteConnection = If(_conexion, New OleDbConnection).Sqlite
             Try
                 Using cmd As SqliteCommand = cnx.CreateCommand()
                     cmd.CommandTimeout = CommandTimeout
+                    Dim fichas As List(Of MotorAccess.Ficha) = MotorAccess.Trocear(If(CommandText, ""))
                     Dim tabla As String = Nothing
-                    Dim ddl As String = MotorAccess.TraducirDdl(If(CommandText, ""), tabla)
+                    Dim ddl As String = MotorAccess.TraducirDdl(fichas, tabla)
                     If ddl IsNot Nothing Then
                         ' An ALTER TABLE must not meet the table's own triggers; they are remade after.
                         If ddl.StartsWith("ALTER", StringComparison.OrdinalIgnoreCase) Then
-                            cmd.CommandText = "DROP TRIGGER IF EXISTS ""acc_ins_" & tabla & """; DROP TRIGGER IF EXISTS ""acc_upd_" & tabla & """;"
+                            cmd.CommandText = MotorAccess.QuitarDisparadores(tabla)
                             cmd.ExecuteNonQuery()
                         End If
                         cmd.CommandText = ddl
@@ -218,7 +219,7 @@ Namespace Global.System.Data.OleDb
                         Return resultado
                     End If
                     Dim n As Integer
-                    cmd.CommandText = MotorAccess.TraducirSql(If(CommandText, ""), n)
+                    cmd.CommandText = MotorAccess.TraducirSql(fichas, n)
                     If n > _parametros.Count Then Throw New OleDbException("No value given for one or more required parameters.", "3061")
                     For k As Integer = 0 To n - 1
                         cmd.Parameters.AddWithValue("@p" & (k + 1), MotorAccess.Guardado(_parametros(k).Value))
@@ -639,12 +640,10 @@ Namespace Global.System.Data.OleDb
         Public ReadOnly Property Message As String
         Public ReadOnly Property Source As String = "Microsoft Access Database Engine"
         Public ReadOnly Property SQLState As String
-        Public ReadOnly Property NativeError As Integer
 
         Friend Sub New(ByVal mensaje As String, ByVal estado As String)
             Message = mensaje
             SQLState = estado
-            Integer.TryParse(estado, NativeError)
         End Sub
 
         Public Overrides Function ToString() As String
