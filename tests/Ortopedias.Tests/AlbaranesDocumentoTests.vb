@@ -2,7 +2,6 @@
 ' grid widths. The window is opened from MDIGestion's menu on a database made by the program as on
 ' its first start (BaseDatosPrueba), and driven as a user drives it; what it writes is read back
 ' through the window itself, or through the SQL of the screens that read it.
-Imports System.Reflection
 Imports System.Windows.Forms
 
 Public Class AlbaranesDocumentoTests
@@ -20,6 +19,8 @@ Public Class AlbaranesDocumentoTests
         Ejecutar("INSERT INTO Medicos (codigomedico, medico, centro, ncolegiado) VALUES (12, 'LOPEZ PEREZ', 'CHUS', '1')")
         Ejecutar("INSERT INTO Articulos (codigoarticulo, codigo1, codigo2, codigo3, articulo, precio, codigoiva, stockactual, recuento) VALUES ('000001', '', '', '', 'PLANTILLA', 12.1, 21, 8, True)")
 
+        ' The main window opens the database again in its Load.
+        ConexionSql.Close()
         Principal = New MDIGestion
         Principal.Show()
         Principal.MenuAlbaranesVenta.PerformClick()
@@ -30,11 +31,6 @@ Public Class AlbaranesDocumentoTests
         Formulario.Close()
         Principal.Close()
         Principal.Dispose()
-    End Sub
-
-    ''' <summary>A mouse click on a control (a check box ticks or unticks first), or its focus leaving.</summary>
-    Private Shared Sub Lanzar(ByVal Control As Control, ByVal Evento As String)
-        GetType(Control).GetMethod(Evento, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Control, {EventArgs.Empty})
     End Sub
 
     ''' <summary>
@@ -463,11 +459,11 @@ Public Class AlbaranesDocumentoTests
             Nuevo(Sub(d) d.BotonAlbaran.PerformClick())
             .TextCodigoCliente.Text = "9"
             .BotonGrabar.PerformClick()
-            ' The year is asked in an InputBox (a plain Form under Mono).
-            Abrir(Of Form)(.BotonFacturar, Sub(f)
-                                               f.Controls.OfType(Of TextBox).Single().Text = Anterior.ToString
-                                               f.DialogResult = DialogResult.OK
-                                           End Sub)
+            ' The year is asked in an InputBox.
+            Using U As New Usuario
+                U.ResponderInputBox(Anterior.ToString)
+                .BotonFacturar.PerformClick()
+            End Using
             Assert.Equal("41", .TextFactura.Text)
             Assert.Equal("31/12/" & Anterior, .TextFechaFactura.Text)
         End With

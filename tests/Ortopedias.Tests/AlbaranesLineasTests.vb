@@ -16,6 +16,8 @@ Public Class AlbaranesLineasTests
         Ejecutar("INSERT INTO Clientes (codigocliente, nombre, apellido1, apellido2, cif, formapago, codigoiva) VALUES (1, 'ANA', 'PEREZ', 'LOPEZ', '11111111H', 'CO', 21)")
         Ejecutar("INSERT INTO Articulos (codigoarticulo, articulo, precio, codigoiva, stockactual, stockmaximo, recuento) VALUES ('000123', 'PLANTILLA', 12.1, 21, 10, 100, True)")
         Ejecutar("INSERT INTO Articulos (codigoarticulo, articulo, precio, codigoiva, stockactual, stockmaximo, recuento) VALUES ('000200', 'RODILLERA ARTICULADA', 50, 10, 4, 100, True)")
+        ' The main window opens the database again in its Load.
+        ConexionSql.Close()
         Principal = New MDIGestion
         Principal.Show()
         Principal.MenuAlbaranesVenta.PerformClick()
@@ -67,14 +69,6 @@ Public Class AlbaranesLineasTests
     Private Sub ElegirLinea(ByVal Fila As Integer)
         Ventana.DataGridLineas.CurrentCell = New DataGridCell(Fila, 2)
         Ventana.DataGridLineas.CurrentCell = New DataGridCell(Fila, 3)
-    End Sub
-
-    ''' <summary>Answers the next InputBox (a plain Form under Mono) with the given text and OK.</summary>
-    Private Shared Sub ResponderInputBox(ByVal U As Usuario, ByVal Texto As String)
-        U.AlAbrirse(Of Form)(Sub(f)
-                                 f.Controls.OfType(Of TextBox).Single.Text = Texto
-                                 f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
-                             End Sub)
     End Sub
 
     Private Shared Function Stock(ByVal Codigo As String) As Double
@@ -170,11 +164,11 @@ Public Class AlbaranesLineasTests
             Assert.Equal("26,5000", Ventana.LabelTOC.Text)
             ' The live totals as the price is typed.
             Ventana.TextPVP.Text = "130"
-            GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ventana.TextPVP, {New KeyEventArgs(Keys.D0)})
+            Lanzar(Ventana.TextPVP, "OnKeyUp", New KeyEventArgs(Keys.D0))
             Assert.Equal("118,1818", Ventana.TextBase.Text)
             Assert.Equal("30,0000", Ventana.LabelTOC.Text)
             Ventana.TextUnidades.Text = "1"
-            ResponderInputBox(U, "8400000000001")
+            U.ResponderInputBox("8400000000001")
             Ventana.BotonGrabar.PerformClick()
         End Using
         Assert.Equal(5.0, Stock("000300"))
@@ -187,7 +181,7 @@ Public Class AlbaranesLineasTests
         Using U As New Usuario
             ElegirLinea(0)
             Assert.True(Ventana.BotonBarras.Visible)
-            ResponderInputBox(U, "200")
+            U.ResponderInputBox("200")
             Ventana.BotonBarras.PerformClick()
         End Using
         Assert.Equal(6.0, Stock("000300"))
@@ -202,7 +196,7 @@ Public Class AlbaranesLineasTests
         NuevoAlbaran(True)
         Using U As New Usuario
             ' No barcode given for the real product.
-            ResponderInputBox(U, "")
+            U.ResponderInputBox("")
             AñadirLinea("SC02", "1")
             ElegirLinea(0)
             Dim Ficha As String = ""
@@ -219,8 +213,8 @@ Public Class AlbaranesLineasTests
         End Using
         Dim Indice As Object = Leer("SELECT indice FROM LineasAlbaran")
         Assert.Equal(Indice, Leer("SELECT indice FROM InformeAlbaranes"))
-        Dim Visor = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Controls.ContainsKey("CR"))
-        Assert.Contains("fichatecnica.rpt", Visor.Controls("CR").Text)
+        Dim Visor = Visores().Single
+        Assert.Contains("fichatecnica.rpt", Visor.Text)
     End Sub
 
     <Fact>

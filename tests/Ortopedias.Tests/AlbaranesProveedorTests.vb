@@ -176,13 +176,7 @@ Public Class AlbaranesProveedorTests
         Assert.Equal("A-4", Leer("SELECT numeracion FROM CabeceraAlbaranProveedor WHERE fechafactura=#" & LeerFecha(Calendario) & "# ORDER BY fechafactura, factura, mifechafactura, mifactura"))
         Dim Numeracion As Object = Leer("SELECT numeracion FROM CabeceraAlbaranProveedor WHERE (year(fechafactura)=" & Calendario.Year & " AND month(fechafactura)=" & Calendario.Month & ") ORDER BY fechafactura, factura, mifechafactura, mifactura")
         Assert.Equal("A-4", Numeracion)
-        Using Comando = ConexionSql.CreateCommand()
-            Comando.CommandText = "INSERT INTO Consulta (numeracion) VALUES (?)"
-            Dim Parametro = Comando.CreateParameter()
-            Parametro.Value = Numeracion.ToString()
-            Comando.Parameters.Add(Parametro)
-            Comando.ExecuteNonQuery()
-        End Using
+        Ejecutar("INSERT INTO Consulta (numeracion) VALUES (?)", Numeracion.ToString())
         Assert.Equal("A-4", Leer("SELECT numeracion FROM Consulta"))
 
         ' Another day finds nothing.

@@ -1,5 +1,7 @@
 ' Articulos and Catalogo driven as a user drives them, with the forms they open (Estadisticas,
-' Ordenar, FichaTecnicaProducto). Each test makes a new program database (BaseDatosPrueba).
+' Ordenar, FichaTecnicaProducto). Each test makes a new program database (BaseDatosPrueba), whose
+' default Configuracion row, as Nueva loads it, turns on automatic article codes (bit 4) and the
+' price from cost plus 20 % (bit 32), and leaves the Sergas stock off.
 Imports System.Windows.Forms
 
 Public Class ArticulosCatalogoTests
@@ -7,10 +9,6 @@ Public Class ArticulosCatalogoTests
 
     Public Sub New()
         BaseDatosPrueba.Nueva()
-        ' The first start wrote the default Configuracion row; read again, it turns on automatic
-        ' article codes (bit 4) and the price from cost plus 20 % (bit 32).
-        CargarParametros()
-        ActualizarStockSergas = False
         VentanasAbiertas = 0
     End Sub
 

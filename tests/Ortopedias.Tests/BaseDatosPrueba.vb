@@ -48,13 +48,18 @@ Public Module BaseDatosPrueba
         File.Delete(Path.Combine(Application.StartupPath, "Opciones.txt"))
         Dim Motor As New Microsoft.Office.Interop.Access.Dao.DBEngine
         Motor.CreateDatabase(Ruta, ";LANGID=0x0409;CP=1252;COUNTRY=0", Microsoft.Office.Interop.Access.Dao.DatabaseTypeEnum.dbVersion120).Close()
-        ' The field's own type, so the test names no OleDb type (the test project also sees System.Data's).
-        ConexionSql = Activator.CreateInstance(GetType(Module1).GetField("ConexionSql").FieldType)
-        ConexionSql.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Ruta & ";"
-        ConexionSql.Open()
+        AbrirConexion()
         ActualizarEstructuraTablas(True)
         ComprobarDatosMinimos()
         CargarParametros()
+    End Sub
+
+    ''' <summary>ConexionSql opened on Ortopedias.accdb beside the program, with the program's connection string.</summary>
+    Public Sub AbrirConexion()
+        ' The field's own type, so the test names no OleDb type (the test project also sees System.Data's).
+        ConexionSql = Activator.CreateInstance(GetType(Module1).GetField("ConexionSql").FieldType)
+        ConexionSql.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Ortopedias.accdb;"
+        ConexionSql.Open()
     End Sub
 
     Public Sub Ejecutar(ByVal Sql As String, ByVal ParamArray Valores() As Object)
@@ -67,6 +72,21 @@ Public Module BaseDatosPrueba
         Using Comando = ComandoCon(Sql, Valores)
             Return Comando.ExecuteScalar()
         End Using
+    End Function
+
+    ''' <summary>Every row a query gives, each as its values in column order.</summary>
+    Public Function LeerFilas(ByVal Sql As String, ByVal ParamArray Valores() As Object) As List(Of Object())
+        Dim Filas As New List(Of Object())
+        Using Comando = ComandoCon(Sql, Valores)
+            Using Lector = Comando.ExecuteReader()
+                While Lector.Read()
+                    Dim Fila(Lector.FieldCount - 1) As Object
+                    Lector.GetValues(Fila)
+                    Filas.Add(Fila)
+                End While
+            End Using
+        End Using
+        Return Filas
     End Function
 
     ''' <summary>A command on ConexionSql with its positional parameters.</summary>

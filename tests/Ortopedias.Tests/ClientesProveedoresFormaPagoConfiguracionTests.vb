@@ -31,12 +31,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
     ''' <summary>Text typed in a box: the text, then the KeyUp the form listens to.</summary>
     Private Shared Sub Teclear(ByVal Caja As TextBox, ByVal Texto As String)
         Caja.Text = Texto
-        GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Caja, {New KeyEventArgs(Keys.A)})
-    End Sub
-
-    ''' <summary>A mouse click on a control that has no PerformClick (a check box, a picture).</summary>
-    Private Shared Sub Pulsar(ByVal Objeto As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Objeto, {EventArgs.Empty})
+        Lanzar(Caja, "OnKeyUp", New KeyEventArgs(Keys.A))
     End Sub
 
     ''' <summary>The codes (first column) of the rows a grid shows.</summary>
@@ -189,11 +184,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
             Formulario.Show()
             Formulario.BotonNuevo.PerformClick()
             ' The reader types the card's track into the InputBox, then Enter.
-            Pantalla.AlAbrirse(Function(f) f.Text = "IMPORTAR DATOS TARJETA",
-                               Sub(f)
-                                   Controles(f).OfType(Of TextBox).Single.Text = "%B12345678901GA123456789012XXXXXJUAN¡PEREZ¡LOPEZ "
-                                   Aceptar(f).PerformClick()
-                               End Sub)
+            Pantalla.ResponderInputBox("%B12345678901GA123456789012XXXXXJUAN¡PEREZ¡LOPEZ ")
             Formulario.BotonLector.PerformClick()
             Assert.Equal("JUAN", Formulario.TextNombre.Text)
             Assert.Equal("PEREZ", Formulario.TextApellido1.Text)
@@ -381,7 +372,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
             Formulario.TextCodigo.Text = "VI"
             Formulario.TextFormaPago.Text = "VISA"
             Assert.False(Formulario.ComboBanco.Enabled)
-            Pulsar(Formulario.CheckBanco)
+            Lanzar(Formulario.CheckBanco, "OnClick")
             Assert.True(Formulario.ComboBanco.Enabled)
             Formulario.ComboBanco.SelectedIndex = Formulario.ComboBanco.FindStringExact("0012  ABANCA")
             Formulario.BotonGrabar.PerformClick()
@@ -395,13 +386,13 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
             Assert.True(Formulario.CheckBanco.Checked)
             Assert.Equal("0012  ABANCA", Formulario.ComboBanco.Text)
             Formulario.TextFormaPago.Text = "VISA ORO"
-            Pulsar(Formulario.CheckBanco)
+            Lanzar(Formulario.CheckBanco, "OnClick")
             Assert.False(Formulario.ComboBanco.Enabled)
             Formulario.BotonGrabar.PerformClick()
 
             ' A new one after a bank-paid one starts without a bank.
             Seleccionar(Formulario.DataGridFormaPago, "VI")
-            Pulsar(Formulario.CheckBanco)
+            Lanzar(Formulario.CheckBanco, "OnClick")
             Formulario.BotonNuevo.PerformClick()
             Assert.False(Formulario.CheckBanco.Checked)
             Assert.False(Formulario.ComboBanco.Enabled)
@@ -516,7 +507,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
             ' The logo: a click on the picture, then the image file.
             Formulario.TabConf.SelectedTab = Formulario.TabEmpresa
             Pantalla.AlAbrirse(Function(f) f.Modal AndAlso f.GetType.Name = "DialogForm", Sub(f) ElegirFichero(f, Imagen))
-            Pulsar(Formulario.Logo)
+            Lanzar(Formulario.Logo, "OnClick")
             Assert.NotNull(Formulario.Logo.Image)
 
             Formulario.TextEjercicio.Text = CStr(Now.Year)

@@ -1,52 +1,41 @@
-Imports System.IO
 Imports System.Windows.Forms
-Imports CrystalDecisions.CrystalReports.Engine
-Imports CrystalDecisions.Windows.Forms
 
 ' Imprimir driven as a user does: opened as Albaranes and the Ventas menu open it, boxes ticked or
-' filled, Imprimir pressed. The dialogs it opens with ShowDialog are answered from a timer, as a
+' filled, Imprimir pressed. The dialogs it opens with ShowDialog are answered by Usuario, as a
 ' user would click them; the reports are read back from the viewer windows it opens.
 Public Class ImprimirTests
     Implements IDisposable
 
-    Private ReadOnly Fichero As String = Path.Combine(Path.GetTempPath(), "ImprimirTests" & Guid.NewGuid.ToString("N") & ".accdb")
-    Private WithEvents Respuestas As New Timer With {.Interval = 50}
-
     Public Sub New()
-        Dim Dao As New Microsoft.Office.Interop.Access.Dao.DBEngine
-        Dao.CreateDatabase(Fichero, "")
-        ConexionSql = Activator.CreateInstance(GetType(Module1).GetField("ConexionSql").FieldType)
-        ConexionSql.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Fichero & ";"
-        ConexionSql.Open()
-        ActualizarEstructuraTablas(True)
+        Nueva()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Respuestas.Stop()
         For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList
             Ventana.Close()
         Next
         ConexionSql.Close()
-        File.Delete(Fichero)
     End Sub
 
-    ''' <summary>A user's answers to the dialogs Imprimir opens: blank/data/both, guardian, bank data.</summary>
-    Private Sub Respuestas_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Respuestas.Tick
-        For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList
-            If TypeOf Ventana Is DialogImprimir Then
-                CType(Ventana, DialogImprimir).BotonDatos.PerformClick()
-            ElseIf TypeOf Ventana Is DialogGardador Then
-                CType(Ventana, DialogGardador).BotonGardador.PerformClick()
-            ElseIf TypeOf Ventana Is PedirDatosReintegro Then
-                With CType(Ventana, PedirDatosReintegro)
-                    .TextBic.Text = "CAGLESMMXXX"
-                    .TextBanco.Text = "ABANCA"
-                    .TextCuenta.Text = "ES7620800000000000000000"
-                    .CheckDevolucion.Checked = True
-                    .BotonReintegro.PerformClick()
-                End With
-            End If
-        Next
+    ''' <summary>
+    ''' Imprimir pressed, and a user's answers to the dialogs it opens: blank/data/both, guardian,
+    ''' bank data.
+    ''' </summary>
+    Private Shared Sub PulsarImprimir(ByVal Ventana As Imprimir)
+        Using U As New Usuario
+            U.AlAbrirse(Of DialogImprimir)(Sub(Dialogo) Dialogo.BotonDatos.PerformClick())
+            U.AlAbrirse(Of DialogGardador)(Sub(Dialogo) Dialogo.BotonGardador.PerformClick())
+            U.AlAbrirse(Of PedirDatosReintegro)(Sub(Datos)
+                                                    With Datos
+                                                        .TextBic.Text = "CAGLESMMXXX"
+                                                        .TextBanco.Text = "ABANCA"
+                                                        .TextCuenta.Text = "ES7620800000000000000000"
+                                                        .CheckDevolucion.Checked = True
+                                                        .BotonReintegro.PerformClick()
+                                                    End With
+                                                End Sub)
+            Ventana.BotonImprimir.PerformClick()
+        End Using
     End Sub
 
     Private Function NuevoAlbaran(ByVal Albaran As Long, ByVal Fecha As Date, ByVal Factura As Long, ByVal MiFactura As String, ByVal ReintEndos As Integer) As Long
@@ -56,22 +45,7 @@ Public Class ImprimirTests
     End Function
 
     Private Function Informe() As List(Of Long)
-        Dim Indices As New List(Of Long)
-        Dim Comando = ConexionSql.CreateCommand()
-        Comando.CommandText = "SELECT indicealbaran FROM InformeAlbaranes ORDER BY indice"
-        Dim Lector = Comando.ExecuteReader()
-        Do While Lector.Read()
-            Indices.Add(CLng(Lector(0)))
-        Loop
-        Lector.Close()
-        Return Indices
-    End Function
-
-    ''' <summary>The report documents in the viewer windows open now, in the order they were opened.</summary>
-    Private Function Visores() As List(Of CrystalReportViewer)
-        Return Application.OpenForms.Cast(Of Form) _
-            .Where(Function(Ventana) Ventana.Controls.ContainsKey("CR")) _
-            .Select(Function(Ventana) CType(Ventana.Controls("CR"), CrystalReportViewer)).ToList
+        Return LeerFilas("SELECT indicealbaran FROM InformeAlbaranes ORDER BY indice").Select(Function(Fila) CLng(Fila(0))).ToList
     End Function
 
     Private Function Abrir(ByVal Tag As String) As Imprimir
@@ -95,9 +69,7 @@ Public Class ImprimirTests
         Ventana.CheckFactura.Checked = True
         Ventana.CheckSergas.Checked = True
         Ventana.CheckRepresentacion.Checked = True
-        Respuestas.Start()
-        Ventana.BotonImprimir.PerformClick()
-        Respuestas.Stop()
+        PulsarImprimir(Ventana)
 
         Assert.Equal({Indice}, Informe())
         Dim Informes = Visores()
@@ -126,9 +98,7 @@ Public Class ImprimirTests
         Assert.False(Ventana.CheckRepresentacion.Enabled)
         Ventana.CheckSergas.Checked = True
         Ventana.CheckConforme.Checked = True
-        Respuestas.Start()
-        Ventana.BotonImprimir.PerformClick()
-        Respuestas.Stop()
+        PulsarImprimir(Ventana)
 
         Dim Informes = Visores()
         Assert.Equal(3, Informes.Count)

@@ -31,23 +31,14 @@ Public Class ListadosTests
 
     ''' <summary>The text of the last report window the program opened, which it then closes.</summary>
     Private Shared Function Informe() As String
-        Dim Ventana As Form = Application.OpenForms.Cast(Of Form).Last(Function(f) f.Controls.ContainsKey("CR"))
-        Informe = Ventana.Controls("CR").Text
-        Ventana.Close()
+        Dim Visor = Visores().Last
+        Informe = Visor.Text
+        Visor.FindForm.Close()
     End Function
 
     ''' <summary>The first column of each row a query gives, joined by spaces.</summary>
     Private Shared Function Filas(ByVal Sql As String) As String
-        Dim Valores As New List(Of String)
-        Using Comando = ConexionSql.CreateCommand()
-            Comando.CommandText = Sql
-            Using Lector = Comando.ExecuteReader()
-                While Lector.Read()
-                    Valores.Add(Convert.ToString(Lector(0)))
-                End While
-            End Using
-        End Using
-        Return String.Join(" ", Valores)
+        Return String.Join(" ", LeerFilas(Sql).Select(Function(Fila) Convert.ToString(Fila(0))))
     End Function
 
     ''' <summary>The text the report stand-in shows for a report file in the program's folder and its parameters.</summary>
@@ -94,15 +85,6 @@ Public Class ListadosTests
         Return Vistos
     End Function
 
-    ''' <summary>Answers the InputBox (under Mono a plain Form) with Texto and OK.</summary>
-    Private Shared Sub Responder(ByVal U As Usuario, ByVal Texto As String)
-        U.AlAbrirse(Of Form)(
-            Sub(Caja)
-                Caja.Controls.OfType(Of TextBox).Single.Text = Texto
-                Caja.AcceptButton.PerformClick()
-            End Sub)
-    End Sub
-
     <Fact>
     Public Sub VentasDiarioMensualTrimestralAnualListaLasFacturasOLosAlbaranesDelPeriodoEnOrden()
         Dim Segunda As Long = Cabecera(New Date(2026, 3, 20), 5, 2, New Date(2026, 3, 20), "", Nada)
@@ -143,10 +125,10 @@ Public Class ListadosTests
         Arrancar()
 
         Using U As New Usuario
-            Responder(U, "dos mil")
+            U.ResponderInputBox("dos mil")
             Principal.MenuItem347.PerformClick()
             Assert.Equal("Año no válido.", U.Mensajes.Single.Split("|"c)(0).Trim())
-            Responder(U, "2025")
+            U.ResponderInputBox("2025")
             Principal.MenuItem347.PerformClick()
         End Using
 
@@ -262,7 +244,7 @@ Public Class ListadosTests
         Principal.MenuListaPrecios.PerformClick()
         Vistos.Add(Informe())
         Using U As New Usuario
-            Responder(U, "FAJA")
+            U.ResponderInputBox("FAJA")
             Principal.MenuStockErroneo.PerformClick()
             Vistos.Add(Informe())
             U.AlAbrirse(Of FiltroInformes)(

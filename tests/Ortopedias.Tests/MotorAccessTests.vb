@@ -14,13 +14,8 @@ Public Class MotorAccessTests
     Public Sub New()
         PrepararCarpeta()
         File.Delete(Ruta)
-        ' Under the test host the program's folder is the host's, not the one the build fills.
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Concellos.accdb"), RutaConcellos, True)
         Assert.Equal("", PulsarCrearBaseDeDatos())
-        ' The field's own type, so the test names no OleDb type (the test project also sees System.Data's).
-        ConexionSql = Activator.CreateInstance(GetType(Module1).GetField("ConexionSql").FieldType)
-        ConexionSql.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Ortopedias.accdb;"
-        ConexionSql.Open()
+        AbrirConexion()
         ActualizarStockSergas = False
     End Sub
 

@@ -114,7 +114,7 @@ Public Class SergasHerramientasTests
                         Dim Tabla = CType(Lista.DataGridFechas.DataSource, DataSet).Tables("TablaFechas")
                         Fechas.AddRange(Tabla.Rows.Cast(Of DataRow).Select(Function(Fila) CDate(Fila(0))))
                         Lista.DataGridFechas.CurrentRowIndex = 1
-                        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Lista.DataGridFechas, {EventArgs.Empty})
+                        Lanzar(Lista.DataGridFechas, "OnDoubleClick")
                     End Sub)
                 Ventana.BotonBuscarGenerados.PerformClick()
                 Assert.Equal({New Date(2024, 3, 5), New Date(2024, 2, 1)}, Fechas)
@@ -123,17 +123,9 @@ Public Class SergasHerramientasTests
                 ' The summary of 05/03/2024: its invoices in the report's table, by invoice number.
                 Ventana.TextFechaFactura.Text = "05/03/2024"
                 Ventana.BotonImprimirResumen.PerformClick()
-                Dim Informe As New List(Of Long)
-                Using Comando = ConexionSql.CreateCommand()
-                    Comando.CommandText = "SELECT indice FROM InformeAlbaranes"
-                    Using Lector = Comando.ExecuteReader()
-                        Do While Lector.Read()
-                            Informe.Add(CLng(Lector(0)))
-                        Loop
-                    End Using
-                End Using
+                Dim Informe = LeerFilas("SELECT indice FROM InformeAlbaranes").Select(Function(Fila) CLng(Fila(0))).ToList
                 Assert.Equal({Marzo2, Marzo1}, Informe)
-                Dim Visor = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Controls.ContainsKey("CR")).Controls("CR")
+                Dim Visor = Visores().Single
                 Assert.Contains("resumenSer.rpt", Visor.Text)
                 Assert.Contains("Titulo = RESUMEN DE FACTURAS ENVIADAS AL SERGAS EL DÍA 05/03/2024", Visor.Text)
 
@@ -147,13 +139,10 @@ Public Class SergasHerramientasTests
         Assert.True(CBool(Leer("SELECT enviada FROM CabeceraAlbaran WHERE indice=?", Febrero)))
     End Sub
 
-    ''' <summary>Herramientas > Ejecutar consulta SQL, Texto typed in its InputBox (a plain Form under Mono).</summary>
+    ''' <summary>Herramientas > Ejecutar consulta SQL, Texto typed in its InputBox.</summary>
     Private Function ConsultaSql(ByVal Texto As String) As List(Of String)
         Using U As New Usuario
-            U.AlAbrirse(Of Form)(Sub(Entrada)
-                                     Entrada.Controls.OfType(Of TextBox).Single.Text = Texto
-                                     CType(Entrada.AcceptButton, Button).PerformClick()
-                                 End Sub)
+            U.ResponderInputBox(Texto)
             Principal.MenuEliminarNulos.PerformClick()
             Return U.Mensajes
         End Using

@@ -15,31 +15,6 @@ Public Class StockFechasExportarTests
         ConexionSql.Close()
     End Sub
 
-    ''' <summary>
-    ''' Runs Accion and closes every message box the program shows meanwhile (RevisarStock tells
-    ''' the stock in one after each write). Gives back how many it closed.
-    ''' </summary>
-    Private Shared Function CerrandoMensajes(ByVal Accion As Action) As Integer
-        Dim Cerrados As Integer = 0
-        Dim Reloj As New Timer With {.Interval = 100}
-        AddHandler Reloj.Tick, Sub()
-                                   For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If Ventana.GetType.Name = "MessageBoxForm" Then
-                                           Ventana.Close()
-                                           Cerrados += 1
-                                       End If
-                                   Next
-                               End Sub
-        Reloj.Start()
-        Try
-            Accion()
-        Finally
-            Reloj.Stop()
-            Reloj.Dispose()
-        End Try
-        Return Cerrados
-    End Function
-
     <Fact>
     Public Sub StockGrabaLasUnidadesContadasYApuntaElMovimiento()
         Ejecutar("INSERT INTO Articulos (codigoarticulo, codigo1, articulo, stockactual, stockminimo, stockmaximo, recuento) VALUES ('000123', 'BAR123', 'MULETA', '5', '0', '100', True)")
@@ -55,7 +30,11 @@ Public Class StockFechasExportarTests
             ' Typed by its barcode (codigo1), as at the counter.
             Formulario.TextCodigo.Text = "BAR123"
             Formulario.TextUnidades.Text = "12"
-            Assert.Equal(1, CerrandoMensajes(Sub() Formulario.BotonGrabar.PerformClick()))
+            ' RevisarStock tells the stock in a message box after the write.
+            Using U As New Usuario
+                Formulario.BotonGrabar.PerformClick()
+                Assert.Equal(1, U.Mensajes.Count)
+            End Using
 
             Assert.Equal(12.0, DevolverStock("000123"))
             Assert.Equal(12.0, DevolverStockTotal())
@@ -76,10 +55,16 @@ Public Class StockFechasExportarTests
             Formulario.Show()
             Formulario.TextCodigo.Text = "124"
             Formulario.TextUnidades.Text = "8"
-            Assert.Equal(1, CerrandoMensajes(Sub() Formulario.BotonGrabar.PerformClick()))
+            Using U As New Usuario
+                Formulario.BotonGrabar.PerformClick()
+                Assert.Equal(1, U.Mensajes.Count)
+            End Using
             Formulario.TextCodigo.Text = "123"
             Formulario.TextUnidades.Text = "ocho"
-            Assert.Equal(1, CerrandoMensajes(Sub() Formulario.BotonGrabar.PerformClick()))
+            Using U As New Usuario
+                Formulario.BotonGrabar.PerformClick()
+                Assert.Equal(1, U.Mensajes.Count)
+            End Using
             ' What was typed stays in the boxes to be corrected.
             Assert.Equal("123", Formulario.TextCodigo.Text)
         End Using

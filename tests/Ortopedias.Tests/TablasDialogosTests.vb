@@ -18,17 +18,9 @@ Public Class TablasDialogosTests
 
     ''' <summary>The first row of a query on ConexionSql, its values joined with "|"; "" if none.</summary>
     Private Shared Function LeerFila(ByVal Sql As String) As String
-        Using Comando = ConexionSql.CreateCommand()
-            Comando.CommandText = Sql
-            Using Lector = Comando.ExecuteReader()
-                If Not Lector.Read() Then Return ""
-                Dim Valores As New List(Of String)
-                For i As Integer = 0 To Lector.FieldCount - 1
-                    Valores.Add(Lector(i).ToString)
-                Next
-                Return String.Join("|", Valores)
-            End Using
-        End Using
+        Dim Filas = LeerFilas(Sql)
+        If Filas.Count = 0 Then Return ""
+        Return String.Join("|", Filas(0).Select(Function(Valor) Valor.ToString))
     End Function
 
     <Fact>

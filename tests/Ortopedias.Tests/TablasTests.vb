@@ -18,31 +18,13 @@ Public Class TablasTests
             Formulario.Show()
             Formulario.Boton1.PerformClick()
         End Using
-        ConexionSql = Activator.CreateInstance(GetType(Module1).GetField("ConexionSql").FieldType)
-        ConexionSql.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Ortopedias.accdb;"
-        ConexionSql.Open()
+        AbrirConexion()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         ConexionSql.Close()
         File.Delete(Ruta)
     End Sub
-
-    ''' <summary>Rows of a query, each as its values in column order.</summary>
-    Private Shared Function Filas(ByVal Sql As String) As List(Of Object())
-        Dim Lista As New List(Of Object())
-        Using Comando = ConexionSql.CreateCommand()
-            Comando.CommandText = Sql
-            Using Lector = Comando.ExecuteReader()
-                While Lector.Read()
-                    Dim Fila(Lector.FieldCount - 1) As Object
-                    Lector.GetValues(Fila)
-                    Lista.Add(Fila)
-                End While
-            End Using
-        End Using
-        Return Lista
-    End Function
 
     <Fact>
     Public Sub UnaBaseNuevaRecibeTodasLasTablasYLosDatosMinimos()
@@ -61,10 +43,10 @@ Public Class TablasTests
         Assert.Equal({"tabla", "campo", "ancho", "visible"}, LeerColumnasTabla("Grids"))
 
         ' The seed rows of ComprobarDatosMinimos and the concellos of Concellos.accdb.
-        Assert.Equal({0, 4, 10, 21}, Filas("SELECT codigoiva FROM Iva ORDER BY codigoiva").Select(Function(f) CInt(f(0))))
+        Assert.Equal({0, 4, 10, 21}, LeerFilas("SELECT codigoiva FROM Iva ORDER BY codigoiva").Select(Function(f) CInt(f(0))))
         Assert.Equal(7, CInt(Leer("SELECT COUNT(codigoarea) FROM Areas WHERE activa=True")))
         Assert.Equal("01 - A BAÑA", BuscarAreaConcello("A BAÑA"))
-        Assert.Equal(" N/D", Filas("SELECT * FROM Medicos")(0)(1))
+        Assert.Equal(" N/D", LeerFilas("SELECT * FROM Medicos")(0)(1))
         ' Columns the seed INSERTs leave out take their defaults.
         Assert.Equal("", Leer("SELECT linea6 FROM Empresa"))
         Assert.Equal(False, Leer("SELECT usarserief FROM Configuracion"))
@@ -104,7 +86,7 @@ Public Class TablasTests
 
         Assert.Equal({"banco", "cuenta", "bic", "minusvalia"}, LeerColumnasTabla("Clientes").Skip(20))
         Assert.Equal(2, CInt(Leer("SELECT COUNT(codigocliente) FROM Clientes")))
-        Dim Cliente As Object() = Filas("SELECT nombre, apellido1, cif, precio, banco, cuenta, minusvalia FROM Clientes WHERE codigocliente=7")(0)
+        Dim Cliente As Object() = LeerFilas("SELECT nombre, apellido1, cif, precio, banco, cuenta, minusvalia FROM Clientes WHERE codigocliente=7")(0)
         Assert.Equal(New Object() {"XOSÉ", "PÉREZ", "12345678Z", CByte(2), "", "", False}, Cliente)
         Assert.Equal({"codigoiva", "descripcion"}, LeerColumnasTabla("Iva"))
         ' The saved width stays; the missing rows come with the designer's widths.
@@ -197,7 +179,7 @@ Public Class TablasTests
         End Using
 
         Assert.Equal({"codigomedico", "medico", "centro", "ncolegiado"}, LeerColumnasTabla("Medicos"))
-        Dim Medicos = Filas("SELECT * FROM Medicos ORDER BY codigomedico")
+        Dim Medicos = LeerFilas("SELECT * FROM Medicos ORDER BY codigomedico")
         Assert.Equal(2, Medicos.Count)
         Assert.Equal(New Object() {12, "DRA. OTERO", "CHUAC", "151234"}, Medicos(1))
         ' Clientes keeps its seed row and its grid goes back to the designer's widths.

@@ -1,5 +1,6 @@
-' The user at the screen while a test runs, for the program's modal windows.
+' The user at the screen while a test runs: the program's modal windows, the keyboard and mouse, the report windows.
 Imports System.Windows.Forms
+Imports CrystalDecisions.Windows.Forms
 
 ''' <summary>
 ''' The user at the screen while a test runs: answers each message box with Respuesta and keeps
@@ -25,9 +26,20 @@ Public Class Usuario
     End Sub
 
     ''' <summary>
+    ''' The next InputBox answered with Texto and OK (its AcceptButton, as Enter would): under Mono
+    ''' it is the next plain Form to open.
+    ''' </summary>
+    Public Sub ResponderInputBox(ByVal Texto As String)
+        AlAbrirse(Of Form)(Sub(Caja)
+                               Caja.Controls.OfType(Of TextBox).Single.Text = Texto
+                               Caja.AcceptButton.PerformClick()
+                           End Sub)
+    End Sub
+
+    ''' <summary>
     ''' The next window that Cumple is worked with Accion, which closes it with the window's own
     ''' buttons: for the windows a type does not tell apart (Mono's file, folder and printer
-    ''' dialogs are all its internal DialogForm; an InputBox is a plain Form).
+    ''' dialogs are all its internal DialogForm).
     ''' </summary>
     Public Sub AlAbrirse(ByVal Cumple As Func(Of Form, Boolean), ByVal Accion As Action(Of Form))
         AccionesPorPrueba.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(Cumple, Accion))
@@ -81,6 +93,24 @@ End Class
 Public Module Teclado
     ''' <summary>A key typed into a control, as the keyboard hands it to the KeyPress handlers.</summary>
     Public Sub Teclear(ByVal Control As Control, ByVal Tecla As Char)
-        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Control, {New KeyPressEventArgs(Tecla)})
+        Lanzar(Control, "OnKeyPress", New KeyPressEventArgs(Tecla))
     End Sub
+
+    ''' <summary>
+    ''' An event raised on a control through its protected On method (OnClick, OnKeyUp, OnLostFocus...),
+    ''' as the mouse, the keyboard or the focus raises it: for what has no PerformClick.
+    ''' </summary>
+    Public Sub Lanzar(ByVal Control As Control, ByVal Evento As String, Optional ByVal Argumentos As EventArgs = Nothing)
+        GetType(Control).GetMethod(Evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Control, {If(Argumentos, EventArgs.Empty)})
+    End Sub
+End Module
+
+''' <summary>The report windows the program opens: each a form holding a viewer named "CR".</summary>
+Public Module VentanasDeInforme
+    ''' <summary>The viewers of the report windows open now, in the order they were opened.</summary>
+    Public Function Visores() As List(Of CrystalReportViewer)
+        Return Application.OpenForms.Cast(Of Form) _
+            .Where(Function(Ventana) Ventana.Controls.ContainsKey("CR")) _
+            .Select(Function(Ventana) CType(Ventana.Controls("CR"), CrystalReportViewer)).ToList
+    End Function
 End Module
