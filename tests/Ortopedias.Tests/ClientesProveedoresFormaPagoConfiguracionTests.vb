@@ -483,16 +483,16 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
         Using Pantalla As New Usuario, Formulario As New Configuracion
             Formulario.Show()
             Formulario.TabConf.SelectedTab = Formulario.TabParametros
-            ' The ticket printer: the printer dialog lists CUPS' PDF printer; it is saved at once.
+            ' The ticket printer: the printer dialog lists the CUPS queue of the ticket printer; it is saved at once.
             Pantalla.AlAbrirse(Function(f) f.Modal AndAlso f.GetType.Name = "DialogForm",
                                Sub(f)
                                    Dim Impresoras = Controles(f).OfType(Of ComboBox).Single
-                                   Impresoras.SelectedIndex = Impresoras.FindStringExact("PDF")
+                                   Impresoras.SelectedIndex = Impresoras.FindStringExact("BIXOLON_SRP-350")
                                    Aceptar(f).PerformClick()
                                End Sub)
             Formulario.BotonImpresora.PerformClick()
-            Assert.Equal("PDF", Formulario.TextPrinter.Text)
-            Assert.Equal("PDF", Leer("SELECT impresora_t FROM Configuracion"))
+            Assert.Equal("BIXOLON_SRP-350", Formulario.TextPrinter.Text)
+            Assert.Equal("BIXOLON_SRP-350", Leer("SELECT impresora_t FROM Configuracion"))
 
             ' The backup folder: the user's own folder chosen in the tree.
             Pantalla.AlAbrirse(Function(f) f.Modal AndAlso f.GetType.Name = "DialogForm",
@@ -515,11 +515,11 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
         End Using
         Assert.Equal(Personal, Leer("SELECT ruta FROM Configuracion"))
         Assert.Equal(Imagen, Leer("SELECT logotipo FROM Empresa"))
-        Assert.Equal("PDF", tmp_impresora_tickets)
+        Assert.Equal("BIXOLON_SRP-350", tmp_impresora_tickets)
         Using Formulario As New Configuracion
             Formulario.Show()
             Assert.NotNull(Formulario.Logo.Image)
-            Assert.Equal("PDF", Formulario.TextPrinter.Text)
+            Assert.Equal("BIXOLON_SRP-350", Formulario.TextPrinter.Text)
         End Using
     End Sub
 
