@@ -981,7 +981,7 @@ Public Class Clientes
         End If
 
         AbrirFichero.Reset()
-        AbrirFichero.InitialDirectory = Application.StartupPath & "\Documentos"
+        AbrirFichero.InitialDirectory = IO.Path.Combine(Application.StartupPath, "Documentos")
         AbrirFichero.Filter = "Todo (*.*)|*.*|Documentos de word (*.doc)|*.doc|PDF (*.pdf)|*.pdf|Documentos de Word (*.docx)|*.docx|Imagenes (*.jpg)|*.jpg|Documentos Openoffice (*.odt)|*.odt"
         AbrirFichero.ShowDialog()
     End Sub

@@ -186,7 +186,7 @@ Public Class MDIGestion
         Dim DocPDF As New Process()
         DocPDF.EnableRaisingEvents = False
         DocPDF.StartInfo.FileName = "iexplore"
-        DocPDF.StartInfo.Arguments = Application.StartupPath & "\AyudaManejo.pdf"
+        DocPDF.StartInfo.Arguments = IO.Path.Combine(Application.StartupPath, "AyudaManejo.pdf")
         DocPDF.Start()
     End Sub
 

@@ -229,7 +229,8 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
         Using Pantalla As New Usuario, Formulario As New Clientes
             Formulario.Show()
             Seleccionar(Formulario.DataGridClientes, "1")
-            For Each Fichero In {Informe, Informe, Fuera}
+            ' Picked from the list of the Documentos folder the dialog opens in, then typed in full.
+            For Each Fichero In {"informe.pdf", Informe, Fuera}
                 Pantalla.AlAbrirse(Function(f) f.Modal AndAlso f.GetType.Name = "DialogForm", Sub(f) ElegirFichero(f, Fichero))
                 Formulario.BotonAñadir.PerformClick()
             Next

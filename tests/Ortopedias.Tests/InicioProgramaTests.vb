@@ -133,6 +133,25 @@ Public Class InicioProgramaTests
     End Sub
 
     <Fact>
+    Public Sub AyudaContenidoMuestraElManualQueEstaAlLadoDelPrograma()
+        ' The browser stand-in records each file it is asked to show.
+        Dim Registro As String = "/tmp/iexplore.txt"
+        File.Delete(Registro)
+        ConexionSql.Close()
+        Using Principal As New MDIGestion()
+            Principal.Show()
+            Principal.MenuContenido.PerformClick()
+        End Using
+        For i = 1 To 50
+            If File.Exists(Registro) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Dim Manual As String = File.ReadAllLines(Registro).Single
+        Assert.Equal(Path.Combine(Application.StartupPath, "AyudaManejo.pdf"), Manual)
+        Assert.True(File.Exists(Manual))
+    End Sub
+
+    <Fact>
     Public Sub AlCerrarConCopiaDeSeguridadCopiaLaBaseEnCopias()
         Ejecutar("UPDATE Configuracion SET seguridad=True")
         ConexionSql.Close()
