@@ -337,10 +337,11 @@ Partial Public Class Albaranes
                 BarraEstado.Panels(6).Text = "P: " & "0.00"
             End If
 
-            ' A is sales by delivery-note date; F below is sales by invoice date.
+            ' A is sales by delivery-note date; F below is sales by invoice date. Like the list, A, F
+            ' and S/F leave quotes (serie P) out.
             Sql = "SELECT SUM(unidades*precio*(1-LineasAlbaran.descuento/100.0)) FROM CabeceraAlbaran LEFT JOIN LineasAlbaran ON" & _
                     " CabeceraAlbaran.indice=LineasAlbaran.indicealbaran" & _
-                    " WHERE fechaalbaran BETWEEN #" & Año & "/" & Format(ComboMes.SelectedIndex + 1, "00") & "/01# AND #" & FechaMax & "#"
+                    " WHERE serie<>'P' AND fechaalbaran BETWEEN #" & Año & "/" & Format(ComboMes.SelectedIndex + 1, "00") & "/01# AND #" & FechaMax & "#"
             Comando.CommandText = Sql
             If IsNumeric(Comando.ExecuteScalar().ToString()) Then
                 BarraEstado.Panels(7).Text = "A: " & CDbl(Comando.ExecuteScalar()).ToString(MiFormato)
@@ -350,7 +351,7 @@ Partial Public Class Albaranes
 
             Sql = "SELECT SUM(unidades*precio*(1-LineasAlbaran.descuento/100.0)) FROM CabeceraAlbaran LEFT JOIN LineasAlbaran ON" & _
                     " CabeceraAlbaran.indice=LineasAlbaran.indicealbaran" & _
-                    " WHERE fechafactura BETWEEN #" & Año & "/" & Format(ComboMes.SelectedIndex + 1, "00") & "/01# AND #" & FechaMax & "#"
+                    " WHERE serie<>'P' AND fechafactura BETWEEN #" & Año & "/" & Format(ComboMes.SelectedIndex + 1, "00") & "/01# AND #" & FechaMax & "#"
             Comando.CommandText = Sql
             If IsNumeric(Comando.ExecuteScalar().ToString()) Then
                 BarraEstado.Panels(8).Text = "F: " & CDbl(Comando.ExecuteScalar()).ToString(MiFormato)
@@ -363,7 +364,7 @@ Partial Public Class Albaranes
             ' (factura=0).
             Sql = "SELECT SUM(unidades*precio*(1-LineasAlbaran.descuento/100.0)) FROM CabeceraAlbaran LEFT JOIN LineasAlbaran ON" & _
                     " CabeceraAlbaran.indice=LineasAlbaran.indicealbaran" & _
-                    " WHERE factura=0 AND fechaalbaran BETWEEN #" & Año & "/" & Format(ComboMes.SelectedIndex + 1, "00") & "/01# AND #" & FechaMax & "#"
+                    " WHERE serie<>'P' AND factura=0 AND fechaalbaran BETWEEN #" & Año & "/" & Format(ComboMes.SelectedIndex + 1, "00") & "/01# AND #" & FechaMax & "#"
             Comando.CommandText = Sql
             If IsNumeric(Comando.ExecuteScalar().ToString()) Then
                 BarraEstado.Panels(9).Text = "S/F:" & CDbl(Comando.ExecuteScalar()).ToString(MiFormato)

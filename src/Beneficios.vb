@@ -216,9 +216,9 @@ Public Class Beneficios
                     Sql = "SELECT indice FROM CabeceraAlbaran WHERE serie<>'P' AND fechaalbaran BETWEEN #" & LeerFecha(FechaInicio) & "# AND #" & LeerFecha(FechaFin) & "# AND codigocliente=" & DevolucionBusqueda & " ORDER BY fechaalbaran ASC, albaran ASC"
                 Else
                     If CheckSinPagar.Checked = False Then
-                        Sql = "SELECT indice FROM CabeceraAlbaran WHERE serie<>'P' AND (fechafactura BETWEEN #" & LeerFecha(FechaInicio) & "# AND #" & LeerFecha(FechaFin) & "#) AND codigocliente=" & DevolucionBusqueda & " ORDER BY fechafactura, factura, mifechafactura, mifactura"
+                        Sql = "SELECT indice FROM CabeceraAlbaran WHERE serie<>'P' AND (fechafactura BETWEEN #" & LeerFecha(FechaInicio) & "# AND #" & LeerFecha(FechaFin) & "# OR mifechafactura BETWEEN #" & LeerFecha(FechaInicio) & "# AND #" & LeerFecha(FechaFin) & "#) AND codigocliente=" & DevolucionBusqueda & " ORDER BY fechafactura, factura, mifechafactura, mifactura"
                     Else
-                        Sql = "SELECT indice FROM CabeceraAlbaran WHERE pagado=false AND serie<>'P' AND (fechafactura BETWEEN #" & LeerFecha(FechaInicio) & "# AND #" & LeerFecha(FechaFin) & "#) AND codigocliente=" & DevolucionBusqueda & " ORDER BY fechafactura, factura, mifechafactura, mifactura"
+                        Sql = "SELECT indice FROM CabeceraAlbaran WHERE pagado=false AND serie<>'P' AND (fechafactura BETWEEN #" & LeerFecha(FechaInicio) & "# AND #" & LeerFecha(FechaFin) & "# OR mifechafactura BETWEEN #" & LeerFecha(FechaInicio) & "# AND #" & LeerFecha(FechaFin) & "#) AND codigocliente=" & DevolucionBusqueda & " ORDER BY fechafactura, factura, mifechafactura, mifactura"
                     End If
 
                 End If
@@ -383,10 +383,10 @@ Public Class Beneficios
                             If MsgBox("¿Imprimir también lo que esté facturado?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                                 ' factura=0 together with an empty mifactura is what marks a
                                 ' delivery note as not invoiced.
-                                Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "fechaalbaran=#" & LeerFecha(Calendario.Value) & "# AND factura=0 AND mifactura='' ORDER BY fechaalbaran, albaran"
+                                Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "serie<>'P' AND fechaalbaran=#" & LeerFecha(Calendario.Value) & "# AND factura=0 AND mifactura='' ORDER BY fechaalbaran, albaran"
                                 tmp_texto = "ALBARANES DE VENTA SIN FACTURAR"
                             Else
-                                Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "fechaalbaran=#" & LeerFecha(Calendario.Value) & "# ORDER BY fechaalbaran, albaran"
+                                Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "serie<>'P' AND fechaalbaran=#" & LeerFecha(Calendario.Value) & "# ORDER BY fechaalbaran, albaran"
                                 tmp_texto = "ALBARANES DE VENTA"
                             End If
                         End If
@@ -398,10 +398,10 @@ Public Class Beneficios
                             tmp_texto = "FACTURAS DE VENTA"
                         Else
                             If MsgBox("¿Imprimir también lo que esté facturado?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
-                                Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "year(fechaalbaran)=" & Calendario.Value.Year & " AND month(fechaalbaran)=" & Calendario.Value.Month & " AND factura=0 AND mifactura='' ORDER BY fechaalbaran, albaran"
+                                Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "serie<>'P' AND year(fechaalbaran)=" & Calendario.Value.Year & " AND month(fechaalbaran)=" & Calendario.Value.Month & " AND factura=0 AND mifactura='' ORDER BY fechaalbaran, albaran"
                                 tmp_texto = "ALBARANES DE VENTA SIN FACTURAR"
                             Else
-                                Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "year(fechaalbaran)=" & Calendario.Value.Year & " AND month(fechaalbaran)=" & Calendario.Value.Month & " ORDER BY fechaalbaran, albaran"
+                                Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "serie<>'P' AND year(fechaalbaran)=" & Calendario.Value.Year & " AND month(fechaalbaran)=" & Calendario.Value.Month & " ORDER BY fechaalbaran, albaran"
                                 tmp_texto = "ALBARANES DE VENTA"
                             End If
                         End If
@@ -413,10 +413,10 @@ Public Class Beneficios
                             tmp_texto = "FACTURAS DE VENTA"
                         Else
                             If MsgBox("¿Imprimir también lo que esté facturado?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
-                                Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "year(fechaalbaran)=" & Calendario.Value.Year & " AND (month(fechaalbaran) BETWEEN " & FechaInicio.Month & " AND " & FechaFin.Month & ") AND factura=0 AND mifactura='' ORDER BY fechaalbaran, albaran"
+                                Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "serie<>'P' AND year(fechaalbaran)=" & Calendario.Value.Year & " AND (month(fechaalbaran) BETWEEN " & FechaInicio.Month & " AND " & FechaFin.Month & ") AND factura=0 AND mifactura='' ORDER BY fechaalbaran, albaran"
                                 tmp_texto = "ALBARANES DE VENTA SIN FACTURAR"
                             Else
-                                Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "year(fechaalbaran)=" & Calendario.Value.Year & " AND (month(fechaalbaran) BETWEEN " & FechaInicio.Month & " AND " & FechaFin.Month & ") ORDER BY fechaalbaran, albaran"
+                                Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "serie<>'P' AND year(fechaalbaran)=" & Calendario.Value.Year & " AND (month(fechaalbaran) BETWEEN " & FechaInicio.Month & " AND " & FechaFin.Month & ") ORDER BY fechaalbaran, albaran"
                                 tmp_texto = "ALBARANES DE VENTA"
                             End If
                         End If
@@ -429,10 +429,10 @@ Public Class Beneficios
                             tmp_texto = "FACTURAS DE VENTA"
                         Else
                             If MsgBox("¿Imprimir también lo que esté facturado?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
-                                Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "year(fechaalbaran)=" & Calendario.Value.Year & " AND factura=0 AND mifactura='' ORDER BY fechaalbaran, albaran"
+                                Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "serie<>'P' AND year(fechaalbaran)=" & Calendario.Value.Year & " AND factura=0 AND mifactura='' ORDER BY fechaalbaran, albaran"
                                 tmp_texto = "ALBARANES DE VENTA SIN FACTURAR"
                             Else
-                                Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "year(fechaalbaran)=" & Calendario.Value.Year & " ORDER BY fechaalbaran, albaran"
+                                Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "serie<>'P' AND year(fechaalbaran)=" & Calendario.Value.Year & " ORDER BY fechaalbaran, albaran"
                                 tmp_texto = "ALBARANES DE VENTA"
                             End If
                         End If

@@ -308,10 +308,10 @@ Public Class AlbaranesDocumentoTests
             .ComboMes.SelectedIndex = 2
             Assert.Equal({"A2", "A3"}, Numeros())
             ' This month's sales by note date and by invoice date, those not invoiced, and the
-            ' invoiced less the purchases.
-            Assert.Equal("A: 77,0000", .BarraEstado.Panels(7).Text)
+            ' invoiced less the purchases: the listed notes, the quote left out.
+            Assert.Equal("A: 70,0000", .BarraEstado.Panels(7).Text)
             Assert.Equal("F: 50,0000", .BarraEstado.Panels(8).Text)
-            Assert.Equal("S/F:27,0000", .BarraEstado.Panels(9).Text)
+            Assert.Equal("S/F:20,0000", .BarraEstado.Panels(9).Text)
             Assert.Equal("DF: 50,0000", .BarraEstado.Panels(10).Text)
 
             ' The list types: by invoice date, by client's name, the quotes.

@@ -49,9 +49,9 @@ Public Class ListadosTests
 
     ''' <summary>A sales header (serie A, payment CO unless given); gives back its indice.</summary>
     Private Shared Function Cabecera(ByVal FechaAlbaran As Date, ByVal Cliente As Long, ByVal Factura As Long, ByVal FechaFactura As Date, ByVal MiFactura As String, ByVal MiFechaFactura As Date,
-                                     Optional ByVal Sergas As Boolean = False, Optional ByVal ReintEndos As Integer = 0, Optional ByVal Pago As String = "CO") As Long
+                                     Optional ByVal Sergas As Boolean = False, Optional ByVal ReintEndos As Integer = 0, Optional ByVal Pago As String = "CO", Optional ByVal Serie As String = "A") As Long
         Ejecutar("INSERT INTO CabeceraAlbaran (serie, albaran, fechaalbaran, factura, fechafactura, mifactura, mifechafactura, codigocliente, codigopago, pagado, sergas, reint_endos) " &
-                 "VALUES ('A', 1, ?, ?, ?, ?, ?, ?, ?, False, ?, ?)", FechaAlbaran, Factura, FechaFactura, MiFactura, MiFechaFactura, Cliente, Pago, Sergas, ReintEndos)
+                 "VALUES (?, 1, ?, ?, ?, ?, ?, ?, ?, False, ?, ?)", Serie, FechaAlbaran, Factura, FechaFactura, MiFactura, MiFechaFactura, Cliente, Pago, Sergas, ReintEndos)
         Return CLng(Leer("SELECT MAX(indice) FROM CabeceraAlbaran"))
     End Function
 
@@ -93,6 +93,8 @@ Public Class ListadosTests
         Dim Propia As Long = Cabecera(New Date(2026, 3, 5), 0, 0, Nada, "M1", New Date(2026, 3, 10))
         Cabecera(New Date(2026, 4, 1), 0, 3, New Date(2026, 4, 1), "", Nada)
         Dim SinFacturar As Long = Cabecera(New Date(2026, 3, 5), 0, 0, Nada, "", Nada)
+        ' A quote of the same day is no sale.
+        Cabecera(New Date(2026, 3, 5), 0, 0, Nada, "", Nada, Serie:="P")
         Arrancar()
 
         ' March, all clients and then cash sales only.
@@ -143,6 +145,8 @@ Public Class ListadosTests
         Dim Junio As Long = Cabecera(New Date(2026, 6, 10), 5, 2, New Date(2026, 6, 10), "", Nada)
         Cabecera(New Date(2026, 6, 10), 0, 3, New Date(2026, 6, 10), "", Nada)
         Cabecera(New Date(2025, 6, 10), 5, 4, New Date(2025, 6, 10), "", Nada)
+        ' Invoiced with the shop's own number only: its date is in mifechafactura.
+        Dim Propia As Long = Cabecera(New Date(2026, 4, 2), 5, 0, Nada, "M1", New Date(2026, 4, 3))
         Arrancar()
 
         Dim Listado As String = "", Texto As String = ""
@@ -163,7 +167,7 @@ Public Class ListadosTests
             Principal.MenuItem6.PerformClick()
         End Using
 
-        Assert.Equal(Enero & " " & Junio, Listado)
+        Assert.Equal(Propia & " " & Enero & " " & Junio, Listado)
         Assert.Equal(Esperado("resumenCli.rpt", "CLIENTE = 5 - ANA LOPEZ RUIZ"), Texto)
     End Sub
 
