@@ -184,6 +184,15 @@ Public Class Imprimir
         Dim DataReader As OleDbDataReader
         Dim Indices As New List(Of Long)
 
+        If Not IsNumeric(TextAlbaranI.Text) Or Not IsNumeric(TextAlbaranF.Text) Then
+            MsgBox("El nº de albarán debe ser numérico.")
+            Exit Sub
+        End If
+        If Not IsDate(TextFechaI.Text) Or Not IsDate(TextFechaF.Text) Then
+            MsgBox("La fecha no es correcta.")
+            Exit Sub
+        End If
+
         ' The ? are bound by position: series, number and date, each from and to.
         Sql = "SELECT indice FROM CabeceraAlbaran WHERE serie<>'P' AND (serie BETWEEN ? AND ?) AND (albaran BETWEEN ? AND ?) AND (fechaalbaran BETWEEN ? AND ?)"
         If OpcionFacturas.Checked Then Sql = Sql & " AND (factura<>0 OR mifactura<>'')"

@@ -128,4 +128,19 @@ Public Class ImprimirTests
         Assert.IsType(Of factura)(Assert.Single(Visores()).ReportSource)
     End Sub
 
+    <Fact>
+    Public Sub EnGrupoUnNumeroOUnaFechaMalTecleadosAvisanYNoImprimen()
+        Dim Ventana As Imprimir = Abrir("G")
+        Using U As New Usuario
+            Ventana.TextAlbaranI.Text = "abc"
+            Ventana.BotonImprimir.PerformClick()
+            Ventana.TextAlbaranI.Text = "0"
+            Ventana.TextFechaF.Text = "31/02/2026"
+            Ventana.BotonImprimir.PerformClick()
+            Assert.Equal({"El nº de albarán debe ser numérico.", "La fecha no es correcta."}, U.Mensajes.Select(Function(m) m.Split("|"c)(0).Trim()))
+        End Using
+        Assert.True(Ventana.Visible)
+        Assert.Empty(Visores())
+    End Sub
+
 End Class
