@@ -235,8 +235,9 @@ Public Class Configuracion
             MsgBox("Ejercicio no aceptado, se cambiará al año actual")
         End If
 
-        ' A non-numeric percentage becomes 0. With MaxLength 2 the CByte below only sees 0 to 99.
-        If Not IsNumeric(TextPorcentaje.Text) Then TextPorcentaje.Text = 0
+        ' A non-numeric or negative percentage becomes 0. With MaxLength 2 the CByte below only sees
+        ' 0 to 99.
+        If Not IsNumeric(TextPorcentaje.Text) OrElse CDbl(TextPorcentaje.Text) < 0 Then TextPorcentaje.Text = 0
         ' "P" is kept free for quotes, so a series of P is changed to "A".
         If TextSerie.Text = "P" Then
             MsgBox("La letra 'P' para la serie de las facturas está reservada a presupuestos")

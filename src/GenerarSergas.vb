@@ -200,9 +200,12 @@ Public Class GenerarSergas
                 CryptoStreamMode.Read)
         'Write the contents of the decrypted file.'
         Dim fsDecrypted As New StreamWriter(sOutputFilename)
-        fsDecrypted.Write(New StreamReader(cryptostreamDecr).ReadToEnd())
+        Dim srDecrypted As New StreamReader(cryptostreamDecr)
+        fsDecrypted.Write(srDecrypted.ReadToEnd())
         fsDecrypted.Flush()
         fsDecrypted.Close()
+        'Closing the reader closes the crypto stream and the encrypted file.'
+        srDecrypted.Close()
 
     End Sub
 

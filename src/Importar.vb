@@ -129,16 +129,16 @@ Public Class Importar
             Micomando2 = New OleDbCommand(Miconsulta, MiConexionORIGEN)
             Lector = Micomando2.ExecuteReader()
             While Lector.Read
-                Miconsulta = "INSERT INTO Articulos (codigoarticulo, codigo1, codigo2, codigo3, articulo, descripcion, precio, pvp2, pvp3, preciocompra, comision, codigoiva, codigofamilia, garantia, ganancia, stockactual, stockminimo, stockmaximo, recuento,foto,mostrarentpv,codigoseccion,duracion,adaptacion) VALUES (?, '', '', '', ?, ?, '" & CDbl(Lector!precio).ToString(MiFormato) & "', '" & CDbl(Lector!aportesergas).ToString(MiFormato) & "', '0', '0', '0', " & CShort(Lector!iva) & ", " & CShort(Lector!codigofamilia) & ", 0, 0, 0, 0, 0, 1,' ', 0, 0, " & CByte(Lector!duracion) & ", ?)"
-                Micomando1.CommandText = Miconsulta
-                Micomando1.Parameters.Clear()
-                Micomando1.Parameters.AddWithValue("@codigoarticulo", "" & Lector!codigo)
-                Micomando1.Parameters.AddWithValue("@articulo", "" & Lector!articulo)
-                Micomando1.Parameters.AddWithValue("@descripcion", "" & Lector!descripcion)
-                Micomando1.Parameters.AddWithValue("@adaptacion", "" & Lector!adaptacion)
                 Try
+                    Miconsulta = "INSERT INTO Articulos (codigoarticulo, codigo1, codigo2, codigo3, articulo, descripcion, precio, pvp2, pvp3, preciocompra, comision, codigoiva, codigofamilia, garantia, ganancia, stockactual, stockminimo, stockmaximo, recuento,foto,mostrarentpv,codigoseccion,duracion,adaptacion) VALUES (?, '', '', '', ?, ?, '" & CDbl(Lector!precio).ToString(MiFormato) & "', '" & CDbl(Lector!aportesergas).ToString(MiFormato) & "', '0', '0', '0', " & CShort(Lector!iva) & ", " & CShort(Lector!codigofamilia) & ", 0, 0, 0, 0, 0, 1,' ', 0, 0, " & CByte(Lector!duracion) & ", ?)"
+                    Micomando1.CommandText = Miconsulta
+                    Micomando1.Parameters.Clear()
+                    Micomando1.Parameters.AddWithValue("@codigoarticulo", "" & Lector!codigo)
+                    Micomando1.Parameters.AddWithValue("@articulo", "" & Lector!articulo)
+                    Micomando1.Parameters.AddWithValue("@descripcion", "" & Lector!descripcion)
+                    Micomando1.Parameters.AddWithValue("@adaptacion", "" & Lector!adaptacion)
                     Micomando1.ExecuteNonQuery()
-                Catch ex As Data.OleDb.OleDbException
+                Catch ex As Exception
                     MsgBox(Err.Description)
                 End Try
             End While
@@ -232,11 +232,12 @@ Public Class Importar
                         ' message asks the user to review concellos for this reason.
                         MiComandoClientes.Parameters.AddWithValue("@concello", "" & Lector!provincia)
                         ' The card number is cut to its first 20 characters.
-                        MiComandoClientes.Parameters.AddWithValue("@tarjeta", "" & Strings.Left(Lector!tarjeta, 20))
+                        MiComandoClientes.Parameters.AddWithValue("@tarjeta", Strings.Left("" & Lector!tarjeta, 20))
                         MiComandoClientes.ExecuteNonQuery()
                     Catch ex As Exception
                         MsgBox("SQL: " & Miconsulta & " - Error: " & ex.Message)
-
+                        ' Without its client the header is not imported either.
+                        Continue While
                     End Try
                 End If
                 '///////////////FIN DE INSERTAR EL CLIENTE//////////////////////
@@ -278,13 +279,13 @@ Public Class Importar
 
                         '/////////////////CLIENTE COBRADO////////////////////////
                         If Lector!cobrado = 0 Then
-                            Convertido = True
-                        Else
                             Convertido = False
+                        Else
+                            Convertido = True
                         End If
                         '/////////////////CLIENTE COBRADO////////////////////////(HECHO)
 
-                        Miconsulta = "INSERT INTO CabeceraAlbaran (indice, serie, expediente, albaran, fechaalbaran, mifactura, mifechafactura, factura, fechafactura, codigocliente, codigopago, detalles, pagado, codigovendedor, fechaprescripcion, minusvalia, sergas, codigomedico, enviada, seleccionada, fechaenvio, fechaentrada) VALUES (" & Lector!indicealbaran + MiNumeroAlbaranAuxiliar & ", '', ?, " & MiNumeroAlbaran & ", #" & EscribirFecha(Lector!fecha) & "#, ?, #" & EscribirFecha(MiFechaFacturaAux) & "#, " & MiNumeroFactura & ", #" & EscribirFecha(MiFechaFactura) & "#, " & CodigoClienteAInsertar & ", 'CO', 'IMPORTADA DEL PROGRAMA ANTIGUO', " & Convertido & ", 0, #" & Lector!prescripcion & "#, " & Lector!minusvalia & ", 1, " & Lector!codigomedico & ", 1, 0, #01/01/1900#, #" & EscribirFecha(Lector!fecha) & "#)"
+                        Miconsulta = "INSERT INTO CabeceraAlbaran (indice, serie, expediente, albaran, fechaalbaran, mifactura, mifechafactura, factura, fechafactura, codigocliente, codigopago, detalles, pagado, codigovendedor, fechaprescripcion, minusvalia, sergas, codigomedico, enviada, seleccionada, fechaenvio, fechaentrada) VALUES (" & Lector!indicealbaran + MiNumeroAlbaranAuxiliar & ", '', ?, " & MiNumeroAlbaran & ", #" & EscribirFecha(Lector!fecha) & "#, ?, #" & EscribirFecha(MiFechaFacturaAux) & "#, " & MiNumeroFactura & ", #" & EscribirFecha(MiFechaFactura) & "#, " & CodigoClienteAInsertar & ", 'CO', 'IMPORTADA DEL PROGRAMA ANTIGUO', " & Convertido & ", 0, #" & EscribirFecha(If(IsDate(Lector!prescripcion), Lector!prescripcion, "01/01/1900")) & "#, " & Lector!minusvalia & ", 1, " & Lector!codigomedico & ", 1, 0, #01/01/1900#, #" & EscribirFecha(Lector!fecha) & "#)"
 
                         MiComandoClientes.CommandText = Miconsulta
                         MiComandoClientes.Parameters.Clear()

@@ -55,6 +55,7 @@ Public Class Inicio
             reg.Close()
             regodbc.Close()
             Console.WriteLine("Successfully created the " & Description)
+            Return True
 
         Catch ex As Exception
 

@@ -50,7 +50,7 @@ Public Class MDIGestion
                     Sqlcon.Open()
                 Catch Ex1 As OleDbException
                     message = ""
-                    For i As Integer = 0 To Excepcion.Errors.Count - 1
+                    For i As Integer = 0 To Ex1.Errors.Count - 1
                         message = message & _
                             "Index '" & i.ToString() & ControlChars.CrLf & _
                             "Message: " & Ex1.Errors(i).Message & ControlChars.CrLf & _
@@ -68,6 +68,7 @@ Public Class MDIGestion
                 PrimerUso = True
                 IniciarActualizando()
                 MsgBox("Base de datos creada.")
+                ConexionSql.Close()
             End If
         Finally
 
@@ -366,13 +367,26 @@ Public Class MDIGestion
     End Sub
 
     Private Sub MenuEliminarNulos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuEliminarNulos.Click
+        If Permisos <> 255 Then Exit Sub
         Dim Comando2 As New OleDbCommand
         Dim NombreTabla As String = InputBox("Escriba el nombre de la tabla de la que se eliminaran los nulos: (ej: Articulos, Clientes)", "")
+        ' Sólo una tabla de las definidas en Tablas; como al regenerarla, cada nulo de una columna
+        ' con valor por defecto toma ese valor.
+        Dim Tabla As ListaTablas = BuscarTabla(NombreTabla, DefinicionTablas())
+        If Tabla.NombreTabla Is Nothing Then
+            MsgBox("No existe la tabla '" & NombreTabla & "'.")
+            Exit Sub
+        End If
         Try
             Comando2.Connection = ConexionSql
-            Comando2.CommandText = NombreTabla
-
-            Comando2.ExecuteNonQuery()
+            For i As Integer = 0 To UBound(Tabla.CamposTabla.Campo)
+                If Tabla.CamposTabla.Valor(i) IsNot Nothing Then
+                    Comando2.CommandText = "UPDATE " & Tabla.NombreTabla & " SET " & Tabla.CamposTabla.Campo(i) & "=? WHERE " & Tabla.CamposTabla.Campo(i) & " IS NULL"
+                    Comando2.Parameters.Clear()
+                    Comando2.Parameters.AddWithValue("@valor", Tabla.CamposTabla.Valor(i))
+                    Comando2.ExecuteNonQuery()
+                End If
+            Next
             Comando2.Dispose()
         Catch ex As Exception
             MsgBox(ErrorToString())
@@ -821,6 +835,10 @@ Public Class MDIGestion
                     "SQLState: " & Excepcion.Errors(i).SQLState & ControlChars.CrLf
             Next i
             MsgBox(message)
+            ConexionSql2.Dispose()
+            ConexionSql3.Dispose()
+            Me.Cursor = Cursors.Arrow
+            Exit Sub
         End Try
 
         Sql = "SELECT * FROM CabeceraAlbaran ORDER BY indicealbaran ASC"
@@ -972,6 +990,7 @@ Public Class MDIGestion
                 Fcommand.ExecuteNonQuery()
             End While
             FREAD.Close()
+            ConexionSql2.Close()
 
             Dim MiForm As New Form
             Dim CR As New CrystalDecisions.Windows.Forms.CrystalReportViewer

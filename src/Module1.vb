@@ -405,7 +405,7 @@ Module Module1
             SergasPorDefecto = True
             UsarMiFactura = True
             SerieUsada = "A"
-            IvaUsado = 21
+            IvaUsado = 10
             UsarAlbaranEnBlanco = False
             ActualizarStockSergas = False
             tmp_impresora_tickets = ""
@@ -870,7 +870,7 @@ Module Module1
                     tmp_apell2 = Trim(Right(Texto, Posiciones(4) - Posiciones(3)))
                 Else
                     tmp_nombre = Trim(Right(Texto, Posiciones(4) - Posiciones(2)))
-                    tmp_apell1 = Trim(Mid(Texto, Posiciones(2), Posiciones(2) - Posiciones(1)))
+                    tmp_apell1 = Trim(Mid(Texto, Posiciones(1), Posiciones(2) - Posiciones(1)))
                     tmp_apell2 = Trim(Left(Texto, Posiciones(1)))
                 End If
             Case Else
@@ -880,7 +880,7 @@ Module Module1
                     tmp_apell2 = Trim(Right(Texto, Posiciones(5) - Posiciones(4)))
                 Else
                     tmp_nombre = Trim(Right(Texto, Posiciones(5) - Posiciones(3)))
-                    tmp_apell1 = Trim(Mid(Texto, Posiciones(3), Posiciones(3) - Posiciones(2)))
+                    tmp_apell1 = Trim(Mid(Texto, Posiciones(2), Posiciones(3) - Posiciones(2)))
                     tmp_apell2 = Trim(Left(Texto, Posiciones(2)))
                 End If
         End Select

@@ -149,11 +149,68 @@ Public Class SergasHerramientasTests
     End Function
 
     <Fact>
-    Public Sub EjecutarConsultaSqlEscrita()
-        Assert.Empty(ConsultaSql("UPDATE Iva SET descripcion='SUPERREDUCIDO' WHERE codigoiva=4"))
-        Assert.Equal("SUPERREDUCIDO", CStr(Leer("SELECT descripcion FROM Iva WHERE codigoiva=4")))
-        ' What the prompt asks for, a table name, is no statement: the engine's error is shown.
-        Assert.Single(ConsultaSql("Articulos"))
+    Public Sub EliminarNulosDeLaTablaEscrita()
+        Ejecutar("INSERT INTO Articulos (codigoarticulo, articulo, precio, codigo1) VALUES ('OTC000A', 'FAJA', NULL, NULL)")
+        ' The table the prompt asks for: each null of a column with a default takes that default.
+        Assert.Empty(ConsultaSql("Articulos"))
+        Assert.Equal(0.0, CDbl(Leer("SELECT precio FROM Articulos WHERE codigoarticulo='OTC000A'")))
+        Assert.Equal("", CStr(Leer("SELECT codigo1 FROM Articulos WHERE codigoarticulo='OTC000A'")))
+        ' A name that is no table of the program is answered with a message.
+        Assert.Contains("No existe la tabla 'Articulo'", ConsultaSql("Articulo").Single)
+    End Sub
+
+    ''' <summary>
+    ''' Herramientas > Importar de la versión anterior (its menu is off): the old program's
+    ''' Ortopedias.mdb beside the program, made with the old tables and the rows given.
+    ''' </summary>
+    Private Function ImportarVersionAnterior(ByVal ParamArray Filas() As String) As List(Of String)
+        Dim Programa As String = ConexionSql.ConnectionString
+        File.Delete(Path.Combine(Application.StartupPath, "Ortopedias.mdb"))
+        Dim Motor As New Microsoft.Office.Interop.Access.Dao.DBEngine
+        Motor.CreateDatabase(Application.StartupPath & "\Ortopedias.mdb", ";LANGID=0x0409;CP=1252;COUNTRY=0", Microsoft.Office.Interop.Access.Dao.DatabaseTypeEnum.dbVersion40).Close()
+        ConexionSql.Close()
+        ConexionSql.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Application.StartupPath & "\Ortopedias.mdb;"
+        ConexionSql.Open()
+        Ejecutar("CREATE TABLE Medicos (codigomedico LONG, medico TEXT(50), centro TEXT(50), ncolegiado TEXT(20))")
+        Ejecutar("CREATE TABLE Articulos (codigo TEXT(25), articulo TEXT(100), descripcion TEXT(100), precio DOUBLE, aportesergas DOUBLE, iva SHORT, codigofamilia SHORT, duracion SHORT, adaptacion TEXT(50))")
+        Ejecutar("CREATE TABLE CabeceraAlbaran (indicealbaran LONG, cliente TEXT(100), nif TEXT(20), domicilio TEXT(100), cp TEXT(5), poblacion TEXT(50), provincia TEXT(50), telefono TEXT(20), tarjeta TEXT(30), " &
+                 "albaran TEXT(20), factura TEXT(20), fechafactura DATETIME, cobrado YESNO, fecha DATETIME, prescripcion DATETIME, minusvalia YESNO, codigomedico LONG)")
+        Ejecutar("CREATE TABLE LineasAlbaran (indicealbaran LONG, lado TEXT(1), codigo TEXT(25), articulo TEXT(100), unidades DOUBLE, aportesergas DOUBLE, iva SHORT, lote TEXT(20), referencia TEXT(20))")
+        For Each Fila As String In Filas
+            Ejecutar(Fila)
+        Next
+        ConexionSql.Close()
+        ConexionSql.ConnectionString = Programa
+        ConexionSql.Open()
+
+        Using U As New Usuario, Ventana As New Importar
+            Ventana.Show()
+            Ventana.CheckAlbaranes.Checked = True
+            Ventana.BotonComenzar.PerformClick()
+            Return U.Mensajes
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub ImportarDeLaVersionAnterior()
+        Dim Mensajes = ImportarVersionAnterior(
+            "INSERT INTO Medicos VALUES (1, 'DR. PEREZ', 'CENTRO', '123')",
+            "INSERT INTO Articulos VALUES ('OTC000A', 'FAJA', '', 100, 90, 10, 4, 2, '')",
+            "INSERT INTO Articulos VALUES ('PRE010A', 'PRENDA', '', NULL, 50, 10, 4, 2, '')",
+            "INSERT INTO CabeceraAlbaran VALUES (1, 'ANA LOPEZ RUIZ', '12345678', 'CALLE', '15001', 'A CORUÑA', 'A CORUÑA', '981', 'GA1', '7', '5', #03/09/2024#, False, #03/09/2024#, #03/02/2024#, False, 1)",
+            "INSERT INTO CabeceraAlbaran VALUES (2, 'LUIS PEREZ GOMEZ', '87654321', 'RUA', '15002', 'A CORUÑA', 'A CORUÑA', '982', NULL, '8', '6', #03/10/2024#, True, #03/10/2024#, NULL, False, 1)",
+            "INSERT INTO LineasAlbaran VALUES (1, 'N', 'OTC000A', 'FAJA', 1, 90, 10, '', '')")
+
+        ' An article with no price is reported and left out; the rest goes on.
+        Assert.Equal(2, Mensajes.Count)
+        Assert.StartsWith("Importación finalizada.", Mensajes.Last)
+        Assert.Equal({"OTC000A"}, LeerFilas("SELECT codigoarticulo FROM Articulos").Select(Function(Fila) CStr(Fila(0))))
+        ' Each note keeps its client, its paid state and its prescription date (none: 01/01/1900).
+        Assert.Equal({"ANA", "LUIS"}, LeerFilas("SELECT nombre FROM CabeceraAlbaran INNER JOIN Clientes ON CabeceraAlbaran.codigocliente=Clientes.codigocliente ORDER BY albaran").Select(Function(Fila) CStr(Fila(0))))
+        Assert.False(CBool(Leer("SELECT pagado FROM CabeceraAlbaran WHERE albaran=7")))
+        Assert.True(CBool(Leer("SELECT pagado FROM CabeceraAlbaran WHERE albaran=8")))
+        Assert.Equal(New Date(2024, 3, 2), CDate(Leer("SELECT fechaprescripcion FROM CabeceraAlbaran WHERE albaran=7")))
+        Assert.Equal(New Date(1900, 1, 1), CDate(Leer("SELECT fechaprescripcion FROM CabeceraAlbaran WHERE albaran=8")))
     End Sub
 
     Private Function Herramienta(ByVal Menu As MenuItem) As List(Of String)
