@@ -491,6 +491,7 @@ Partial Public Class Albaranes
 
                 ComboDoc.Enabled = False
                 TextPrescripcion.Enabled = False
+                ComboFPAporte.Enabled = False
 
                 BotonEscandallo.Enabled = True
             End If

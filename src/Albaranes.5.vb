@@ -214,8 +214,9 @@ Partial Public Class Albaranes
                 ComandoTmp.Connection = ConexionSql
                 While DataReaderAlbaranes.Read
                     If Not (IsDBNull(DataReaderAlbaranes("codigoproducto"))) AndAlso (DataReaderAlbaranes("codigoproducto") <> "") Then
-                        ' Each line's units are added back to the article's current stock.
-                        Recuperacion = DataReaderAlbaranes("StockActual") + DataReaderAlbaranes("unidades")
+                        ' Each line's units are added back to the article's current stock. A code with
+                        ' no article row has a null stock, taken as 0 (the UPDATE below changes no row).
+                        Recuperacion = If(IsDBNull(DataReaderAlbaranes("StockActual")), 0, DataReaderAlbaranes("StockActual")) + DataReaderAlbaranes("unidades")
                         ' Only articles with recuento=True get their stock restored. The log entry
                         ' below is written for every line with a code.
                         Sql = "UPDATE Articulos SET stockactual='" & Format(Recuperacion, "0.0000") & "' WHERE " & _

@@ -28,7 +28,7 @@ Partial Public Class Albaranes
         If DataReaderAlbaranes.Read() = True Then
             If Destino = True Then
                 TextCodigoCliente.Text = DataReaderAlbaranes("codigocliente")
-                LabelNombre.Text = Trim(DataReaderAlbaranes("nombre")) & " " & Trim(DataReaderAlbaranes("apellido1")) & " " & Trim(DataReaderAlbaranes("apellido2"))
+                LabelNombre.Text = Trim(DataReaderAlbaranes("nombre").ToString) & " " & Trim(DataReaderAlbaranes("apellido1").ToString) & " " & Trim(DataReaderAlbaranes("apellido2").ToString)
                 tmp_nif = DataReaderAlbaranes("cif")
 
                 ' ############################################################################################################
@@ -51,7 +51,7 @@ Partial Public Class Albaranes
 
             Else
                 LabelCodRepresentante.Text = DataReaderAlbaranes("codigocliente")
-                LabelRepresentante.Text = Trim(DataReaderAlbaranes("nombre")) & " " & Trim(DataReaderAlbaranes("apellido1")) & " " & Trim(DataReaderAlbaranes("apellido2"))
+                LabelRepresentante.Text = Trim(DataReaderAlbaranes("nombre").ToString) & " " & Trim(DataReaderAlbaranes("apellido1").ToString) & " " & Trim(DataReaderAlbaranes("apellido2").ToString)
             End If
 
             Busqueda = 2

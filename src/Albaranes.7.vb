@@ -81,6 +81,9 @@ Partial Public Class Albaranes
 
             readerP1 = Comando.ExecuteReader
 
+            ' The copied lines are new lines: ActualizarStock must not add back the units of a quote
+            ' line chosen in the grid.
+            IndiceGeneralLinea = -1
             Do While readerP1.Read
 
                 SqlInsert = "INSERT INTO LineasAlbaran (indicealbaran, codigoarticulo, articulo, unidades, precio, aportesergas, codigoiva, lote, referencia, lado, descuento) VALUES (" &
@@ -222,7 +225,7 @@ Partial Public Class Albaranes
                     Unidades1 = UnidadesTmp - UnidadesAñadidas
                 End If
 
-                If (Parametros And 512) = 512 And TextPVP.Text > 0 Then
+                If (Parametros And 512) = 512 AndAlso IsNumeric(TextPVP.Text) AndAlso TextPVP.Text > 0 Then
                     Sql = "UPDATE Articulos SET stockactual='" & Unidades1 & "',precio=? WHERE (codigoarticulo=? OR codigo1=? OR codigo2=? OR codigo3=?) AND recuento=true"
                     Cmd.Parameters.Clear()
                     Cmd.Parameters.AddWithValue("?", TextPVP.Text)

@@ -378,10 +378,15 @@ Partial Public Class Albaranes
 
     Private Sub BotonBarras_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BotonBarras.Click
         If MsgBox("Si cambia el código de producto también variará su stock, ¿desea continuar?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            Dim CodigoReal As String = InputBox("Introduce el codigo del producto real, para actualizar el stock.")
+            ' Cancel, an empty answer (it would match any article whose other codes are empty) or an
+            ' unknown product leaves the line and the stock as they were.
+            If CodigoReal <> "" Then CodigoReal = DevolverCodigoFormateado(CodigoReal)
+            If CodigoReal = "" Then Exit Sub
             ' This call must come before LabelBarras is overwritten, because it is the only point
             ' where the label still holds the line's previous product code.
             ActualizarStock(0, LabelBarras.Text)
-            LabelBarras.Text = DevolverCodigoFormateado(InputBox("Introduce el codigo del producto real, para actualizar el stock."))
+            LabelBarras.Text = CodigoReal
             ' Uses the class-level Comando, not a local one, so that field must already hold a
             ' command on an open connection; this method sets only its text and parameters.
             Sql = "UPDATE LineasAlbaran SET codigo1=? WHERE indice=" & IndiceGeneralLinea

@@ -139,8 +139,8 @@ Partial Public Class Albaranes
                             tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, "CLIENTE: " & DataReaderAlbaranes.Item("CabeceraAlbaran.codigocliente"))
                         Else
                             tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, "CLIENTE: " & DataReaderAlbaranes.Item("CabeceraAlbaran.codigocliente") & " - " & _
-                                                           Trim(DataReaderAlbaranes.Item("nombre")) & " " & Trim(DataReaderAlbaranes.Item("apellido1")) & " " & _
-                                                           Trim(DataReaderAlbaranes.Item("apellido2")))
+                                                           Trim(DataReaderAlbaranes.Item("nombre").ToString) & " " & Trim(DataReaderAlbaranes.Item("apellido1").ToString) & " " & _
+                                                           Trim(DataReaderAlbaranes.Item("apellido2").ToString))
                         End If
                     End If
                     DataReaderAlbaranes.Close()
@@ -241,7 +241,9 @@ Partial Public Class Albaranes
                     BXLAPI.BidiCloseMonPrinter()
                 Else
                     ' A failed Start_Doc leaves the sub here, without falling back to the
-                    ' plain-text ticket.
+                    ' plain-text ticket, once the company reader is closed and the printer released.
+                    DataReaderAlbaranes.Close()
+                    BXLAPI.DisconnectPrinter()
                     Exit Sub
                 End If
             Else
@@ -283,8 +285,8 @@ Partial Public Class Albaranes
                             tmp_ticket = tmp_ticket & "CLIENTE: " & DataReaderAlbaranes.Item("CabeceraAlbaran.codigocliente") & vbCrLf
                         Else
                             tmp_ticket = tmp_ticket & "CLIENTE: " & DataReaderAlbaranes.Item("CabeceraAlbaran.codigocliente") & " - " & _
-                                         Trim(DataReaderAlbaranes.Item("nombre")) & " " & Trim(DataReaderAlbaranes.Item("apellido1")) & " " & _
-                                         Trim(DataReaderAlbaranes.Item("apellido2")) & vbCrLf
+                                         Trim(DataReaderAlbaranes.Item("nombre").ToString) & " " & Trim(DataReaderAlbaranes.Item("apellido1").ToString) & " " & _
+                                         Trim(DataReaderAlbaranes.Item("apellido2").ToString) & vbCrLf
                         End If
 
                         tmp_ticket = tmp_ticket & vbCrLf

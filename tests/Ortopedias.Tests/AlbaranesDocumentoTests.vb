@@ -287,6 +287,36 @@ Public Class AlbaranesDocumentoTests
         End With
     End Sub
 
+    <Fact>
+    Public Sub PresupuestoConvertidoConSuLineaElegidaYElPrecioBorrado()
+        Nota("P", 1, Today, 9, 0, #1/1/1900#, "", 12.1)
+        With Formulario
+            Lanzar(.OpcionPresup, "OnClick")
+            Abrir("P1")
+            ' The quote's line clicked, and the price box cleared.
+            .DataGridLineas.CurrentCell = New DataGridCell(0, 2)
+            .DataGridLineas.CurrentCell = New DataGridCell(0, 3)
+            .TextPVP.Text = ""
+            Using U As New Usuario
+                .BotonFacturar.PerformClick()
+                Assert.Contains(U.Mensajes, Function(m) m.StartsWith("Presupuesto convertido en albarán."))
+            End Using
+        End With
+        Assert.Equal(7.0, DevolverStock("000001"))
+    End Sub
+
+    <Fact>
+    Public Sub UnAlbaranDeUnClienteSinSegundoApellido()
+        Ejecutar("UPDATE Clientes SET apellido2=NULL WHERE codigocliente=9")
+        Nota("A", 1, Today, 9, 0, #1/1/1900#, "", 10)
+        With Formulario
+            Lanzar(.OpcionAlbaran, "OnClick")
+            Abrir("A1")
+            Assert.Equal("LUIS PEREZ ", .LabelNombre.Text)
+            Assert.Equal("TOTAL: 10,00", .BarraEstado.Panels(4).Text)
+        End With
+    End Sub
+
     ''' <summary>A note of 2024 with one line of Importe at 21 % VAT.</summary>
     Private Shared Sub Nota(ByVal Serie As String, ByVal Numero As Integer, ByVal Fecha As Date, ByVal Cliente As Integer, ByVal Factura As Integer, ByVal FechaFactura As Date, ByVal Expediente As String, ByVal Importe As Double)
         Ejecutar("INSERT INTO CabeceraAlbaran (serie, albaran, fechaalbaran, factura, fechafactura, mifactura, mifechafactura, codigocliente, expediente, codigopago, detalles, codigovendedor, codigomedico, fechaprescripcion, fechaentrada) VALUES (?, ?, ?, ?, ?, '', #01/01/1900#, ?, ?, 'CO', '', 0, 0, #01/01/1900#, ?)", Serie, Numero, Fecha, Factura, FechaFactura, Cliente, Expediente, Fecha)

@@ -187,6 +187,33 @@ Public Class AlbaranesLineasTests
         Assert.Equal(6.0, Stock("000300"))
         Assert.Equal(3.0, Stock("000200"))
         Assert.Equal("000200", Leer("SELECT codigo1 FROM LineasAlbaran"))
+
+        ' No code, or an unknown one, at the button's prompt: the line and the stock stay as they were.
+        For Each Respuesta In {"", "999"}
+            Using U As New Usuario
+                ElegirLinea(0)
+                U.ResponderInputBox(Respuesta)
+                Ventana.BotonBarras.PerformClick()
+            End Using
+        Next
+        Assert.Equal(3.0, Stock("000200"))
+        Assert.Equal("000200", Leer("SELECT codigo1 FROM LineasAlbaran"))
+    End Sub
+
+    <Fact>
+    Public Sub AlbaranSergasConUnCodigoDeBarrasSinArticuloSeElimina()
+        Ejecutar("INSERT INTO Catalogo2013 (codigoarticulo, articulo, codigoiva, aportesergas, aporteusuario) VALUES ('SC02', 'FAJA LUMBAR', 10, 40, 0)")
+        NuevoAlbaran(True)
+        Using U As New Usuario
+            ' A barcode that no article has is kept on the line.
+            U.ResponderInputBox("8400000000009")
+            AñadirLinea("SC02", "1")
+            Assert.Equal("8400000000009", Leer("SELECT codigo1 FROM LineasAlbaran"))
+            Ventana.BotonEliminar.PerformClick()
+            Assert.Equal("Albarán eliminado.", U.Mensajes.Last.Split("|"c)(0).Trim)
+        End Using
+        Assert.Equal(0, Leer("SELECT COUNT(*) FROM CabeceraAlbaran"))
+        Assert.Equal(0, Leer("SELECT COUNT(*) FROM LineasAlbaran"))
     End Sub
 
     <Fact>
