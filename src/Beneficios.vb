@@ -295,8 +295,10 @@ Public Class Beneficios
                 DataReaderBeneficio.Close()
 
             Case "G"    'RESUMEN DE CAJA
-                Sql = "INSERT INTO Consulta (fechafin) VALUES ('" & Calendario.Value.Date & "')"
+                ' The date goes as a Date value, not as text in the culture's day and month order.
+                Sql = "INSERT INTO Consulta (fechafin) VALUES (?)"
                 Comando = New System.Data.OleDb.OleDbCommand(Sql, m_oConnection)
+                Comando.Parameters.AddWithValue("@fechafin", Calendario.Value.Date)
                 Comando.ExecuteNonQuery()
                 ReportDocument.Load(Application.StartupPath & "\caja.rpt", OpenReportMethod.OpenReportByTempCopy)
 
@@ -477,6 +479,8 @@ Public Class Beneficios
         ' security.
         ReportDocument.DataSourceConnections(0).SetConnection(Application.StartupPath & "\Ortopedias.accdb", "", False)
         CrystalReportViewer.ReportSource = ReportDocument
+        ' The report and its temp copy are released when its window closes.
+        AddHandler Form.FormClosed, Sub() ReportDocument.Dispose()
 
         Form.AutoScroll = True
         ' Shown and maximized before sizing, so Form.Height and Form.Width below are the maximized

@@ -14,9 +14,10 @@ Public Class Estadisticas
 
     Public Sub ActualizarGrafico()
 
-        ' A non-numeric year would break the date text and SQL built from TextAño, so it falls
-        ' back to the current year.
-        If Not IsNumeric(TextAño.Text) Then TextAño.Text = Today.Year
+        ' A year that is not a number, or a number that gives no date (five digits, negative),
+        ' would break the date text and SQL built from TextAño, so it falls back to the current
+        ' year.
+        If Not IsNumeric(TextAño.Text) OrElse Not IsDate("01/01/" & TextAño.Text) Then TextAño.Text = Today.Year
 
         ChartAnual.Series(0).Points.Clear()
 

@@ -23,7 +23,7 @@ Public Class FichaTecnicaProducto
             ' In this branch Tag holds the delivery-note line index rather than an article code.
             tmp_sql = "SELECT codigoarticulo FROM LineasAlbaran WHERE indice =" & Me.Tag
             ComandoSql.CommandText = tmp_sql
-            tmp_codigoarticulo = ComandoSql.ExecuteScalar
+            tmp_codigoarticulo = Convert.ToString(ComandoSql.ExecuteScalar)
             ''''busco la ficha que tenia ya puesta
             tmp_sql = "SELECT fichero FROM LineasAlbaran WHERE indice =" & Me.Tag
             ComandoSql.CommandText = tmp_sql
@@ -166,7 +166,7 @@ Public Class FichaTecnicaProducto
     End Sub
 
     Private Sub ComboTamaño_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboTamaño.SelectedIndexChanged
-        RichFichaTecnica.SelectionFont = New Font(CStr(RichFichaTecnica.Font.Size), CSng(ComboTamaño.Text))
+        RichFichaTecnica.SelectionFont = New Font(RichFichaTecnica.Font.FontFamily, CSng(ComboTamaño.Text))
     End Sub
 
     Private Sub BotonImprimir_Click(sender As Object, e As EventArgs) Handles BotonImprimir.Click
@@ -242,6 +242,8 @@ Public Class FichaTecnicaProducto
         myReportDocument.DataSourceConnections(0).SetConnection(Application.StartupPath & "\Ortopedias.accdb", "", False)
         '-----------------------------------------------------------------------------
         crViewer.ReportSource = myReportDocument
+        ' The report and its temp copy are released when its window closes.
+        AddHandler myForm.FormClosed, Sub() myReportDocument.Dispose()
         myForm.AutoScroll = True
         ' The form is shown and maximized before the viewer is sized, so the viewer takes the
         ' maximized size.

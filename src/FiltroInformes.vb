@@ -45,6 +45,8 @@ Public Class FiltroInformes
         InfLlamada.SetParameterValue("FECHAI", TextFechaI.Text)
         InfLlamada.SetParameterValue("FECHAF", TextFechaF.Text)
         VisorInforme.ReportSource = InfLlamada
+        ' The report and its temp copy are released when its window closes.
+        AddHandler Formulario.FormClosed, Sub() InfLlamada.Dispose()
         Formulario.AutoScroll = True
         Formulario.Show()
         Formulario.WindowState = FormWindowState.Maximized

@@ -24,18 +24,21 @@ Public Class Listado
         BorrarBD = New OleDbCommand(BorrarSql, Conn)
         BorrarBD.ExecuteNonQuery()
 
-        ' OLE DB ignores parameter names and binds each ? by position, so the four values below
-        ' must stay in the order serie from, serie to, code from, code to.
+        ' OLE DB ignores parameter names and binds each ? by position, so the six values below
+        ' must stay in the order serie from, serie to, date from, date to, code from, code to.
+        ' The dates go as Date values, so no date text is read in another day and month order.
         Sql = "SELECT codigoarticulo,SUM(unidades) FROM CabeceraAlbaran LEFT JOIN LineasAlbaran ON CabeceraAlbaran.indice=LineasAlbaran.indicealbaran " & _
            "WHERE (serie BETWEEN ? AND ?) AND " & _
            "(albaran BETWEEN " & CInt(TextAlbaranI.Text) & " AND " & CInt(TextAlbaranF.Text) & ") AND " & _
-           "(fechaalbaran BETWEEN '" & CDate(TextFechaI.Text) & "' AND '" & CDate(TextFechaF.Text) & "') AND " & _
+           "(fechaalbaran BETWEEN ? AND ?) AND " & _
            "(codigoarticulo BETWEEN ? AND ?)" & _
            " GROUP BY codigoarticulo"
 
         ComandoBD = New OleDbCommand(Sql, ConexionSql)
         ComandoBD.Parameters.AddWithValue("@serieI", TextSerieI.Text)
         ComandoBD.Parameters.AddWithValue("@serieF", TextSerieF.Text)
+        ComandoBD.Parameters.AddWithValue("@fechaI", CDate(TextFechaI.Text))
+        ComandoBD.Parameters.AddWithValue("@fechaF", CDate(TextFechaF.Text))
         ComandoBD.Parameters.AddWithValue("@codigoI", TextCodigoI.Text)
         ComandoBD.Parameters.AddWithValue("@codigoF", TextCodigoF.Text)
         LectorBD = ComandoBD.ExecuteReader

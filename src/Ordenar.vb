@@ -28,6 +28,8 @@ Public Class Ordenar
         ' Sorting by articulo after orden keeps rows with equal or empty orden in a fixed order,
         ' so grid row indexes match the rows the buttons swap.
         Sql = "SELECT codigoarticulo,articulo,orden FROM Articulos WHERE codigoseccion=" & SeccionActual & " ORDER BY orden ASC,articulo"
+        ' The command of the click that reloads is released before it is replaced.
+        If Comando IsNot Nothing Then Comando.Dispose()
         Comando = New OleDbCommand(Sql, ConexionSql)
         DataAdapterArticulo = New OleDbDataAdapter
         ' The filled table must be named TablaArticulos to match the grid style's MappingName, or
@@ -100,10 +102,12 @@ Public Class Ordenar
                 ' Selects the article's new row so repeated clicks keep moving the same article.
                 DataGridArticulos.CurrentRowIndex = LugarActual
             End If
-        Else
-            ' The top row cannot move up; its orden is only pinned to 1.
+        ElseIf DataGridArticulos.CurrentRowIndex = 0 Then
+            ' The top row cannot move up; its orden is only pinned to 1. A section with no
+            ' articles has no current row (-1), and nothing is done.
             Sql = "UPDATE Articulos SET orden=" & 1 & " WHERE codigoarticulo=?"
-            Comando.CommandText = Sql
+            ' A new command: the one left from an earlier click was disposed at its end.
+            Comando = New OleDbCommand(Sql, ConexionSql)
             Comando.Parameters.Clear()
             Comando.Parameters.AddWithValue("codigoarticulo", DataGridArticulos.Item(DataGridArticulos.CurrentRowIndex, 0).ToString)
             Comando.ExecuteNonQuery()
@@ -114,8 +118,8 @@ Public Class Ordenar
     End Sub
 
     Private Sub BotonDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BotonDown.Click
-        ' Mirrors BotonUp_Click. The last row counted by VisibleRowCount cannot move down.
-        If DataGridArticulos.CurrentRowIndex < DataGridArticulos.VisibleRowCount - 1 Then
+        ' Mirrors BotonUp_Click. The last row of the section cannot move down.
+        If DataGridArticulos.CurrentRowIndex < DataGridArticulos.BindingContext(DataGridArticulos.DataSource, DataGridArticulos.DataMember).Count - 1 Then
             Sql = "SELECT orden FROM Articulos WHERE codigoarticulo=? AND codigoseccion=" & SeccionActual
             Comando = New OleDbCommand(Sql, ConexionSql)
             Comando.Parameters.AddWithValue("codigoarticulo", DataGridArticulos.Item(DataGridArticulos.CurrentRowIndex, 0).ToString)

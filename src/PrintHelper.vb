@@ -58,8 +58,11 @@ Public Class PrintHelper
     Private Sub PrintPageHandler(ByVal sender As Object, ByVal args As System.Drawing.Printing.PrintPageEventArgs)
 
         Dim CharFont As New System.Drawing.Font("Consolas", 9)
+        Dim Letra As New System.Drawing.Font(CharFont, FontStyle.Regular)
 
-        args.Graphics.DrawString(TextToBePrinted, New System.Drawing.Font(CharFont, FontStyle.Regular), Brushes.Black, 0, 0)
+        args.Graphics.DrawString(TextToBePrinted, Letra, Brushes.Black, 0, 0)
+        Letra.Dispose()
+        CharFont.Dispose()
 
     End Sub
     Private Sub PrintPageHandlerEmpresa(ByVal sender As Object, ByVal args As System.Drawing.Printing.PrintPageEventArgs)
@@ -71,8 +74,12 @@ Public Class PrintHelper
         Dim formatF1 As New StringFormat()
 
         formatF1.Alignment = StringAlignment.Center
+        Dim Letra As New System.Drawing.Font(CharFont, FontStyle.Bold)
 
-        args.Graphics.DrawString(TextToBePrinted, New System.Drawing.Font(CharFont, FontStyle.Bold), Brushes.Black, rectF1, formatF1)
+        args.Graphics.DrawString(TextToBePrinted, Letra, Brushes.Black, rectF1, formatF1)
+        Letra.Dispose()
+        formatF1.Dispose()
+        CharFont.Dispose()
 
     End Sub
     Private Sub PrintPageHandlerDatosEmpresa(ByVal sender As Object, ByVal args As System.Drawing.Printing.PrintPageEventArgs)
@@ -85,15 +92,22 @@ Public Class PrintHelper
 
 
         formatF1.Alignment = StringAlignment.Center
-        args.Graphics.DrawString(TextToBePrinted, New System.Drawing.Font(CharFont, FontStyle.Regular), Brushes.Black, rectF1, formatF1)
+        Dim Letra As New System.Drawing.Font(CharFont, FontStyle.Regular)
+        args.Graphics.DrawString(TextToBePrinted, Letra, Brushes.Black, rectF1, formatF1)
+        Letra.Dispose()
+        formatF1.Dispose()
+        CharFont.Dispose()
 
     End Sub
     Private Sub PrintPageHandlerCortar(ByVal sender As Object, ByVal args As System.Drawing.Printing.PrintPageEventArgs)
 
         ' If no font named FontControl is installed, GDI+ substitutes a default family.
         Dim CharFont As New System.Drawing.Font("FontControl", 9.5)
+        Dim Letra As New System.Drawing.Font(CharFont, FontStyle.Regular)
 
-        args.Graphics.DrawString(TextToBePrinted, New System.Drawing.Font(CharFont, FontStyle.Regular), Brushes.Black, 0, 0)
+        args.Graphics.DrawString(TextToBePrinted, Letra, Brushes.Black, 0, 0)
+        Letra.Dispose()
+        CharFont.Dispose()
 
     End Sub
 End Class

@@ -348,4 +348,26 @@ Public Class AlbaranesLineasTests
         Assert.True(tmp_titor)
     End Sub
 
+    <Fact>
+    Public Sub FichaTecnicaDeUnaLineaSinCodigoDeArticulo()
+        Ejecutar("INSERT INTO Catalogo2013 (codigoarticulo, articulo, codigoiva, aportesergas, aporteusuario) VALUES ('SC02', 'FAJA LUMBAR', 10, 40, 0)")
+        Ejecutar("INSERT INTO FichaTecnica (codigoarticulo, fichatecnica) VALUES ('SC02', ?)", "{\rtf1\ansi Talla M, compresion media}")
+        NuevoAlbaran(True)
+        Dim Ficha As String = "", Ficheros As Integer = -1
+        Using U As New Usuario
+            U.ResponderInputBox("")
+            AñadirLinea("SC02", "1")
+            ' The stored line has lost its article code.
+            Ejecutar("UPDATE LineasAlbaran SET codigoarticulo=NULL")
+            ElegirLinea(0)
+            U.AlAbrirse(Of FichaTecnicaProducto)(Sub(f)
+                                                     Ficha = f.RichFichaTecnica.Text
+                                                     Ficheros = f.ComboFicha.Items.Count
+                                                 End Sub)
+            Ventana.BotonFicha.PerformClick()
+        End Using
+        Assert.Contains("Talla M, compresion media", Ficha)
+        Assert.Equal(0, Ficheros)
+    End Sub
+
 End Class

@@ -128,6 +128,30 @@ Public Class ArticulosCatalogoTests
     End Sub
 
     <Fact>
+    Public Sub EstadisticasDeUnAñoQueNoDaFechaMuestraElAñoEnCurso()
+        Ejecutar("INSERT INTO Articulos (codigoarticulo, articulo, precio, codigoiva) VALUES ('000007', 'FAJA', 30, 21)")
+        Vender("000007", New Date(Today.Year, 1, 10), 4)
+        Dim Año As String = "", Enero As Double
+        Using Pantalla As New Usuario, Formulario As New Articulos
+            Pantalla.AlAbrirse(Of Estadisticas)(
+                Sub(Grafico)
+                    Grafico.RadioAño.Checked = True
+                    ' A year typed with one digit too many.
+                    Grafico.TextAño.Text = "20245"
+                    Grafico.BotonRefrescar.PerformClick()
+                    Año = Grafico.TextAño.Text
+                    Enero = Grafico.ChartAnual.Series("Ventas").Points(0).YValues(0)
+                End Sub)
+            Formulario.Show()
+            Formulario.TextCodigo.Text = "7"
+            Formulario.BotonEstadisticas.PerformClick()
+            Formulario.Close()
+        End Using
+        Assert.Equal(CStr(Today.Year), Año)
+        Assert.Equal(4.0, Enero)
+    End Sub
+
+    <Fact>
     Public Sub OrdenarDesdeArticulosSubeUnArticuloDeLaSeccion()
         Ejecutar("INSERT INTO Secciones (codigoseccion, seccion, foto) VALUES (3, 'RODILLA', '')")
         Ejecutar("INSERT INTO Articulos (codigoarticulo, articulo, codigoseccion, orden) VALUES ('000001', 'A', 3, 1)")
@@ -151,6 +175,30 @@ Public Class ArticulosCatalogoTests
         Assert.Equal(1, CInt(Leer("SELECT orden FROM Articulos WHERE codigoarticulo='000001'")))
         Assert.Equal(2, CInt(Leer("SELECT orden FROM Articulos WHERE codigoarticulo='000003'")))
         Assert.Equal(3, CInt(Leer("SELECT orden FROM Articulos WHERE codigoarticulo='000002'")))
+    End Sub
+
+    <Fact>
+    Public Sub OrdenarBajaUnArticuloMasAllaDeLasFilasQueSeVen()
+        Ejecutar("INSERT INTO Secciones (codigoseccion, seccion, foto) VALUES (3, 'RODILLA', '')")
+        For i As Integer = 1 To 40
+            Ejecutar("INSERT INTO Articulos (codigoarticulo, articulo, codigoseccion, orden) VALUES (?, ?, 3, ?)", Format(i, "000000"), "ART " & Format(i, "00"), i)
+        Next
+        Dim Visibles As Integer
+        Using Pantalla As New Usuario, Formulario As New Articulos
+            Pantalla.AlAbrirse(Of Ordenar)(
+                Sub(Orden)
+                    Visibles = Orden.DataGridArticulos.VisibleRowCount
+                    Orden.DataGridArticulos.CurrentRowIndex = 35
+                    Orden.BotonDown.PerformClick()
+                End Sub)
+            Formulario.Show()
+            Formulario.ComboSeccion.SelectedIndex = Formulario.ComboSeccion.FindString("003 - RODILLA")
+            Formulario.BotonOrdenar.PerformClick()
+            Formulario.Close()
+        End Using
+        Assert.True(Visibles < 36)
+        Assert.Equal(37, CInt(Leer("SELECT orden FROM Articulos WHERE codigoarticulo='000036'")))
+        Assert.Equal(36, CInt(Leer("SELECT orden FROM Articulos WHERE codigoarticulo='000037'")))
     End Sub
 
     <Fact>
