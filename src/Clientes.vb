@@ -17,8 +17,8 @@ Public Class Clientes
     Private ElementosMenu As Integer
     Private PosicionReader As Integer
     ''' <summary>
-    ''' True while the grid holds the unfiltered list. CargarClientes sets it, and KeyUp clears it
-    ''' when filtering.
+    ''' True while the grid holds the unfiltered list. CargarClientes sets it, and KeyUp and the card
+    ''' reader clear it when filtering.
     ''' </summary>
     Private VerTodos As Boolean
 
@@ -281,8 +281,10 @@ Public Class Clientes
     End Sub
 
     Private Sub ComboIva_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboIva.Click
-        ' Each click re-reads the Iva table and selects IvaUsado again.
+        ' Each click re-reads the Iva table, and the client's rate shown is kept.
+        Dim Iva As String = ComboIva.Text
         CargarIvas()
+        ComboIva.Text = Iva
     End Sub
 
     Private Sub CargarProvincias()
@@ -550,6 +552,10 @@ Public Class Clientes
         Sql = "DELETE FROM Clientes WHERE codigocliente=" & CInt(TextCodigo.Text)
         Comando = New OleDb.OleDbCommand(Sql, ConexionSql)
 
+        Comando.ExecuteNonQuery()
+        ' The client's document rows go too, so a new client given the same code does not list them.
+        Comando.CommandText = "DELETE FROM DocumentosClientes WHERE codigocliente=?"
+        Comando.Parameters.AddWithValue("@codigocliente", CInt(TextCodigo.Text))
         Comando.ExecuteNonQuery()
         Comando.Dispose()
 
@@ -963,9 +969,11 @@ Public Class Clientes
         Comando.Parameters.AddWithValue("@tarjeta", TextTarjeta.Text)
 
         ' Setting TextCampoBuscado.Text from code does not raise KeyUp. The grid is therefore
-        ' reloaded explicitly to show the client that already has this card.
+        ' reloaded explicitly to show the client that already has this card, and VerTodos cleared
+        ' as KeyUp would, so that shortening the text later brings back the full list.
         If Comando.ExecuteScalar > 0 Then
             TextCampoBuscado.Text = TextTarjeta.Text
+            VerTodos = False
             CargarClientes()
         End If
     End Sub

@@ -234,7 +234,7 @@ Partial Class FormaPago
         'FormaPago
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(7, 16)
-        Me.ClientSize = New System.Drawing.Size(554, 425)
+        Me.ClientSize = New System.Drawing.Size(554, 521)
         Me.Controls.Add(Me.CheckBanco)
         Me.Controls.Add(Me.ComboBanco)
         Me.Controls.Add(Me.Label5)

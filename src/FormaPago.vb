@@ -313,7 +313,7 @@ Public Class FormaPago
                 ' A value that CBool cannot read, such as an empty cell, drops into the Catch and
                 ' counts as not paid through a bank.
                 CheckBanco.Checked = CBool(DataGridFormaPago.Item(DataGridFormaPago.CurrentRowIndex, 2).ToString)
-                ComboBanco.Enabled = True
+                ComboBanco.Enabled = CheckBanco.Checked
             Catch
                 CheckBanco.Checked = False
                 ComboBanco.Enabled = False

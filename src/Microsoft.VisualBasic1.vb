@@ -39,9 +39,10 @@ Public Class Buscar
                 descripcion.MappingName = "nombre"
                 descripcion.HeaderText = "NOMBRE"
                 If (IsNumeric(Texto)) Then
-                    Sql = "SELECT codigocliente, (trim(nombre) & ' ' & trim(apellido1) & ' ' & trim(apellido2)) as nombre FROM Clientes WHERE codigocliente =" & Texto & " OR tarjeta LIKE '%' & ? & '%' OR cif LIKE '%' & ? & '%' ORDER BY NOMBRE"
-                    ' The text is cut to 20 characters for the tarjeta comparison and to 16 for
-                    ' cif, in that order, matching the two markers.
+                    Sql = "SELECT codigocliente, (trim(nombre) & ' ' & trim(apellido1) & ' ' & trim(apellido2)) as nombre FROM Clientes WHERE codigocliente = ? OR tarjeta LIKE '%' & ? & '%' OR cif LIKE '%' & ? & '%' ORDER BY NOMBRE"
+                    ' The text as typed for the code, then cut to 20 characters for the tarjeta
+                    ' comparison and to 16 for cif, in that order, matching the three markers.
+                    Parametros.Add(Texto)
                     Parametros.Add(Microsoft.VisualBasic.Left(Texto, 20))
                     Parametros.Add(Microsoft.VisualBasic.Left(Texto, 16))
                 Else
@@ -84,9 +85,9 @@ Public Class Buscar
                 If Busqueda = 1 Then
                     Dim Busquedacodigo As Integer
                     Dim CodigoString As String
-                    If (IsNumeric(Texto) And Len(Texto) <= 6) Then
+                    If (Not Texto Like "*[!0-9]*" And Len(Texto) <= 6) Then
                         Busquedacodigo = CInt(Texto)
-                        ' Numeric input of up to six characters is padded to six digits, e.g.
+                        ' Input of up to six digits only is padded to six digits, e.g.
                         ' "123" becomes "000123", for the codigoarticulo comparison only; codigo1
                         ' to codigo3 still get the text as typed.
                         CodigoString = Format(Busquedacodigo, "000000")
@@ -186,7 +187,8 @@ Public Class Buscar
                 descripcion.MappingName = "nombre"
                 descripcion.HeaderText = "NOMBRE"
                 If (IsNumeric(Texto)) Then
-                    Sql = "SELECT codigoproveedor, nombre FROM Proveedores WHERE codigoproveedor =" & Texto & " ORDER BY NOMBRE"
+                    Sql = "SELECT codigoproveedor, nombre FROM Proveedores WHERE codigoproveedor = ? ORDER BY NOMBRE"
+                    Parametros.Add(Texto)
                 Else
                     Sql = "SELECT codigoproveedor, nombre FROM Proveedores WHERE nombre like '%' & ? & '%' ORDER BY NOMBRE"
                     Parametros.Add(Texto)

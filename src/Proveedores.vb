@@ -38,10 +38,12 @@ Public Class Proveedores
     End Sub
 
     ''' <summary>
-    ''' Clicking the combo reloads its list from the table each time.
+    ''' Clicking the combo reloads its list from the table each time, and keeps the province shown.
     ''' </summary>
     Private Sub ComboProvincia_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboProvincia.Click
+        Dim Provincia As String = ComboProvincia.Text
         CargarProvincias()
+        ComboProvincia.Text = Provincia
     End Sub
 
     Private Sub ComboFormaPago_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboFormaPago.Click
@@ -137,7 +139,10 @@ Public Class Proveedores
     End Sub
 
     Private Sub ComboIva_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboIva.Click
+        ' The list is reloaded, and the supplier's rate shown is kept.
+        Dim Iva As String = ComboIva.Text
         CargarIvas()
+        ComboIva.Text = Iva
     End Sub
 
     Private Sub CargarProvincias()
@@ -380,7 +385,7 @@ Public Class Proveedores
             ComboProvincia.Text = DataReaderProveedores.Item("provincia").ToString
             TextCIF.Text = DataReaderProveedores.Item("cif").ToString
             ComboFormaPago.Text = DataReaderProveedores.Item("formapago").ToString
-            ComboIva.Text = DataReaderProveedores.Item("tipoiva").ToString
+            ComboIva.Text = DataReaderProveedores.Item("codigoiva").ToString
             TextTelefono.Text = DataReaderProveedores.Item("telefono").ToString
             TextFax.Text = DataReaderProveedores.Item("fax").ToString
             TextEmail.Text = DataReaderProveedores.Item("email").ToString

@@ -177,6 +177,27 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
     End Sub
 
     <Fact>
+    Public Sub ClienteBorradoSeLlevaSusDocumentosYElNuevoConSuCodigoNoLosMuestra()
+        NuevoCliente(1, "JUAN", "PEREZ", "", "", "A BAÑA")
+        Ejecutar("INSERT INTO DocumentosClientes (codigocliente, fichero) VALUES (1, 'informe.pdf')")
+        Using Pantalla As New Usuario, Formulario As New Clientes
+            Formulario.Show()
+            Seleccionar(Formulario.DataGridClientes, "1")
+            Formulario.BotonEliminar.PerformClick()
+            ' The deleted client had the highest code, so the new one is given it again.
+            Formulario.BotonNuevo.PerformClick()
+            Assert.Equal("1", Formulario.TextCodigo.Text)
+            Formulario.TextNombre.Text = "ANA"
+            Formulario.BotonGrabar.PerformClick()
+            Seleccionar(Formulario.DataGridClientes, "0")
+            Seleccionar(Formulario.DataGridClientes, "1")
+            Assert.Equal("ANA", Formulario.TextNombre.Text)
+            Assert.Empty(Formulario.ListaFichas.Items)
+        End Using
+        Assert.Equal(0, CInt(Leer("SELECT COUNT(*) FROM DocumentosClientes")))
+    End Sub
+
+    <Fact>
     Public Sub LectorDeTarjetaRellenaElNombreYMuestraAlClienteQueYaLaTiene()
         NuevoCliente(1, "JUAN", "PEREZ", "GA123456789012", "", "A BAÑA")
         NuevoCliente(2, "ANA", "RIOS", "GA999999999999", "", "A BAÑA")
@@ -361,6 +382,16 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
     '
     ' Formas de pago
     '
+
+    <Fact>
+    Public Sub FormaDePagoMuestraNuevoGrabarYEliminarDentroDeLaVentana()
+        Using Formulario As New FormaPago
+            Formulario.Show()
+            For Each Boton In {Formulario.BotonNuevo, Formulario.BotonGrabar, Formulario.BotonEliminar}
+                Assert.True(Formulario.ClientRectangle.Contains(Boton.Bounds), Boton.Name)
+            Next
+        End Using
+    End Sub
 
     <Fact>
     Public Sub FormaDePagoNuevaSeGrabaConSuBancoYSeModificaSinEl()
