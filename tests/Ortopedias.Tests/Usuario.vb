@@ -27,13 +27,15 @@ Public Class Usuario
 
     ''' <summary>
     ''' The next InputBox answered with Texto and OK (its AcceptButton, as Enter would): under Mono
-    ''' it is the next plain Form to open.
+    ''' it is the next plain Form to open with a text box of its own (a report window left open is
+    ''' a plain Form too).
     ''' </summary>
     Public Sub ResponderInputBox(ByVal Texto As String)
-        AlAbrirse(Of Form)(Sub(Caja)
-                               Caja.Controls.OfType(Of TextBox).Single.Text = Texto
-                               Caja.AcceptButton.PerformClick()
-                           End Sub)
+        AlAbrirse(Function(Caja) Caja.GetType Is GetType(Form) AndAlso Caja.Controls.OfType(Of TextBox).Any,
+                  Sub(Caja)
+                      Caja.Controls.OfType(Of TextBox).Single.Text = Texto
+                      Caja.AcceptButton.PerformClick()
+                  End Sub)
     End Sub
 
     ''' <summary>
