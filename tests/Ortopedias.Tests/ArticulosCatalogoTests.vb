@@ -151,6 +151,17 @@ Public Class ArticulosCatalogoTests
         Assert.Equal(4.0, Enero)
     End Sub
 
+    ''' <summary>Articulos > Ordenar on section 003 - RODILLA, the Ordenar window worked as Accion says.</summary>
+    Private Shared Sub OrdenarRodilla(ByVal Accion As Action(Of Ordenar))
+        Using Pantalla As New Usuario, Formulario As New Articulos
+            Pantalla.AlAbrirse(Of Ordenar)(Accion)
+            Formulario.Show()
+            Formulario.ComboSeccion.SelectedIndex = Formulario.ComboSeccion.FindString("003 - RODILLA")
+            Formulario.BotonOrdenar.PerformClick()
+            Formulario.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub OrdenarDesdeArticulosSubeUnArticuloDeLaSeccion()
         Ejecutar("INSERT INTO Secciones (codigoseccion, seccion, foto) VALUES (3, 'RODILLA', '')")
@@ -159,18 +170,11 @@ Public Class ArticulosCatalogoTests
         Ejecutar("INSERT INTO Articulos (codigoarticulo, articulo, codigoseccion, orden) VALUES ('000003', 'C', 3, 3)")
         Ejecutar("INSERT INTO Articulos (codigoarticulo, articulo, codigoseccion, orden) VALUES ('000004', 'D', 0, 1)")
         Dim Filas As Integer
-        Using Pantalla As New Usuario, Formulario As New Articulos
-            Pantalla.AlAbrirse(Of Ordenar)(
-                Sub(Orden)
-                    Filas = Orden.DataGridArticulos.BindingContext(Orden.DataGridArticulos.DataSource, Orden.DataGridArticulos.DataMember).Count
-                    Orden.DataGridArticulos.CurrentRowIndex = 2
-                    Orden.BotonUp.PerformClick()
-                End Sub)
-            Formulario.Show()
-            Formulario.ComboSeccion.SelectedIndex = Formulario.ComboSeccion.FindString("003 - RODILLA")
-            Formulario.BotonOrdenar.PerformClick()
-            Formulario.Close()
-        End Using
+        OrdenarRodilla(Sub(Orden)
+                           Filas = Orden.DataGridArticulos.BindingContext(Orden.DataGridArticulos.DataSource, Orden.DataGridArticulos.DataMember).Count
+                           Orden.DataGridArticulos.CurrentRowIndex = 2
+                           Orden.BotonUp.PerformClick()
+                       End Sub)
         Assert.Equal(3, Filas)
         Assert.Equal(1, CInt(Leer("SELECT orden FROM Articulos WHERE codigoarticulo='000001'")))
         Assert.Equal(2, CInt(Leer("SELECT orden FROM Articulos WHERE codigoarticulo='000003'")))
@@ -184,18 +188,11 @@ Public Class ArticulosCatalogoTests
             Ejecutar("INSERT INTO Articulos (codigoarticulo, articulo, codigoseccion, orden) VALUES (?, ?, 3, ?)", Format(i, "000000"), "ART " & Format(i, "00"), i)
         Next
         Dim Visibles As Integer
-        Using Pantalla As New Usuario, Formulario As New Articulos
-            Pantalla.AlAbrirse(Of Ordenar)(
-                Sub(Orden)
-                    Visibles = Orden.DataGridArticulos.VisibleRowCount
-                    Orden.DataGridArticulos.CurrentRowIndex = 35
-                    Orden.BotonDown.PerformClick()
-                End Sub)
-            Formulario.Show()
-            Formulario.ComboSeccion.SelectedIndex = Formulario.ComboSeccion.FindString("003 - RODILLA")
-            Formulario.BotonOrdenar.PerformClick()
-            Formulario.Close()
-        End Using
+        OrdenarRodilla(Sub(Orden)
+                           Visibles = Orden.DataGridArticulos.VisibleRowCount
+                           Orden.DataGridArticulos.CurrentRowIndex = 35
+                           Orden.BotonDown.PerformClick()
+                       End Sub)
         Assert.True(Visibles < 36)
         Assert.Equal(37, CInt(Leer("SELECT orden FROM Articulos WHERE codigoarticulo='000036'")))
         Assert.Equal(36, CInt(Leer("SELECT orden FROM Articulos WHERE codigoarticulo='000037'")))
