@@ -1028,14 +1028,19 @@ Public Class Clientes
             If MsgBox("Se procederá a cambiar el código de cliente " & TextCod1.Text & " por el código " & TextCod2.Text & ". ¿Desea continuar?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Dim Sql As String
                 Dim Comando As OleDb.OleDbCommand
-                ' Order matters. CabeceraAlbaran rows move to the new code before client TextCod1
-                ' is deleted, so no header is left pointing to the removed code. Nothing here
-                ' creates client TextCod2; it must already exist. Only CabeceraAlbaran and
-                ' Clientes change.
+                ' Order matters. CabeceraAlbaran and DocumentosClientes rows move to the new code
+                ' before client TextCod1 is deleted, so no header or document is left pointing to
+                ' the removed code. Nothing here creates client TextCod2; it must already exist.
+                ' Only CabeceraAlbaran, DocumentosClientes and Clientes change.
                 Sql = "UPDATE CabeceraAlbaran SET codigocliente=" & CInt(TextCod2.Text) & " WHERE codigocliente=" & CInt(TextCod1.Text)
                 Comando = New OleDb.OleDbCommand(Sql, ConexionSql)
                 Comando.CommandText = Sql
                 Comando.ExecuteNonQuery()
+                Comando.CommandText = "UPDATE DocumentosClientes SET codigocliente=? WHERE codigocliente=?"
+                Comando.Parameters.AddWithValue("@nuevo", CInt(TextCod2.Text))
+                Comando.Parameters.AddWithValue("@viejo", CInt(TextCod1.Text))
+                Comando.ExecuteNonQuery()
+                Comando.Parameters.Clear()
 
                 Sql = "DELETE FROM Clientes WHERE codigocliente=" & CInt(TextCod1.Text)
                 Comando.CommandText = Sql

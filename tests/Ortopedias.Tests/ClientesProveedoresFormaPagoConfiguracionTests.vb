@@ -221,6 +221,7 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
         NuevoCliente(2, "JUAN", "PEREZ LOPEZ", "", "", "A BAÑA")
         NuevoAlbaran(1)
         NuevoAlbaran(1)
+        Ejecutar("INSERT INTO DocumentosClientes (codigocliente, fichero) VALUES (1, 'informe.pdf')")
         Using Pantalla As New Usuario, Formulario As New Clientes
             Formulario.Show()
             Formulario.TextCod1.Text = "1"
@@ -236,6 +237,9 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
         End Using
         Assert.Equal(2, CInt(Leer("SELECT COUNT(*) FROM CabeceraAlbaran WHERE codigocliente=2")))
         Assert.Equal(0, CInt(Leer("SELECT COUNT(*) FROM Clientes WHERE codigocliente=1")))
+        ' Its documents go with its notes, so a new client given code 1 lists none of them.
+        Assert.Equal("informe.pdf", Leer("SELECT fichero FROM DocumentosClientes WHERE codigocliente=2"))
+        Assert.Equal(0, CInt(Leer("SELECT COUNT(*) FROM DocumentosClientes WHERE codigocliente=1")))
     End Sub
 
     <Fact>
