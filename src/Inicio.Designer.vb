@@ -16,28 +16,28 @@ Partial Class Inicio
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents Boton1 As System.Windows.Forms.Button
+    Friend WithEvents BotonCrearBaseDatos As System.Windows.Forms.Button
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.Boton1 = New System.Windows.Forms.Button()
+        Me.BotonCrearBaseDatos = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
-        'Boton1
+        'BotonCrearBaseDatos
         '
-        Me.Boton1.Location = New System.Drawing.Point(77, 46)
-        Me.Boton1.Name = "Boton1"
-        Me.Boton1.Size = New System.Drawing.Size(201, 37)
-        Me.Boton1.TabIndex = 0
-        Me.Boton1.Text = "Crear base de datos"
+        Me.BotonCrearBaseDatos.Location = New System.Drawing.Point(77, 46)
+        Me.BotonCrearBaseDatos.Name = "BotonCrearBaseDatos"
+        Me.BotonCrearBaseDatos.Size = New System.Drawing.Size(201, 37)
+        Me.BotonCrearBaseDatos.TabIndex = 0
+        Me.BotonCrearBaseDatos.Text = "Crear base de datos"
         '
         'Inicio
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(6, 15)
         Me.ClientSize = New System.Drawing.Size(373, 146)
-        Me.Controls.Add(Me.Boton1)
+        Me.Controls.Add(Me.BotonCrearBaseDatos)
         Me.Name = "Inicio"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Inicio"

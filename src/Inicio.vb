@@ -1,7 +1,7 @@
 Imports Microsoft.Win32
 
 Public Class Inicio
-    Private Sub Boton1_Click(sender As Object, e As EventArgs) Handles Boton1.Click
+    Private Sub BotonCrearBaseDatos_Click(sender As Object, e As EventArgs) Handles BotonCrearBaseDatos.Click
         Dim objConn As New System.Data.OleDb.OleDbConnection()
 
         Try

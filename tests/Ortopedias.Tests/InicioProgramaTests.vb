@@ -42,7 +42,7 @@ Public Class InicioProgramaTests
             U.Respuesta = DialogResult.Cancel
             U.AlAbrirse(Of Inicio)(Sub(f)
                                        U.Respuesta = DialogResult.OK
-                                       f.Boton1.PerformClick()
+                                       f.BotonCrearBaseDatos.PerformClick()
                                    End Sub)
             Principal.Show()
             Assert.Contains(U.Mensajes, Function(m) m.StartsWith("Base de datos creada."))

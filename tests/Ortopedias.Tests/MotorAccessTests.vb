@@ -34,7 +34,7 @@ Public Class MotorAccessTests
         Try
             Using Formulario As New Inicio()
                 Formulario.Show()
-                Formulario.Boton1.PerformClick()
+                Formulario.BotonCrearBaseDatos.PerformClick()
             End Using
         Finally
             Console.SetOut(Antes)

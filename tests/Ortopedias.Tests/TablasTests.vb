@@ -16,7 +16,7 @@ Public Class TablasTests
         ' As the first use does it: Inicio's button makes the empty database through DAO.
         Using Formulario As New Inicio()
             Formulario.Show()
-            Formulario.Boton1.PerformClick()
+            Formulario.BotonCrearBaseDatos.PerformClick()
         End Using
         AbrirConexion()
     End Sub
