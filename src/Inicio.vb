@@ -2,14 +2,12 @@ Imports Microsoft.Win32
 
 Public Class Inicio
     Private Sub BotonCrearBaseDatos_Click(sender As Object, e As EventArgs) Handles BotonCrearBaseDatos.Click
-        Dim objConn As New System.Data.OleDb.OleDbConnection()
-
         Try
-            Dim DataBASE As New Microsoft.Office.Interop.Access.Dao.DBEngine
+            Dim Motor As New Microsoft.Office.Interop.Access.Dao.DBEngine
             ' Makes an Access 2007-format file in the program's folder, using English (US) sort
             ' order and code page 1252. DAO raises an error if the file already exists, so a
             ' second run goes to the Catch.
-            Dim db As Microsoft.Office.Interop.Access.Dao.Database = CType(DataBASE, Microsoft.Office.Interop.Access.Dao._DBEngine).CreateDatabase(Application.StartupPath & "\Ortopedias.accdb", ";LANGID=0x0409;CP=1252;COUNTRY=0", Microsoft.Office.Interop.Access.Dao.DatabaseTypeEnum.dbVersion120)
+            Dim db As Microsoft.Office.Interop.Access.Dao.Database = Motor.CreateDatabase(Application.StartupPath & "\Ortopedias.accdb", ";LANGID=0x0409;CP=1252;COUNTRY=0", Microsoft.Office.Interop.Access.Dao.DatabaseTypeEnum.dbVersion120)
             ' Closes the new database so the file is not held open after the form closes.
             db.Close()
         Catch ex As Exception
