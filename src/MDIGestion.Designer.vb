@@ -48,7 +48,7 @@ Partial Class MDIGestion
     Friend WithEvents MenuSecciones As System.Windows.Forms.MenuItem
     Friend WithEvents MenuInternet As System.Windows.Forms.MenuItem
     Friend WithEvents MenuEmail As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuResumenAnual As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem4 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuImportarProgramaCaldavex As System.Windows.Forms.MenuItem
     Friend WithEvents MenuBancos As System.Windows.Forms.MenuItem
@@ -66,11 +66,11 @@ Partial Class MDIGestion
     Friend WithEvents MenuItem17 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuCatalogo As System.Windows.Forms.MenuItem
     Friend WithEvents MenuRegenerar As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuResumenIva As System.Windows.Forms.MenuItem
     Friend WithEvents MenuInventario As System.Windows.Forms.MenuItem
     Friend WithEvents MenuStockErroneo As System.Windows.Forms.MenuItem
     Friend WithEvents MenuTablasYAnchos As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem347 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuListado347 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuDesplegableStock As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem8 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuFijarStock As System.Windows.Forms.MenuItem
@@ -79,7 +79,7 @@ Partial Class MDIGestion
     Friend WithEvents MenuIResumenEndoso As System.Windows.Forms.MenuItem
     Friend WithEvents MenuResumenReintegro As System.Windows.Forms.MenuItem
     Friend WithEvents MenuIResumenSergas As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem6 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuResumenClientes As System.Windows.Forms.MenuItem
     Friend WithEvents MenuExportarExcel As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem10 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuListadoCodigosentreFechas As System.Windows.Forms.MenuItem
@@ -128,10 +128,10 @@ Partial Class MDIGestion
         Me.MenuLCompras = New System.Windows.Forms.MenuItem()
         Me.MenuProveedor = New System.Windows.Forms.MenuItem()
         Me.MenuLFacturas = New System.Windows.Forms.MenuItem()
-        Me.MenuItem2 = New System.Windows.Forms.MenuItem()
-        Me.MenuItem3 = New System.Windows.Forms.MenuItem()
-        Me.MenuItem347 = New System.Windows.Forms.MenuItem()
-        Me.MenuItem6 = New System.Windows.Forms.MenuItem()
+        Me.MenuResumenAnual = New System.Windows.Forms.MenuItem()
+        Me.MenuResumenIva = New System.Windows.Forms.MenuItem()
+        Me.MenuListado347 = New System.Windows.Forms.MenuItem()
+        Me.MenuResumenClientes = New System.Windows.Forms.MenuItem()
         Me.MenuListadoFPago = New System.Windows.Forms.MenuItem()
         Me.MenuItem7 = New System.Windows.Forms.MenuItem()
         Me.MenuIResumenEndoso = New System.Windows.Forms.MenuItem()
@@ -343,28 +343,28 @@ Partial Class MDIGestion
         'MenuLFacturas
         '
         Me.MenuLFacturas.Index = 3
-        Me.MenuLFacturas.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem2, Me.MenuItem3, Me.MenuItem347, Me.MenuItem6, Me.MenuListadoFPago})
+        Me.MenuLFacturas.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuResumenAnual, Me.MenuResumenIva, Me.MenuListado347, Me.MenuResumenClientes, Me.MenuListadoFPago})
         Me.MenuLFacturas.Text = "Ventas"
         '
-        'MenuItem2
+        'MenuResumenAnual
         '
-        Me.MenuItem2.Index = 0
-        Me.MenuItem2.Text = "Diario, mensual, trimestral, anual"
+        Me.MenuResumenAnual.Index = 0
+        Me.MenuResumenAnual.Text = "Diario, mensual, trimestral, anual"
         '
-        'MenuItem3
+        'MenuResumenIva
         '
-        Me.MenuItem3.Index = 1
-        Me.MenuItem3.Text = "Iva"
+        Me.MenuResumenIva.Index = 1
+        Me.MenuResumenIva.Text = "Iva"
         '
-        'MenuItem347
+        'MenuListado347
         '
-        Me.MenuItem347.Index = 2
-        Me.MenuItem347.Text = "347"
+        Me.MenuListado347.Index = 2
+        Me.MenuListado347.Text = "347"
         '
-        'MenuItem6
+        'MenuResumenClientes
         '
-        Me.MenuItem6.Index = 3
-        Me.MenuItem6.Text = "Clientes"
+        Me.MenuResumenClientes.Index = 3
+        Me.MenuResumenClientes.Text = "Clientes"
         '
         'MenuListadoFPago
         '

@@ -393,7 +393,7 @@ Public Class MDIGestion
         End Try
     End Sub
 
-    Private Sub MenuResumenAnual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
+    Private Sub MenuResumenAnual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuResumenAnual.Click
         Dim MiResumenAnual As New Beneficios()
         MiResumenAnual.Tag = "J"
         MiResumenAnual.ShowDialog()
@@ -439,7 +439,7 @@ Public Class MDIGestion
         CR.Visible = True
     End Sub
 
-    Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuMedicos.Click
+    Private Sub MenuMedicos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuMedicos.Click
         If Not ((VentanasAbiertas And 8192) = 8192) And Permisos = 255 Then
             VentanasAbiertas = VentanasAbiertas Or 8192
             Dim MiMedicos As New Medicos()
@@ -807,7 +807,7 @@ Public Class MDIGestion
         End If
     End Sub
 
-    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
+    Private Sub MenuResumenIva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuResumenIva.Click
         VentanasAbiertas = VentanasAbiertas Or 8192
         Dim MiResumenIVA As New Beneficios()
         MiResumenIVA.Tag = "I"
@@ -963,7 +963,7 @@ Public Class MDIGestion
         MsgBox("Actualización finalizada.")
     End Sub
 
-    Private Sub MenuItem347_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem347.Click
+    Private Sub MenuListado347_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuListado347.Click
         Dim Ano As String
         Ano = InputBox("Introduzca el año:")
         If IsNumeric(Ano) Then
@@ -1095,7 +1095,7 @@ Public Class MDIGestion
         MiBF.ShowDialog()
     End Sub
 
-    Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
+    Private Sub MenuResumenClientes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuResumenClientes.Click
         Dim MiBF As New Beneficios()
         MiBF.Tag = "C"
         MiBF.ShowDialog()

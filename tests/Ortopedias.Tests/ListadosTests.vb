@@ -100,10 +100,10 @@ Public Class ListadosTests
         ' March, all clients and then cash sales only.
         Dim Mes As String = Esperado("resumenFac.rpt", "Titulo = RESUMEN DE FACTURAS DE VENTA DEL MES DE MARZO")
         Assert.Equal({"0:" & Propia & " 1:" & Primera & " 2:" & Segunda, Mes, "0:" & Propia & " 1:" & Primera, Mes},
-                     Imprimir(Principal.MenuItem2, New Date(2026, 3, 15), 1, True, Sub(Filtro) Filtro.BotonTodo.PerformClick(), Sub(Filtro) Filtro.BotonContado.PerformClick()).ToArray)
+                     Imprimir(Principal.MenuResumenAnual, New Date(2026, 3, 15), 1, True, Sub(Filtro) Filtro.BotonTodo.PerformClick(), Sub(Filtro) Filtro.BotonContado.PerformClick()).ToArray)
         ' The delivery notes of a day, answering No to printing the invoiced ones too.
         Assert.Equal({"0:" & SinFacturar, Esperado("resumenAlb.rpt", "Titulo = RESUMEN DE ALBARANES DE VENTA SIN FACTURAR DEL DÍA " & CStr(New Date(2026, 3, 5)))},
-                     Imprimir(Principal.MenuItem2, New Date(2026, 3, 5), 0, False, Sub(Filtro) Filtro.BotonTodo.PerformClick()).ToArray)
+                     Imprimir(Principal.MenuResumenAnual, New Date(2026, 3, 5), 0, False, Sub(Filtro) Filtro.BotonTodo.PerformClick()).ToArray)
     End Sub
 
     <Fact>
@@ -114,7 +114,7 @@ Public Class ListadosTests
         Arrancar()
 
         Assert.Equal({"0:" & Nominativa, Esperado("resumenIva.rpt", "Titulo = RESUMEN DE FACTURAS DE VENTA CON DESGLOSE DE IVA  DEL TRIMESTRE Nº 1")},
-                     Imprimir(Principal.MenuItem3, New Date(2026, 3, 15), 2, True, Sub(Filtro) Filtro.BotonNominativo.PerformClick()).ToArray)
+                     Imprimir(Principal.MenuResumenIva, New Date(2026, 3, 15), 2, True, Sub(Filtro) Filtro.BotonNominativo.PerformClick()).ToArray)
     End Sub
 
     <Fact>
@@ -128,10 +128,10 @@ Public Class ListadosTests
 
         Using U As New Usuario
             U.ResponderInputBox("dos mil")
-            Principal.MenuItem347.PerformClick()
+            Principal.MenuListado347.PerformClick()
             Assert.Equal("Año no válido.", U.Mensajes.Single.Split("|"c)(0).Trim())
             U.ResponderInputBox("2025")
-            Principal.MenuItem347.PerformClick()
+            Principal.MenuListado347.PerformClick()
         End Using
 
         Assert.Equal("5", Filas("SELECT codigocliente FROM Consulta"))
@@ -164,7 +164,7 @@ Public Class ListadosTests
                             Texto = Informe()
                         End Sub)
                 End Sub)
-            Principal.MenuItem6.PerformClick()
+            Principal.MenuResumenClientes.PerformClick()
         End Using
 
         Assert.Equal(Propia & " " & Enero & " " & Junio, Listado)
