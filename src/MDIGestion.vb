@@ -60,8 +60,8 @@ Public Class MDIGestion
                     End
                 End Try
             Else
-                Dim MiArchivoOriginal As New Inicio()
-                MiArchivoOriginal.ShowDialog()
+                Dim MiInicio As New Inicio()
+                MiInicio.ShowDialog()
                 ConexionSql = New OleDbConnection()
                 ConexionSql.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Ortopedias.accdb;"
                 ConexionSql.Open()
@@ -454,7 +454,6 @@ Public Class MDIGestion
     Public Sub ImportarCatalogo()
         Me.Cursor = Cursors.WaitCursor
         Dim ConexionSql3 As New OleDbConnection
-        ConexionSql3 = New OleDbConnection()
         ConexionSql3.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Catalogo2022.accdb;"
         ConexionSql3.Open()
         Dim ConexionSql4 As OleDbConnection
