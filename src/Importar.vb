@@ -13,14 +13,14 @@ Public Class Importar
         Dim Micomando1 As OleDbCommand, Micomando2 As OleDbCommand, Lector As OleDbDataReader
         Dim MiConsultaAlbaranes As String, MiConsultaLineas As String
         Dim MiComandoAlbaranes As OleDbCommand, MiComandoClientes As OleDbCommand
-        Dim P1 As String, P2 As String, P3 As String
+        Dim Nombre As String, Apellido1 As String, Apellido2 As String
         Dim CodigoClienteAInsertar As String, TotalClientes_Nuevos As String
         Dim LadoAlbaran As Byte
         Dim VariableCif As String
         Dim MiNumeroFactura As String, MiFechaFactura As Date
         Dim MiNumeroFacturaAux As String, MiFechaFacturaAux As Date
-        Dim MiNumeroAlbaran As String, MiSerieAlbaran As String
-        Dim Convertido As Boolean
+        Dim MiNumeroAlbaran As String, MiExpediente As String
+        Dim Cobrado As Boolean
         Dim MiNumeroAlbaranAuxiliar As Long
         Dim MiIndiceAlbaran As Long
         Dim OrdenApellidosNombre As Boolean
@@ -40,17 +40,17 @@ Public Class Importar
             MiConexionORIGEN.Open()
             MiConexionDESTINO.Open()
         Catch ex As OleDbException
-            Dim Chaine As String = ""
+            Dim Mensaje As String = ""
 
             ' Each provider error is listed with its message, source and SQLState.
             For i As Integer = 0 To ex.Errors.Count - 1
-                Chaine += "Index '" & i.ToString() & _
+                Mensaje += "Index '" & i.ToString() & _
                 vbCrLf & "Message: " & ex.Errors(i).Message & _
                 vbCrLf & "Source: " & ex.Errors(i).Source + _
                 vbCrLf & "SQLState: " & ex.Errors(i).SQLState + vbCrLf
             Next i
 
-            MsgBox(Chaine)
+            MsgBox(Mensaje)
             ' If either connection fails to open, both are disposed and the cursor is restored
             ' before returning, so nothing is imported.
             MiConexionDESTINO.Dispose()
@@ -182,7 +182,7 @@ Public Class Importar
             While Lector.Read
 
                 '/////////////OBTENER NOMBRE, APELLIDO1 Y APELLIDO2//////////////////////
-                DevolverNombre(Lector!cliente, P1, P2, P3, OrdenApellidosNombre)
+                DevolverNombre(Lector!cliente, Nombre, Apellido1, Apellido2, OrdenApellidosNombre)
                 '/////////////OBTENER NOMBRE, APELLIDO1 Y APELLIDO2 (HECHO!)//////////////////////
 
 
@@ -197,9 +197,9 @@ Public Class Importar
                     MiComandoClientes.Parameters.AddWithValue("@cif", VariableCif)
                 Else
                     Miconsulta = "SELECT codigocliente FROM Clientes WHERE nombre=? AND apellido1=? AND apellido2=?"
-                    MiComandoClientes.Parameters.AddWithValue("@nombre", "" & P1)
-                    MiComandoClientes.Parameters.AddWithValue("@apellido1", "" & P2)
-                    MiComandoClientes.Parameters.AddWithValue("@apellido2", "" & P3)
+                    MiComandoClientes.Parameters.AddWithValue("@nombre", "" & Nombre)
+                    MiComandoClientes.Parameters.AddWithValue("@apellido1", "" & Apellido1)
+                    MiComandoClientes.Parameters.AddWithValue("@apellido2", "" & Apellido2)
                 End If
                 MiComandoClientes.CommandText = Miconsulta
 
@@ -219,9 +219,9 @@ Public Class Importar
                         Miconsulta = "INSERT INTO Clientes (codigocliente, nombre, apellido1, apellido2, calle, cp, ciudad, provincia, cif, formapago, codigoiva, telefono, fax, email, precio, detalles, concello, tarjeta) VALUES ('" & CodigoClienteAInsertar & "', ?,?, ?, ?, ?, ?, ?, ?, 'CO', 21, ?, '', '', 1, '', ?, ?)"
                         MiComandoClientes.CommandText = Miconsulta
                         MiComandoClientes.Parameters.Clear()
-                        MiComandoClientes.Parameters.AddWithValue("@nombre", "" & P1)
-                        MiComandoClientes.Parameters.AddWithValue("@apellido1", "" & P2)
-                        MiComandoClientes.Parameters.AddWithValue("@apellido2", "" & P3)
+                        MiComandoClientes.Parameters.AddWithValue("@nombre", "" & Nombre)
+                        MiComandoClientes.Parameters.AddWithValue("@apellido1", "" & Apellido1)
+                        MiComandoClientes.Parameters.AddWithValue("@apellido2", "" & Apellido2)
                         MiComandoClientes.Parameters.AddWithValue("@calle", "" & Lector!domicilio)
                         MiComandoClientes.Parameters.AddWithValue("@cp", "" & Lector!cp)
                         MiComandoClientes.Parameters.AddWithValue("@ciudad", "" & Lector!poblacion)
@@ -252,9 +252,9 @@ Public Class Importar
                         ' A numeric albaran keeps its number with expediente "EXP". A non-numeric
                         ' one is stored as text in expediente, and the number becomes 0.
                         If IsNumeric(MiNumeroAlbaran) Then
-                            MiSerieAlbaran = "EXP"
+                            MiExpediente = "EXP"
                         Else
-                            MiSerieAlbaran = MiNumeroAlbaran
+                            MiExpediente = MiNumeroAlbaran
                             MiNumeroAlbaran = "0"
                         End If
 
@@ -279,17 +279,17 @@ Public Class Importar
 
                         '/////////////////CLIENTE COBRADO////////////////////////
                         If Lector!cobrado = 0 Then
-                            Convertido = False
+                            Cobrado = False
                         Else
-                            Convertido = True
+                            Cobrado = True
                         End If
                         '/////////////////CLIENTE COBRADO////////////////////////(HECHO)
 
-                        Miconsulta = "INSERT INTO CabeceraAlbaran (indice, serie, expediente, albaran, fechaalbaran, mifactura, mifechafactura, factura, fechafactura, codigocliente, codigopago, detalles, pagado, codigovendedor, fechaprescripcion, minusvalia, sergas, codigomedico, enviada, seleccionada, fechaenvio, fechaentrada) VALUES (" & Lector!indicealbaran + MiNumeroAlbaranAuxiliar & ", '', ?, " & MiNumeroAlbaran & ", #" & EscribirFecha(Lector!fecha) & "#, ?, #" & EscribirFecha(MiFechaFacturaAux) & "#, " & MiNumeroFactura & ", #" & EscribirFecha(MiFechaFactura) & "#, " & CodigoClienteAInsertar & ", 'CO', 'IMPORTADA DEL PROGRAMA ANTIGUO', " & Convertido & ", 0, #" & EscribirFecha(If(IsDate(Lector!prescripcion), Lector!prescripcion, "01/01/1900")) & "#, " & Lector!minusvalia & ", 1, " & Lector!codigomedico & ", 1, 0, #01/01/1900#, #" & EscribirFecha(Lector!fecha) & "#)"
+                        Miconsulta = "INSERT INTO CabeceraAlbaran (indice, serie, expediente, albaran, fechaalbaran, mifactura, mifechafactura, factura, fechafactura, codigocliente, codigopago, detalles, pagado, codigovendedor, fechaprescripcion, minusvalia, sergas, codigomedico, enviada, seleccionada, fechaenvio, fechaentrada) VALUES (" & Lector!indicealbaran + MiNumeroAlbaranAuxiliar & ", '', ?, " & MiNumeroAlbaran & ", #" & EscribirFecha(Lector!fecha) & "#, ?, #" & EscribirFecha(MiFechaFacturaAux) & "#, " & MiNumeroFactura & ", #" & EscribirFecha(MiFechaFactura) & "#, " & CodigoClienteAInsertar & ", 'CO', 'IMPORTADA DEL PROGRAMA ANTIGUO', " & Cobrado & ", 0, #" & EscribirFecha(If(IsDate(Lector!prescripcion), Lector!prescripcion, "01/01/1900")) & "#, " & Lector!minusvalia & ", 1, " & Lector!codigomedico & ", 1, 0, #01/01/1900#, #" & EscribirFecha(Lector!fecha) & "#)"
 
                         MiComandoClientes.CommandText = Miconsulta
                         MiComandoClientes.Parameters.Clear()
-                        MiComandoClientes.Parameters.AddWithValue("@expediente", "" & MiSerieAlbaran)
+                        MiComandoClientes.Parameters.AddWithValue("@expediente", "" & MiExpediente)
                         MiComandoClientes.Parameters.AddWithValue("@mifactura", "" & MiNumeroFacturaAux)
                         MiComandoClientes.ExecuteNonQuery()
                     Catch ex As Exception
