@@ -62,24 +62,24 @@ Public Class GenerarSergas
         
         ComandoSql.CommandText = "SELECT * FROM Empresa"
 
-        Dim ComandoEmpresa As OleDbDataReader = ComandoSql.ExecuteReader
+        Dim LectorEmpresa As OleDbDataReader = ComandoSql.ExecuteReader
 
-        ComandoEmpresa.Read()
+        LectorEmpresa.Read()
 
         Fichero.WriteLine("ATOG " & Application.ProductVersion)
-        Fichero.WriteLine("1/" & Month((TextFechaFactura.Text).ToString) & "/" & Year((TextFechaFactura.Text).ToString))
-        Fichero.WriteLine(ComandoEmpresa.Item("cif"))
-        Fichero.WriteLine(ComandoEmpresa.Item("concello"))
-        Fichero.WriteLine(ComandoEmpresa.Item("razonsocial"))
-        Fichero.WriteLine(ComandoEmpresa.Item("direccion"))
-        Fichero.WriteLine(ComandoEmpresa.Item("cp"))
-        Fichero.WriteLine(ComandoEmpresa.Item("poblacion"))
-        Fichero.WriteLine(ComandoEmpresa.Item("provincia"))
-        Fichero.WriteLine(ComandoEmpresa.Item("telefono"))
-        Fichero.WriteLine(ComandoEmpresa.Item("email"))
+        Fichero.WriteLine("1/" & Month(TextFechaFactura.Text) & "/" & Year(TextFechaFactura.Text))
+        Fichero.WriteLine(LectorEmpresa.Item("cif"))
+        Fichero.WriteLine(LectorEmpresa.Item("concello"))
+        Fichero.WriteLine(LectorEmpresa.Item("razonsocial"))
+        Fichero.WriteLine(LectorEmpresa.Item("direccion"))
+        Fichero.WriteLine(LectorEmpresa.Item("cp"))
+        Fichero.WriteLine(LectorEmpresa.Item("poblacion"))
+        Fichero.WriteLine(LectorEmpresa.Item("provincia"))
+        Fichero.WriteLine(LectorEmpresa.Item("telefono"))
+        Fichero.WriteLine(LectorEmpresa.Item("email"))
 
         'Cerramos el lector anterior
-        ComandoEmpresa.Close()
+        LectorEmpresa.Close()
 
         'Sumamos los albaranes para saber a cuantos clientes debemos ATOGAR.'
         ComandoSql.CommandText = "SELECT COUNT(indice) FROM CabeceraAlbaran WHERE sergas=true AND enviada=false AND seleccionada=true"
@@ -89,47 +89,47 @@ Public Class GenerarSergas
         Fichero.WriteLine(CStr(ComandoSql.ExecuteScalar))
         ComandoSql.CommandText = "SELECT CabeceraAlbaran.*, Clientes.* FROM CabeceraAlbaran LEFT JOIN Clientes ON CabeceraAlbaran.codigocliente=Clientes.codigocliente WHERE sergas=true AND enviada=false AND seleccionada=true"
 
-        Dim ComandoEnviosSergas As OleDbDataReader = ComandoSql.ExecuteReader
+        Dim LectorEnviosSergas As OleDbDataReader = ComandoSql.ExecuteReader
 
-        While ComandoEnviosSergas.Read
+        While LectorEnviosSergas.Read
 
-            Fichero.WriteLine(ComandoEnviosSergas.Item("expediente"))
-            Fichero.WriteLine(ComandoEnviosSergas.Item("serie"))
-            Fichero.WriteLine(ComandoEnviosSergas.Item("albaran"))
-            Fichero.WriteLine(ComandoEnviosSergas.Item("fechaalbaran"))
+            Fichero.WriteLine(LectorEnviosSergas.Item("expediente"))
+            Fichero.WriteLine(LectorEnviosSergas.Item("serie"))
+            Fichero.WriteLine(LectorEnviosSergas.Item("albaran"))
+            Fichero.WriteLine(LectorEnviosSergas.Item("fechaalbaran"))
 
             'seguimos escribiendo'
-            If ComandoEnviosSergas.Item("mifactura") = "" Then
-                Fichero.WriteLine(ComandoEnviosSergas.Item("factura"))
-                Fichero.WriteLine(ComandoEnviosSergas.Item("fechafactura"))
+            If LectorEnviosSergas.Item("mifactura") = "" Then
+                Fichero.WriteLine(LectorEnviosSergas.Item("factura"))
+                Fichero.WriteLine(LectorEnviosSergas.Item("fechafactura"))
             Else
-                Fichero.WriteLine(ComandoEnviosSergas.Item("mifactura"))
-                Fichero.WriteLine(ComandoEnviosSergas.Item("mifechafactura"))
+                Fichero.WriteLine(LectorEnviosSergas.Item("mifactura"))
+                Fichero.WriteLine(LectorEnviosSergas.Item("mifechafactura"))
             End If
 
-            Fichero.WriteLine(ComandoEnviosSergas.Item("nombre"))
-            Fichero.WriteLine(ComandoEnviosSergas.Item("apellido1"))
-            Fichero.WriteLine(ComandoEnviosSergas.Item("apellido2"))
-            Fichero.WriteLine(ComandoEnviosSergas.Item("calle"))
-            Fichero.WriteLine(ComandoEnviosSergas.Item("cp"))
-            Fichero.WriteLine(ComandoEnviosSergas.Item("ciudad"))
-            Fichero.WriteLine(ComandoEnviosSergas.Item("provincia"))
-            Fichero.WriteLine(ComandoEnviosSergas.Item("concello"))
-            Fichero.WriteLine(ComandoEnviosSergas.Item("cif"))
-            Fichero.WriteLine(ComandoEnviosSergas.Item("tarjeta"))
-            Fichero.WriteLine(ComandoEnviosSergas.Item("CabeceraAlbaran.minusvalia"))
-            Fichero.WriteLine(CStr(ComandoEnviosSergas.Item("fechaprescripcion")))
-            Fichero.WriteLine(CStr(ComandoEnviosSergas.Item("fechaentrada")))
-            Fichero.WriteLine(CStr(ComandoEnviosSergas.Item("fechaenvio")))
-            Fichero.WriteLine(ComandoEnviosSergas.Item("pagado"))
+            Fichero.WriteLine(LectorEnviosSergas.Item("nombre"))
+            Fichero.WriteLine(LectorEnviosSergas.Item("apellido1"))
+            Fichero.WriteLine(LectorEnviosSergas.Item("apellido2"))
+            Fichero.WriteLine(LectorEnviosSergas.Item("calle"))
+            Fichero.WriteLine(LectorEnviosSergas.Item("cp"))
+            Fichero.WriteLine(LectorEnviosSergas.Item("ciudad"))
+            Fichero.WriteLine(LectorEnviosSergas.Item("provincia"))
+            Fichero.WriteLine(LectorEnviosSergas.Item("concello"))
+            Fichero.WriteLine(LectorEnviosSergas.Item("cif"))
+            Fichero.WriteLine(LectorEnviosSergas.Item("tarjeta"))
+            Fichero.WriteLine(LectorEnviosSergas.Item("CabeceraAlbaran.minusvalia"))
+            Fichero.WriteLine(CStr(LectorEnviosSergas.Item("fechaprescripcion")))
+            Fichero.WriteLine(CStr(LectorEnviosSergas.Item("fechaentrada")))
+            Fichero.WriteLine(CStr(LectorEnviosSergas.Item("fechaenvio")))
+            Fichero.WriteLine(LectorEnviosSergas.Item("pagado"))
 
             'Contamos articulos en ese albaran/factura.
-            ComandoArt.CommandText = "SELECT COUNT(indice) FROM LineasAlbaran WHERE indicealbaran=" & ComandoEnviosSergas.Item("indice")
+            ComandoArt.CommandText = "SELECT COUNT(indice) FROM LineasAlbaran WHERE indicealbaran=" & LectorEnviosSergas.Item("indice")
 
             Fichero.WriteLine(CStr(ComandoArt.ExecuteScalar()))
 
             'Cargamos los articulos.
-            ComandoArt.CommandText = "SELECT * FROM LineasAlbaran WHERE indicealbaran=" & ComandoEnviosSergas.Item("indice")
+            ComandoArt.CommandText = "SELECT * FROM LineasAlbaran WHERE indicealbaran=" & LectorEnviosSergas.Item("indice")
 
             'lectura de la tabla
             Dim AdapArticulos As New OleDbDataAdapter(ComandoArt.CommandText, ConexionSql)
@@ -153,7 +153,7 @@ Public Class GenerarSergas
 
 
         'cerramos la consulta
-        ComandoEnviosSergas.Close()
+        LectorEnviosSergas.Close()
 
         'fichero
         Fichero.WriteLine("FIN ARCHIVO")
@@ -251,7 +251,7 @@ Public Class GenerarSergas
 
     Private Sub GenerarSergas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        TextFechaFactura.Text = CStr(Format(Now.Date, "dd/MM/yyyy"))
+        TextFechaFactura.Text = Format(Now.Date, "dd/MM/yyyy")
 
     End Sub
 
@@ -285,7 +285,7 @@ Public Class GenerarSergas
         InformeCristal.Load(Application.StartupPath & "\resumenSer.rpt", OpenReportMethod.OpenReportByTempCopy)
 
         SQL = "SELECT indice FROM CabeceraAlbaran WHERE sergas=true AND fechaenvio=#" & LeerFecha(TextFechaFactura.Text) & "#  ORDER BY fechafactura, mifechafactura, factura"
-        InformeCristal.SetParameterValue("Titulo", CStr("RESUMEN DE FACTURAS ENVIADAS AL SERGAS EL DÍA " & TextFechaFactura.Text))
+        InformeCristal.SetParameterValue("Titulo", "RESUMEN DE FACTURAS ENVIADAS AL SERGAS EL DÍA " & TextFechaFactura.Text)
 
         'Copiamos.'
         ComandoInforme = New OleDbCommand(SQL, ConexionSql)
