@@ -420,7 +420,7 @@ Module Module1
     Public Function NombreOrtopedia() As String
         ' Objetivo: Devolver el nombre de la Ortopedia
 
-        Dim micomando As New OleDbCommand
+        Dim micomando As OleDbCommand
         Dim miDreader As OleDbDataReader
         Dim SQL As String
 
@@ -463,7 +463,7 @@ Module Module1
     Public Function CargarTituloyOtros() As String
         ' Objetivo: Generar el título de las ventanas (NombreOrtopedia + Versión)
 
-        Dim micomando As New OleDbCommand
+        Dim micomando As OleDbCommand
         Dim miDreader As OleDbDataReader
         Dim SQL As String, tmp_concello As String
 
@@ -762,7 +762,7 @@ Module Module1
                     Numeros &= Mid(Texto, i, 1)
                 End If
             Next i
-            If Not IsNumeric(Numeros) Then Numeros = CStr(0)
+            If Not IsNumeric(Numeros) Then Numeros = "0"
             Numeros = Format(CLng(Numeros), "00000000")
         Else
             Numeros = Format(CLng(Texto), "00000000")
