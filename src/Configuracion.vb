@@ -305,7 +305,7 @@ Public Class Configuracion
 
     End Sub
 
-    Private Sub ComboConcello_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboConcellos.SelectedIndexChanged
+    Private Sub ComboConcellos_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboConcellos.SelectedIndexChanged
 
         LeerArea()
 
