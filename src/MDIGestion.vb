@@ -503,7 +503,7 @@ Public Class MDIGestion
             Dim Milateralidad As String
             Dim Miprincipal As String
             Dim Miprescriptor As String
-            Dim Minesprote As String
+            Dim Miprotocolo As String
             Dim Micomision As String
             Dim Miverificacion As String
             Dim Miprecioantiguo As String
@@ -529,11 +529,11 @@ Public Class MDIGestion
             Else
                 miaporte2 = Strings.Format(CDbl(MiRegistro("aporteusuario")), "0.00")
             End If
-            Dim Midsergas As Integer
+            Dim Miduracion As Integer
             If IsDBNull(MiRegistro("duracion")) Then
-                Midsergas = 0
+                Miduracion = 0
             Else
-                Midsergas = MiRegistro("duracion")
+                Miduracion = MiRegistro("duracion")
             End If
 
             'Campos a eliminar el LRTrim y comprobar si son nulos
@@ -568,9 +568,9 @@ Public Class MDIGestion
                 Miprescriptor = Strings.Left(Trim(MiRegistro("prescriptor")), 2)
             End If
             If IsDBNull(MiRegistro("necesitaprotocolo")) Then
-                Minesprote = ""
+                Miprotocolo = ""
             Else
-                Minesprote = Strings.Left(Trim(MiRegistro("necesitaprotocolo")), 2)
+                Miprotocolo = Strings.Left(Trim(MiRegistro("necesitaprotocolo")), 2)
             End If
             If IsDBNull(MiRegistro("comisioncentral")) Then
                 Micomision = ""
@@ -649,10 +649,10 @@ Public Class MDIGestion
                 Sql3.Parameters.AddWithValue("@accesorio", MiaccesorioAC)
                 Sql3.Parameters.AddWithValue("@recambio", Miadmitirecambio)
                 Sql3.Parameters.AddWithValue("@prescriptor", Miprescriptor)
-                Sql3.Parameters.AddWithValue("@protocolo", Minesprote)
+                Sql3.Parameters.AddWithValue("@protocolo", Miprotocolo)
                 Sql3.Parameters.AddWithValue("@comision", Micomision)
                 Sql3.Parameters.AddWithValue("@verificacion", Miverificacion)
-                Sql3.Parameters.AddWithValue("@duracion", CStr(Midsergas))
+                Sql3.Parameters.AddWithValue("@duracion", CStr(Miduracion))
                 Sql3.Parameters.AddWithValue("@importe", Miprecioantiguo)
                 Sql3.Parameters.AddWithValue("@ccaa", MicodigoCCAA)
                 Sql3.Parameters.AddWithValue("@antiguo", MicodigoAntiguo)
@@ -691,10 +691,10 @@ Public Class MDIGestion
                 Sql3.Parameters.AddWithValue("@accesorio", MiaccesorioAC)
                 Sql3.Parameters.AddWithValue("@recambio", Miadmitirecambio)
                 Sql3.Parameters.AddWithValue("@prescriptor", Miprescriptor)
-                Sql3.Parameters.AddWithValue("@protocolo", Minesprote)
+                Sql3.Parameters.AddWithValue("@protocolo", Miprotocolo)
                 Sql3.Parameters.AddWithValue("@comision", Micomision)
                 Sql3.Parameters.AddWithValue("@verificacion", Miverificacion)
-                Sql3.Parameters.AddWithValue("@duracion", CStr(Midsergas))
+                Sql3.Parameters.AddWithValue("@duracion", CStr(Miduracion))
                 Sql3.Parameters.AddWithValue("@importe", Trim(Miprecioantiguo))
                 Sql3.Parameters.AddWithValue("@ccaa", MicodigoCCAA)
                 Sql3.Parameters.AddWithValue("@antiguo", MicodigoAntiguo)
