@@ -60,8 +60,8 @@ Public Class MDIGestion
                     End
                 End Try
             Else
-                Dim MiArchivoOriginal As New Inicio()
-                MiArchivoOriginal.ShowDialog()
+                Dim MiInicio As New Inicio()
+                MiInicio.ShowDialog()
                 ConexionSql = New OleDbConnection()
                 ConexionSql.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Ortopedias.accdb;"
                 ConexionSql.Open()
@@ -393,7 +393,7 @@ Public Class MDIGestion
         End Try
     End Sub
 
-    Private Sub MenuResumenAnual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
+    Private Sub MenuResumenAnual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuResumenAnual.Click
         Dim MiResumenAnual As New Beneficios()
         MiResumenAnual.Tag = "J"
         MiResumenAnual.ShowDialog()
@@ -439,7 +439,7 @@ Public Class MDIGestion
         CR.Visible = True
     End Sub
 
-    Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuMedicos.Click
+    Private Sub MenuMedicos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuMedicos.Click
         If Not ((VentanasAbiertas And 8192) = 8192) And Permisos = 255 Then
             VentanasAbiertas = VentanasAbiertas Or 8192
             Dim MiMedicos As New Medicos()
@@ -454,7 +454,6 @@ Public Class MDIGestion
     Public Sub ImportarCatalogo()
         Me.Cursor = Cursors.WaitCursor
         Dim ConexionSql3 As New OleDbConnection
-        ConexionSql3 = New OleDbConnection()
         ConexionSql3.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Catalogo2022.accdb;"
         ConexionSql3.Open()
         Dim ConexionSql4 As OleDbConnection
@@ -504,7 +503,7 @@ Public Class MDIGestion
             Dim Milateralidad As String
             Dim Miprincipal As String
             Dim Miprescriptor As String
-            Dim Minesprote As String
+            Dim Miprotocolo As String
             Dim Micomision As String
             Dim Miverificacion As String
             Dim Miprecioantiguo As String
@@ -530,11 +529,11 @@ Public Class MDIGestion
             Else
                 miaporte2 = Strings.Format(CDbl(MiRegistro("aporteusuario")), "0.00")
             End If
-            Dim Midsergas As Integer
+            Dim Miduracion As Integer
             If IsDBNull(MiRegistro("duracion")) Then
-                Midsergas = 0
+                Miduracion = 0
             Else
-                Midsergas = MiRegistro("duracion")
+                Miduracion = MiRegistro("duracion")
             End If
 
             'Campos a eliminar el LRTrim y comprobar si son nulos
@@ -569,9 +568,9 @@ Public Class MDIGestion
                 Miprescriptor = Strings.Left(Trim(MiRegistro("prescriptor")), 2)
             End If
             If IsDBNull(MiRegistro("necesitaprotocolo")) Then
-                Minesprote = ""
+                Miprotocolo = ""
             Else
-                Minesprote = Strings.Left(Trim(MiRegistro("necesitaprotocolo")), 2)
+                Miprotocolo = Strings.Left(Trim(MiRegistro("necesitaprotocolo")), 2)
             End If
             If IsDBNull(MiRegistro("comisioncentral")) Then
                 Micomision = ""
@@ -650,10 +649,10 @@ Public Class MDIGestion
                 Sql3.Parameters.AddWithValue("@accesorio", MiaccesorioAC)
                 Sql3.Parameters.AddWithValue("@recambio", Miadmitirecambio)
                 Sql3.Parameters.AddWithValue("@prescriptor", Miprescriptor)
-                Sql3.Parameters.AddWithValue("@protocolo", Minesprote)
+                Sql3.Parameters.AddWithValue("@protocolo", Miprotocolo)
                 Sql3.Parameters.AddWithValue("@comision", Micomision)
                 Sql3.Parameters.AddWithValue("@verificacion", Miverificacion)
-                Sql3.Parameters.AddWithValue("@duracion", CStr(Midsergas))
+                Sql3.Parameters.AddWithValue("@duracion", CStr(Miduracion))
                 Sql3.Parameters.AddWithValue("@importe", Miprecioantiguo)
                 Sql3.Parameters.AddWithValue("@ccaa", MicodigoCCAA)
                 Sql3.Parameters.AddWithValue("@antiguo", MicodigoAntiguo)
@@ -692,10 +691,10 @@ Public Class MDIGestion
                 Sql3.Parameters.AddWithValue("@accesorio", MiaccesorioAC)
                 Sql3.Parameters.AddWithValue("@recambio", Miadmitirecambio)
                 Sql3.Parameters.AddWithValue("@prescriptor", Miprescriptor)
-                Sql3.Parameters.AddWithValue("@protocolo", Minesprote)
+                Sql3.Parameters.AddWithValue("@protocolo", Miprotocolo)
                 Sql3.Parameters.AddWithValue("@comision", Micomision)
                 Sql3.Parameters.AddWithValue("@verificacion", Miverificacion)
-                Sql3.Parameters.AddWithValue("@duracion", CStr(Midsergas))
+                Sql3.Parameters.AddWithValue("@duracion", CStr(Miduracion))
                 Sql3.Parameters.AddWithValue("@importe", Trim(Miprecioantiguo))
                 Sql3.Parameters.AddWithValue("@ccaa", MicodigoCCAA)
                 Sql3.Parameters.AddWithValue("@antiguo", MicodigoAntiguo)
@@ -807,7 +806,7 @@ Public Class MDIGestion
         End If
     End Sub
 
-    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
+    Private Sub MenuResumenIva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuResumenIva.Click
         VentanasAbiertas = VentanasAbiertas Or 8192
         Dim MiResumenIVA As New Beneficios()
         MiResumenIVA.Tag = "I"
@@ -963,7 +962,7 @@ Public Class MDIGestion
         MsgBox("Actualización finalizada.")
     End Sub
 
-    Private Sub MenuItem347_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem347.Click
+    Private Sub MenuListado347_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuListado347.Click
         Dim Ano As String
         Ano = InputBox("Introduzca el año:")
         If IsNumeric(Ano) Then
@@ -1095,7 +1094,7 @@ Public Class MDIGestion
         MiBF.ShowDialog()
     End Sub
 
-    Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
+    Private Sub MenuResumenClientes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuResumenClientes.Click
         Dim MiBF As New Beneficios()
         MiBF.Tag = "C"
         MiBF.ShowDialog()
