@@ -19,7 +19,7 @@ Partial Class Beneficios
     Friend WithEvents ComboTrimestre As System.Windows.Forms.ComboBox
     Friend WithEvents LabelMes As System.Windows.Forms.Label
     Friend WithEvents BotonImprimir As System.Windows.Forms.Button
-    Friend WithEvents CheckFacuras As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckFacturas As System.Windows.Forms.CheckBox
     Friend WithEvents CheckSinPagar As System.Windows.Forms.CheckBox
     Friend WithEvents ComboFPago As System.Windows.Forms.ComboBox
     Friend WithEvents TextSerie As System.Windows.Forms.TextBox
@@ -36,7 +36,7 @@ Partial Class Beneficios
         Me.LabelMes = New System.Windows.Forms.Label()
         Me.BotonImprimir = New System.Windows.Forms.Button()
         Me.Calendario = New System.Windows.Forms.DateTimePicker()
-        Me.CheckFacuras = New System.Windows.Forms.CheckBox()
+        Me.CheckFacturas = New System.Windows.Forms.CheckBox()
         Me.CheckSinPagar = New System.Windows.Forms.CheckBox()
         Me.ComboFPago = New System.Windows.Forms.ComboBox()
         Me.TextSerie = New System.Windows.Forms.TextBox()
@@ -80,15 +80,15 @@ Partial Class Beneficios
         Me.Calendario.Size = New System.Drawing.Size(221, 20)
         Me.Calendario.TabIndex = 28
         '
-        'CheckFacuras
+        'CheckFacturas
         '
-        Me.CheckFacuras.AutoSize = True
-        Me.CheckFacuras.Location = New System.Drawing.Point(165, 159)
-        Me.CheckFacuras.Name = "CheckFacuras"
-        Me.CheckFacuras.Size = New System.Drawing.Size(88, 17)
-        Me.CheckFacuras.TabIndex = 29
-        Me.CheckFacuras.Text = "Solo facturas"
-        Me.CheckFacuras.UseVisualStyleBackColor = True
+        Me.CheckFacturas.AutoSize = True
+        Me.CheckFacturas.Location = New System.Drawing.Point(165, 159)
+        Me.CheckFacturas.Name = "CheckFacturas"
+        Me.CheckFacturas.Size = New System.Drawing.Size(88, 17)
+        Me.CheckFacturas.TabIndex = 29
+        Me.CheckFacturas.Text = "Solo facturas"
+        Me.CheckFacturas.UseVisualStyleBackColor = True
         '
         'CheckSinPagar
         '
@@ -150,7 +150,7 @@ Partial Class Beneficios
         Me.Controls.Add(Me.TextSerie)
         Me.Controls.Add(Me.ComboFPago)
         Me.Controls.Add(Me.CheckSinPagar)
-        Me.Controls.Add(Me.CheckFacuras)
+        Me.Controls.Add(Me.CheckFacturas)
         Me.Controls.Add(Me.Calendario)
         Me.Controls.Add(Me.BotonImprimir)
         Me.Controls.Add(Me.LabelMes)

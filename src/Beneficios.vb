@@ -61,8 +61,8 @@ Public Class Beneficios
                 If DevolucionBusqueda = -1 Then
                     Exit Sub
                 Else
-                    CheckFacuras.Checked = True
-                    CheckFacuras.Enabled = True
+                    CheckFacturas.Checked = True
+                    CheckFacturas.Enabled = True
                     ' Index 3 is "Anual" in the item order Diario, Mensual, Trimestral, Anual.
                     ' Setting SelectedIndex fires SelectedIndexChanged, which runs CargarFechas.
                     ComboTrimestre.SelectedIndex = 3
@@ -74,9 +74,9 @@ Public Class Beneficios
 
             Case "E"
                 Me.Text = "Resumen endosos"
-                CheckFacuras.Checked = True
+                CheckFacturas.Checked = True
                 ' These reports always list invoices, so the box is forced on and locked.
-                CheckFacuras.Enabled = False
+                CheckFacturas.Enabled = False
                 ' Index 0 is "Diario". It fires CargarFechas like any other index but sets no
                 ' range.
                 ComboTrimestre.SelectedIndex = 0
@@ -99,8 +99,8 @@ Public Class Beneficios
 
             Case "P"
                 Me.Text = "Resumen por forma de pago"
-                CheckFacuras.Checked = True
-                CheckFacuras.Enabled = False
+                CheckFacturas.Checked = True
+                CheckFacturas.Enabled = False
                 ComboTrimestre.SelectedIndex = 0
                 ComboFPago.SelectedIndex = 0
                 ComboFPago.Enabled = True
@@ -108,14 +108,14 @@ Public Class Beneficios
 
             Case "R"
                 Me.Text = "Resumen reintegros"
-                CheckFacuras.Checked = True
-                CheckFacuras.Enabled = False
+                CheckFacturas.Checked = True
+                CheckFacturas.Enabled = False
                 ComboTrimestre.SelectedIndex = 0
                 ComboTrimestre.Visible = True
             Case "S"
                 Me.Text = "Resumen sergas"
-                CheckFacuras.Checked = True
-                CheckFacuras.Enabled = False
+                CheckFacturas.Checked = True
+                CheckFacturas.Enabled = False
                 ComboTrimestre.SelectedIndex = 0
                 ComboTrimestre.Visible = True
         End Select
@@ -165,7 +165,7 @@ Public Class Beneficios
             Case "B"    'FACTURAs
                 'INSERTAR EN FECHA DE INFORME EN FUNCION TICK 
                 'QUERY PARA SELECCIONAR LAS ALBARAES CUYAS FECHAS SE ENCUENTREN EN EL RANGO 
-                If CheckFacuras.Checked = False Then
+                If CheckFacturas.Checked = False Then
                     ' Series 'P' rows are excluded from every sales query in this report.
                     Sql = "SELECT indice,fechaalbaran FROM CabeceraAlbaran WHERE serie<>'P' AND fechaalbaran BETWEEN #" & LeerFecha(FechaInicio) & "# AND #" & LeerFecha(FechaFin) & "#"
                     Comando = New System.Data.OleDb.OleDbCommand(Sql, m_oConnection)
@@ -212,7 +212,7 @@ Public Class Beneficios
                 ReportDocument.Load(Application.StartupPath & "\benefici.rpt", OpenReportMethod.OpenReportByTempCopy)
 
             Case "C"    'RESUMEN VENTAS CLIENTE
-                If CheckFacuras.Checked = False Then
+                If CheckFacturas.Checked = False Then
                     Sql = "SELECT indice FROM CabeceraAlbaran WHERE serie<>'P' AND fechaalbaran BETWEEN #" & LeerFecha(FechaInicio) & "# AND #" & LeerFecha(FechaFin) & "# AND codigocliente=" & DevolucionBusqueda & " ORDER BY fechaalbaran ASC, albaran ASC"
                 Else
                     If CheckSinPagar.Checked = False Then
@@ -366,7 +366,7 @@ Public Class Beneficios
                     descrip_impresion = " CON DESGLOSE DE IVA "
                     ReportDocument.Load(Application.StartupPath & "\resumenIva.rpt", OpenReportMethod.OpenReportByTempCopy)
                 Else    'solo si no es listado SERGAS o ENDOSO o IVA
-                    If CheckFacuras.Checked Then
+                    If CheckFacturas.Checked Then
                         ReportDocument.Load(Application.StartupPath & "\resumenFac.rpt", OpenReportMethod.OpenReportByTempCopy)
                     Else    'ALBARANES
                         ReportDocument.Load(Application.StartupPath & "\resumenAlb.rpt", OpenReportMethod.OpenReportByTempCopy)
@@ -374,7 +374,7 @@ Public Class Beneficios
                 End If
                 Select Case ComboTrimestre.SelectedIndex
                     Case 0  'capturamos el valor del combo y, en funcion de el, montamos el query para rellenar la tabla de consultasalbaran
-                        If CheckFacuras.Checked Then
+                        If CheckFacturas.Checked Then
                             ' An invoice counts if either fechafactura or mifechafactura falls on
                             ' the day.
                             Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "(fechafactura=#" & LeerFecha(Calendario.Value) & "# OR mifechafactura=#" & LeerFecha(Calendario.Value) & "#) ORDER BY fechafactura, factura, mifechafactura, mifactura"
@@ -395,7 +395,7 @@ Public Class Beneficios
                         ReportDocument.SetParameterValue("Titulo", "RESUMEN DE " & tmp_texto & descrip_impresion & " DEL DÍA " & Calendario.Value.Date)
 
                     Case 1 'mensual 
-                        If CheckFacuras.Checked Then
+                        If CheckFacturas.Checked Then
                             Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "((year(fechafactura)=" & Calendario.Value.Year & " AND month(fechafactura)=" & Calendario.Value.Month & ") OR(year(mifechafactura)=" & Calendario.Value.Year & " AND month(mifechafactura)=" & Calendario.Value.Month & ")) ORDER BY fechafactura, factura, mifechafactura, mifactura"
                             tmp_texto = "FACTURAS DE VENTA"
                         Else
@@ -410,7 +410,7 @@ Public Class Beneficios
                         ReportDocument.SetParameterValue("Titulo", "RESUMEN DE " & tmp_texto & descrip_impresion & " DEL MES DE " & ConvierteMes(Calendario.Value.Month))
 
                     Case 2  'Trimestral
-                        If CheckFacuras.Checked Then
+                        If CheckFacturas.Checked Then
                             Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "((year(fechafactura)=" & Calendario.Value.Year & " AND (month(fechafactura) BETWEEN " & FechaInicio.Month & " AND " & FechaFin.Month & ")) OR ( year(mifechafactura)=" & Calendario.Value.Year & " AND (month(mifechafactura) BETWEEN " & FechaInicio.Month & " AND " & FechaFin.Month & "))) ORDER BY fechafactura, factura, mifechafactura, mifactura"
                             tmp_texto = "FACTURAS DE VENTA"
                         Else
@@ -426,7 +426,7 @@ Public Class Beneficios
 
                     Case Else   'anual
                         'FECHA 
-                        If CheckFacuras.Checked Then
+                        If CheckFacturas.Checked Then
                             Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & " (year(fechafactura)=" & Calendario.Value.Year & " OR year(mifechafactura)=" & Calendario.Value.Year & ") ORDER BY fechafactura, factura, mifechafactura, mifactura"
                             tmp_texto = "FACTURAS DE VENTA"
                         Else
@@ -507,7 +507,7 @@ Public Class Beneficios
 
 
     Private Sub CargarFechas()
-        If CheckFacuras.Checked = False Then
+        If CheckFacturas.Checked = False Then
             tmp_texto = "FACTURAS"
         End If
         ' Only indexes 1 to 3 set a range here. Index 0 (daily) leaves FechaInicio and FechaFin

@@ -69,7 +69,7 @@ Public Class ListadosTests
                 Sub(Ventana)
                     Ventana.Calendario.Value = Dia
                     Ventana.ComboTrimestre.SelectedIndex = Periodo
-                    Ventana.CheckFacuras.Checked = SoloFacturas
+                    Ventana.CheckFacturas.Checked = SoloFacturas
                     ' U's clock is busy working this window: a second user answers what it opens.
                     Using U2 As New Usuario With {.Respuesta = DialogResult.No}
                         For Each Filtro In If(Filtros, {CType(Nothing, Action(Of DialogListadoFacturas))})
