@@ -84,7 +84,7 @@ Public Class Listado
         Me.Cursor = Cursors.Arrow
     End Sub
 
-    Private Sub Imprimir_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Listado_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Inicializar()
     End Sub
 
