@@ -192,12 +192,12 @@ Public Class Estadisticas
                 'Estamos en el estado global
                 Consulta = "SELECT month(fechaalbaran) AS mes, Sum(LineasAlbaran.unidades) AS unidades FROM (CabeceraAlbaran LEFT " & _
                            " JOIN LineasAlbaran ON CabeceraAlbaran.indice = LineasAlbaran.indicealbaran) LEFT JOIN Articulos ON" & _
-                           " LineasAlbaran.codigoarticulo = Articulos.codigoarticulo WHERE (((CabeceraAlbaran.fechaalbaran) Between #" & CStr(TextAño.Text) & "/01/01# AND #" & CStr(TextAño.Text) & "/12/31#) AND ((LineasAlbaran.codigoarticulo)=?)) GROUP BY month(fechaalbaran)"
+                           " LineasAlbaran.codigoarticulo = Articulos.codigoarticulo WHERE (((CabeceraAlbaran.fechaalbaran) Between #" & TextAño.Text & "/01/01# AND #" & TextAño.Text & "/12/31#) AND ((LineasAlbaran.codigoarticulo)=?)) GROUP BY month(fechaalbaran)"
             Else
 
                 Consulta = "SELECT month(fechaalbaran) AS mes, Sum(LineasAlbaran.unidades) AS unidades FROM (CabeceraAlbaran LEFT " & _
                            " JOIN LineasAlbaran ON CabeceraAlbaran.indice = LineasAlbaran.indicealbaran) LEFT JOIN Catalogo2013 ON" & _
-                           " LineasAlbaran.codigoarticulo = Catalogo2013.codigoarticulo WHERE ((CabeceraAlbaran.fechaalbaran Between #" & CStr(TextAño.Text) & "/01/01# AND #" & CStr(TextAño.Text) & "/12/31#) AND ((LineasAlbaran.codigoarticulo=?) OR (LineasAlbaran.codigo1=?))) GROUP BY month(fechaalbaran)"
+                           " LineasAlbaran.codigoarticulo = Catalogo2013.codigoarticulo WHERE ((CabeceraAlbaran.fechaalbaran Between #" & TextAño.Text & "/01/01# AND #" & TextAño.Text & "/12/31#) AND ((LineasAlbaran.codigoarticulo=?) OR (LineasAlbaran.codigo1=?))) GROUP BY month(fechaalbaran)"
 
             End If
 
