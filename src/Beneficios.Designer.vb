@@ -16,7 +16,7 @@ Partial Class Beneficios
     'Requerido por el Diseñador de Windows Forms
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents ComboTrimestre As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboPeriodo As System.Windows.Forms.ComboBox
     Friend WithEvents LabelMes As System.Windows.Forms.Label
     Friend WithEvents BotonImprimir As System.Windows.Forms.Button
     Friend WithEvents CheckFacturas As System.Windows.Forms.CheckBox
@@ -32,7 +32,7 @@ Partial Class Beneficios
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Beneficios))
-        Me.ComboTrimestre = New System.Windows.Forms.ComboBox()
+        Me.ComboPeriodo = New System.Windows.Forms.ComboBox()
         Me.LabelMes = New System.Windows.Forms.Label()
         Me.BotonImprimir = New System.Windows.Forms.Button()
         Me.Calendario = New System.Windows.Forms.DateTimePicker()
@@ -44,16 +44,16 @@ Partial Class Beneficios
         Me.CheckFPago = New System.Windows.Forms.CheckBox()
         Me.SuspendLayout()
         '
-        'ComboTrimestre
+        'ComboPeriodo
         '
-        Me.ComboTrimestre.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ComboTrimestre.Items.AddRange(New Object() {"Diario", "Mensual", "Trimestral", "Anual"})
-        Me.ComboTrimestre.Location = New System.Drawing.Point(44, 83)
-        Me.ComboTrimestre.Name = "ComboTrimestre"
-        Me.ComboTrimestre.Size = New System.Drawing.Size(170, 21)
-        Me.ComboTrimestre.TabIndex = 23
-        Me.ComboTrimestre.TabStop = False
-        Me.ComboTrimestre.Visible = False
+        Me.ComboPeriodo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboPeriodo.Items.AddRange(New Object() {"Diario", "Mensual", "Trimestral", "Anual"})
+        Me.ComboPeriodo.Location = New System.Drawing.Point(44, 83)
+        Me.ComboPeriodo.Name = "ComboPeriodo"
+        Me.ComboPeriodo.Size = New System.Drawing.Size(170, 21)
+        Me.ComboPeriodo.TabIndex = 23
+        Me.ComboPeriodo.TabStop = False
+        Me.ComboPeriodo.Visible = False
         '
         'LabelMes
         '
@@ -154,7 +154,7 @@ Partial Class Beneficios
         Me.Controls.Add(Me.Calendario)
         Me.Controls.Add(Me.BotonImprimir)
         Me.Controls.Add(Me.LabelMes)
-        Me.Controls.Add(Me.ComboTrimestre)
+        Me.Controls.Add(Me.ComboPeriodo)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
         Me.MinimizeBox = False

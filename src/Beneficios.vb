@@ -65,8 +65,8 @@ Public Class Beneficios
                     CheckFacturas.Enabled = True
                     ' Index 3 is "Anual" in the item order Diario, Mensual, Trimestral, Anual.
                     ' Setting SelectedIndex fires SelectedIndexChanged, which runs CargarFechas.
-                    ComboTrimestre.SelectedIndex = 3
-                    ComboTrimestre.Visible = True
+                    ComboPeriodo.SelectedIndex = 3
+                    ComboPeriodo.Visible = True
                 End If
 
             Case "D"
@@ -79,14 +79,14 @@ Public Class Beneficios
                 CheckFacturas.Enabled = False
                 ' Index 0 is "Diario". It fires CargarFechas like any other index but sets no
                 ' range.
-                ComboTrimestre.SelectedIndex = 0
-                ComboTrimestre.Visible = True
+                ComboPeriodo.SelectedIndex = 0
+                ComboPeriodo.Visible = True
 
 
             Case "F"
                 Me.Text = "Facturas Proveedor"
-                ComboTrimestre.SelectedIndex = 0
-                ComboTrimestre.Visible = True
+                ComboPeriodo.SelectedIndex = 0
+                ComboPeriodo.Visible = True
 
             Case "G"
                 Me.Text = "Caja"
@@ -94,30 +94,30 @@ Public Class Beneficios
             Case "J", "K", "L", "I"
                 CheckSinPagar.Enabled = True
                 Me.Text = "Resumen ventas"
-                ComboTrimestre.SelectedIndex = 0
-                ComboTrimestre.Visible = True
+                ComboPeriodo.SelectedIndex = 0
+                ComboPeriodo.Visible = True
 
             Case "P"
                 Me.Text = "Resumen por forma de pago"
                 CheckFacturas.Checked = True
                 CheckFacturas.Enabled = False
-                ComboTrimestre.SelectedIndex = 0
+                ComboPeriodo.SelectedIndex = 0
                 ComboFPago.SelectedIndex = 0
                 ComboFPago.Enabled = True
-                ComboTrimestre.Visible = True
+                ComboPeriodo.Visible = True
 
             Case "R"
                 Me.Text = "Resumen reintegros"
                 CheckFacturas.Checked = True
                 CheckFacturas.Enabled = False
-                ComboTrimestre.SelectedIndex = 0
-                ComboTrimestre.Visible = True
+                ComboPeriodo.SelectedIndex = 0
+                ComboPeriodo.Visible = True
             Case "S"
                 Me.Text = "Resumen sergas"
                 CheckFacturas.Checked = True
                 CheckFacturas.Enabled = False
-                ComboTrimestre.SelectedIndex = 0
-                ComboTrimestre.Visible = True
+                ComboPeriodo.SelectedIndex = 0
+                ComboPeriodo.Visible = True
         End Select
 
     End Sub
@@ -261,7 +261,7 @@ Public Class Beneficios
                 ReportDocument.Load(Application.StartupPath & "\compras.rpt", OpenReportMethod.OpenReportByTempCopy)
                 ' Uses SelectedIndex 0 to 3 as Diario, Mensual, Trimestral, Anual. Any other value
                 ' falls to the yearly branch.
-                Select Case ComboTrimestre.SelectedIndex
+                Select Case ComboPeriodo.SelectedIndex
                     Case 0  'diario
                         Sql = "SELECT numeracion FROM CabeceraAlbaranProveedor WHERE fechafactura=#" & LeerFecha(Calendario.Value) & "# ORDER BY fechafactura, factura, mifechafactura, mifactura"
                         ReportDocument.SetParameterValue("Titulo", "RESUMEN DE GASTOS DEL DÍA " & Calendario.Value.Date)
@@ -372,7 +372,7 @@ Public Class Beneficios
                         ReportDocument.Load(Application.StartupPath & "\resumenAlb.rpt", OpenReportMethod.OpenReportByTempCopy)
                     End If
                 End If
-                Select Case ComboTrimestre.SelectedIndex
+                Select Case ComboPeriodo.SelectedIndex
                     Case 0  'capturamos el valor del combo y, en funcion de el, montamos el query para rellenar la tabla de consultasalbaran
                         If CheckFacturas.Checked Then
                             ' An invoice counts if either fechafactura or mifechafactura falls on
@@ -512,7 +512,7 @@ Public Class Beneficios
         End If
         ' Only indexes 1 to 3 set a range here. Index 0 (daily) leaves FechaInicio and FechaFin
         ' untouched; the daily branches of F and of the sales summaries read Calendario directly.
-        Select Case ComboTrimestre.SelectedIndex
+        Select Case ComboPeriodo.SelectedIndex
             Case 1 'mensual 
                 ' The string is built day first, so it is read as intended only where the short
                 ' date format puts the day before the month.
@@ -549,7 +549,7 @@ Public Class Beneficios
 
     End Sub
 
-    Private Sub ComboTrimestre_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboTrimestre.SelectedIndexChanged
+    Private Sub ComboTrimestre_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboPeriodo.SelectedIndexChanged
         CargarFechas()
     End Sub
 End Class

@@ -68,7 +68,7 @@ Public Class ListadosTests
             U.AlAbrirse(Of Beneficios)(
                 Sub(Ventana)
                     Ventana.Calendario.Value = Dia
-                    Ventana.ComboTrimestre.SelectedIndex = Periodo
+                    Ventana.ComboPeriodo.SelectedIndex = Periodo
                     Ventana.CheckFacturas.Checked = SoloFacturas
                     ' U's clock is busy working this window: a second user answers what it opens.
                     Using U2 As New Usuario With {.Respuesta = DialogResult.No}
@@ -182,7 +182,7 @@ Public Class ListadosTests
             U.AlAbrirse(Of Beneficios)(
                 Sub(Ventana)
                     Ventana.Calendario.Value = New Date(2026, 3, 15)
-                    Ventana.ComboTrimestre.SelectedIndex = 1
+                    Ventana.ComboPeriodo.SelectedIndex = 1
                     ' No invoice series in use (serief ''), so the serie box is empty.
                     Assert.Equal("", Ventana.TextSerie.Text)
                     Ventana.ComboFPago.SelectedItem = "EN"
@@ -226,7 +226,7 @@ Public Class ListadosTests
             U.AlAbrirse(Of Beneficios)(
                 Sub(Ventana)
                     Ventana.Calendario.Value = New Date(2026, 3, 15)
-                    Ventana.ComboTrimestre.SelectedIndex = 2
+                    Ventana.ComboPeriodo.SelectedIndex = 2
                     Ventana.BotonImprimir.PerformClick()
                     Vistos.Add(Filas("SELECT numeracion FROM Consulta"))
                     Vistos.Add(Informe())
