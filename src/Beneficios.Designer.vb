@@ -16,10 +16,10 @@ Partial Class Beneficios
     'Requerido por el Diseñador de Windows Forms
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents ComboTrimestre As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboPeriodo As System.Windows.Forms.ComboBox
     Friend WithEvents LabelMes As System.Windows.Forms.Label
     Friend WithEvents BotonImprimir As System.Windows.Forms.Button
-    Friend WithEvents CheckFacuras As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckFacturas As System.Windows.Forms.CheckBox
     Friend WithEvents CheckSinPagar As System.Windows.Forms.CheckBox
     Friend WithEvents ComboFPago As System.Windows.Forms.ComboBox
     Friend WithEvents TextSerie As System.Windows.Forms.TextBox
@@ -32,11 +32,11 @@ Partial Class Beneficios
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Beneficios))
-        Me.ComboTrimestre = New System.Windows.Forms.ComboBox()
+        Me.ComboPeriodo = New System.Windows.Forms.ComboBox()
         Me.LabelMes = New System.Windows.Forms.Label()
         Me.BotonImprimir = New System.Windows.Forms.Button()
         Me.Calendario = New System.Windows.Forms.DateTimePicker()
-        Me.CheckFacuras = New System.Windows.Forms.CheckBox()
+        Me.CheckFacturas = New System.Windows.Forms.CheckBox()
         Me.CheckSinPagar = New System.Windows.Forms.CheckBox()
         Me.ComboFPago = New System.Windows.Forms.ComboBox()
         Me.TextSerie = New System.Windows.Forms.TextBox()
@@ -44,16 +44,16 @@ Partial Class Beneficios
         Me.CheckFPago = New System.Windows.Forms.CheckBox()
         Me.SuspendLayout()
         '
-        'ComboTrimestre
+        'ComboPeriodo
         '
-        Me.ComboTrimestre.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ComboTrimestre.Items.AddRange(New Object() {"Diario", "Mensual", "Trimestral", "Anual"})
-        Me.ComboTrimestre.Location = New System.Drawing.Point(44, 83)
-        Me.ComboTrimestre.Name = "ComboTrimestre"
-        Me.ComboTrimestre.Size = New System.Drawing.Size(170, 21)
-        Me.ComboTrimestre.TabIndex = 23
-        Me.ComboTrimestre.TabStop = False
-        Me.ComboTrimestre.Visible = False
+        Me.ComboPeriodo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboPeriodo.Items.AddRange(New Object() {"Diario", "Mensual", "Trimestral", "Anual"})
+        Me.ComboPeriodo.Location = New System.Drawing.Point(44, 83)
+        Me.ComboPeriodo.Name = "ComboPeriodo"
+        Me.ComboPeriodo.Size = New System.Drawing.Size(170, 21)
+        Me.ComboPeriodo.TabIndex = 23
+        Me.ComboPeriodo.TabStop = False
+        Me.ComboPeriodo.Visible = False
         '
         'LabelMes
         '
@@ -80,15 +80,15 @@ Partial Class Beneficios
         Me.Calendario.Size = New System.Drawing.Size(221, 20)
         Me.Calendario.TabIndex = 28
         '
-        'CheckFacuras
+        'CheckFacturas
         '
-        Me.CheckFacuras.AutoSize = True
-        Me.CheckFacuras.Location = New System.Drawing.Point(165, 159)
-        Me.CheckFacuras.Name = "CheckFacuras"
-        Me.CheckFacuras.Size = New System.Drawing.Size(88, 17)
-        Me.CheckFacuras.TabIndex = 29
-        Me.CheckFacuras.Text = "Solo facturas"
-        Me.CheckFacuras.UseVisualStyleBackColor = True
+        Me.CheckFacturas.AutoSize = True
+        Me.CheckFacturas.Location = New System.Drawing.Point(165, 159)
+        Me.CheckFacturas.Name = "CheckFacturas"
+        Me.CheckFacturas.Size = New System.Drawing.Size(88, 17)
+        Me.CheckFacturas.TabIndex = 29
+        Me.CheckFacturas.Text = "Solo facturas"
+        Me.CheckFacturas.UseVisualStyleBackColor = True
         '
         'CheckSinPagar
         '
@@ -150,11 +150,11 @@ Partial Class Beneficios
         Me.Controls.Add(Me.TextSerie)
         Me.Controls.Add(Me.ComboFPago)
         Me.Controls.Add(Me.CheckSinPagar)
-        Me.Controls.Add(Me.CheckFacuras)
+        Me.Controls.Add(Me.CheckFacturas)
         Me.Controls.Add(Me.Calendario)
         Me.Controls.Add(Me.BotonImprimir)
         Me.Controls.Add(Me.LabelMes)
-        Me.Controls.Add(Me.ComboTrimestre)
+        Me.Controls.Add(Me.ComboPeriodo)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
         Me.MinimizeBox = False

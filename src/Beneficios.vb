@@ -61,12 +61,12 @@ Public Class Beneficios
                 If DevolucionBusqueda = -1 Then
                     Exit Sub
                 Else
-                    CheckFacuras.Checked = True
-                    CheckFacuras.Enabled = True
+                    CheckFacturas.Checked = True
+                    CheckFacturas.Enabled = True
                     ' Index 3 is "Anual" in the item order Diario, Mensual, Trimestral, Anual.
                     ' Setting SelectedIndex fires SelectedIndexChanged, which runs CargarFechas.
-                    ComboTrimestre.SelectedIndex = 3
-                    ComboTrimestre.Visible = True
+                    ComboPeriodo.SelectedIndex = 3
+                    ComboPeriodo.Visible = True
                 End If
 
             Case "D"
@@ -74,19 +74,19 @@ Public Class Beneficios
 
             Case "E"
                 Me.Text = "Resumen endosos"
-                CheckFacuras.Checked = True
+                CheckFacturas.Checked = True
                 ' These reports always list invoices, so the box is forced on and locked.
-                CheckFacuras.Enabled = False
+                CheckFacturas.Enabled = False
                 ' Index 0 is "Diario". It fires CargarFechas like any other index but sets no
                 ' range.
-                ComboTrimestre.SelectedIndex = 0
-                ComboTrimestre.Visible = True
+                ComboPeriodo.SelectedIndex = 0
+                ComboPeriodo.Visible = True
 
 
             Case "F"
                 Me.Text = "Facturas Proveedor"
-                ComboTrimestre.SelectedIndex = 0
-                ComboTrimestre.Visible = True
+                ComboPeriodo.SelectedIndex = 0
+                ComboPeriodo.Visible = True
 
             Case "G"
                 Me.Text = "Caja"
@@ -94,30 +94,30 @@ Public Class Beneficios
             Case "J", "K", "L", "I"
                 CheckSinPagar.Enabled = True
                 Me.Text = "Resumen ventas"
-                ComboTrimestre.SelectedIndex = 0
-                ComboTrimestre.Visible = True
+                ComboPeriodo.SelectedIndex = 0
+                ComboPeriodo.Visible = True
 
             Case "P"
                 Me.Text = "Resumen por forma de pago"
-                CheckFacuras.Checked = True
-                CheckFacuras.Enabled = False
-                ComboTrimestre.SelectedIndex = 0
+                CheckFacturas.Checked = True
+                CheckFacturas.Enabled = False
+                ComboPeriodo.SelectedIndex = 0
                 ComboFPago.SelectedIndex = 0
                 ComboFPago.Enabled = True
-                ComboTrimestre.Visible = True
+                ComboPeriodo.Visible = True
 
             Case "R"
                 Me.Text = "Resumen reintegros"
-                CheckFacuras.Checked = True
-                CheckFacuras.Enabled = False
-                ComboTrimestre.SelectedIndex = 0
-                ComboTrimestre.Visible = True
+                CheckFacturas.Checked = True
+                CheckFacturas.Enabled = False
+                ComboPeriodo.SelectedIndex = 0
+                ComboPeriodo.Visible = True
             Case "S"
                 Me.Text = "Resumen sergas"
-                CheckFacuras.Checked = True
-                CheckFacuras.Enabled = False
-                ComboTrimestre.SelectedIndex = 0
-                ComboTrimestre.Visible = True
+                CheckFacturas.Checked = True
+                CheckFacturas.Enabled = False
+                ComboPeriodo.SelectedIndex = 0
+                ComboPeriodo.Visible = True
         End Select
 
     End Sub
@@ -165,7 +165,7 @@ Public Class Beneficios
             Case "B"    'FACTURAs
                 'INSERTAR EN FECHA DE INFORME EN FUNCION TICK 
                 'QUERY PARA SELECCIONAR LAS ALBARAES CUYAS FECHAS SE ENCUENTREN EN EL RANGO 
-                If CheckFacuras.Checked = False Then
+                If CheckFacturas.Checked = False Then
                     ' Series 'P' rows are excluded from every sales query in this report.
                     Sql = "SELECT indice,fechaalbaran FROM CabeceraAlbaran WHERE serie<>'P' AND fechaalbaran BETWEEN #" & LeerFecha(FechaInicio) & "# AND #" & LeerFecha(FechaFin) & "#"
                     Comando = New System.Data.OleDb.OleDbCommand(Sql, m_oConnection)
@@ -212,7 +212,7 @@ Public Class Beneficios
                 ReportDocument.Load(Application.StartupPath & "\benefici.rpt", OpenReportMethod.OpenReportByTempCopy)
 
             Case "C"    'RESUMEN VENTAS CLIENTE
-                If CheckFacuras.Checked = False Then
+                If CheckFacturas.Checked = False Then
                     Sql = "SELECT indice FROM CabeceraAlbaran WHERE serie<>'P' AND fechaalbaran BETWEEN #" & LeerFecha(FechaInicio) & "# AND #" & LeerFecha(FechaFin) & "# AND codigocliente=" & DevolucionBusqueda & " ORDER BY fechaalbaran ASC, albaran ASC"
                 Else
                     If CheckSinPagar.Checked = False Then
@@ -261,7 +261,7 @@ Public Class Beneficios
                 ReportDocument.Load(Application.StartupPath & "\compras.rpt", OpenReportMethod.OpenReportByTempCopy)
                 ' Uses SelectedIndex 0 to 3 as Diario, Mensual, Trimestral, Anual. Any other value
                 ' falls to the yearly branch.
-                Select Case ComboTrimestre.SelectedIndex
+                Select Case ComboPeriodo.SelectedIndex
                     Case 0  'diario
                         Sql = "SELECT numeracion FROM CabeceraAlbaranProveedor WHERE fechafactura=#" & LeerFecha(Calendario.Value) & "# ORDER BY fechafactura, factura, mifechafactura, mifactura"
                         ReportDocument.SetParameterValue("Titulo", "RESUMEN DE GASTOS DEL DÍA " & Calendario.Value.Date)
@@ -366,15 +366,15 @@ Public Class Beneficios
                     descrip_impresion = " CON DESGLOSE DE IVA "
                     ReportDocument.Load(Application.StartupPath & "\resumenIva.rpt", OpenReportMethod.OpenReportByTempCopy)
                 Else    'solo si no es listado SERGAS o ENDOSO o IVA
-                    If CheckFacuras.Checked Then
+                    If CheckFacturas.Checked Then
                         ReportDocument.Load(Application.StartupPath & "\resumenFac.rpt", OpenReportMethod.OpenReportByTempCopy)
                     Else    'ALBARANES
                         ReportDocument.Load(Application.StartupPath & "\resumenAlb.rpt", OpenReportMethod.OpenReportByTempCopy)
                     End If
                 End If
-                Select Case ComboTrimestre.SelectedIndex
+                Select Case ComboPeriodo.SelectedIndex
                     Case 0  'capturamos el valor del combo y, en funcion de el, montamos el query para rellenar la tabla de consultasalbaran
-                        If CheckFacuras.Checked Then
+                        If CheckFacturas.Checked Then
                             ' An invoice counts if either fechafactura or mifechafactura falls on
                             ' the day.
                             Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "(fechafactura=#" & LeerFecha(Calendario.Value) & "# OR mifechafactura=#" & LeerFecha(Calendario.Value) & "#) ORDER BY fechafactura, factura, mifechafactura, mifactura"
@@ -395,7 +395,7 @@ Public Class Beneficios
                         ReportDocument.SetParameterValue("Titulo", "RESUMEN DE " & tmp_texto & descrip_impresion & " DEL DÍA " & Calendario.Value.Date)
 
                     Case 1 'mensual 
-                        If CheckFacuras.Checked Then
+                        If CheckFacturas.Checked Then
                             Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "((year(fechafactura)=" & Calendario.Value.Year & " AND month(fechafactura)=" & Calendario.Value.Month & ") OR(year(mifechafactura)=" & Calendario.Value.Year & " AND month(mifechafactura)=" & Calendario.Value.Month & ")) ORDER BY fechafactura, factura, mifechafactura, mifactura"
                             tmp_texto = "FACTURAS DE VENTA"
                         Else
@@ -410,7 +410,7 @@ Public Class Beneficios
                         ReportDocument.SetParameterValue("Titulo", "RESUMEN DE " & tmp_texto & descrip_impresion & " DEL MES DE " & ConvierteMes(Calendario.Value.Month))
 
                     Case 2  'Trimestral
-                        If CheckFacuras.Checked Then
+                        If CheckFacturas.Checked Then
                             Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & "((year(fechafactura)=" & Calendario.Value.Year & " AND (month(fechafactura) BETWEEN " & FechaInicio.Month & " AND " & FechaFin.Month & ")) OR ( year(mifechafactura)=" & Calendario.Value.Year & " AND (month(mifechafactura) BETWEEN " & FechaInicio.Month & " AND " & FechaFin.Month & "))) ORDER BY fechafactura, factura, mifechafactura, mifactura"
                             tmp_texto = "FACTURAS DE VENTA"
                         Else
@@ -426,7 +426,7 @@ Public Class Beneficios
 
                     Case Else   'anual
                         'FECHA 
-                        If CheckFacuras.Checked Then
+                        If CheckFacturas.Checked Then
                             Sql = "SELECT indice FROM CabeceraAlbaran WHERE " & vende_sin_pagar & cond_reint_endos & " (year(fechafactura)=" & Calendario.Value.Year & " OR year(mifechafactura)=" & Calendario.Value.Year & ") ORDER BY fechafactura, factura, mifechafactura, mifactura"
                             tmp_texto = "FACTURAS DE VENTA"
                         Else
@@ -507,12 +507,12 @@ Public Class Beneficios
 
 
     Private Sub CargarFechas()
-        If CheckFacuras.Checked = False Then
+        If CheckFacturas.Checked = False Then
             tmp_texto = "FACTURAS"
         End If
         ' Only indexes 1 to 3 set a range here. Index 0 (daily) leaves FechaInicio and FechaFin
         ' untouched; the daily branches of F and of the sales summaries read Calendario directly.
-        Select Case ComboTrimestre.SelectedIndex
+        Select Case ComboPeriodo.SelectedIndex
             Case 1 'mensual 
                 ' The string is built day first, so it is read as intended only where the short
                 ' date format puts the day before the month.
@@ -549,7 +549,7 @@ Public Class Beneficios
 
     End Sub
 
-    Private Sub ComboTrimestre_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboTrimestre.SelectedIndexChanged
+    Private Sub ComboTrimestre_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboPeriodo.SelectedIndexChanged
         CargarFechas()
     End Sub
 End Class
