@@ -106,11 +106,11 @@ Partial Class Clientes
     Friend WithEvents ListaFichas As System.Windows.Forms.ListBox
     Friend WithEvents AbrirFichero As System.Windows.Forms.OpenFileDialog
     Friend WithEvents BotonSustituir As System.Windows.Forms.Button
-    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents PanelSustituir As System.Windows.Forms.Panel
     Friend WithEvents TextCod2 As System.Windows.Forms.TextBox
     Friend WithEvents TextCod1 As System.Windows.Forms.TextBox
     Friend WithEvents Label22 As System.Windows.Forms.Label
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents BotonCambiar As System.Windows.Forms.Button
     Friend WithEvents apellido1 As System.Windows.Forms.DataGridTextBoxColumn
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -208,14 +208,14 @@ Partial Class Clientes
         Me.ListaFichas = New System.Windows.Forms.ListBox()
         Me.AbrirFichero = New System.Windows.Forms.OpenFileDialog()
         Me.BotonSustituir = New System.Windows.Forms.Button()
-        Me.Panel1 = New System.Windows.Forms.Panel()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.PanelSustituir = New System.Windows.Forms.Panel()
+        Me.BotonCambiar = New System.Windows.Forms.Button()
         Me.TextCod2 = New System.Windows.Forms.TextBox()
         Me.TextCod1 = New System.Windows.Forms.TextBox()
         Me.Label22 = New System.Windows.Forms.Label()
         CType(Me.DataGridClientes, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.PanelRepresentacion.SuspendLayout()
-        Me.Panel1.SuspendLayout()
+        Me.PanelSustituir.SuspendLayout()
         Me.SuspendLayout()
         '
         'Label1
@@ -1044,28 +1044,28 @@ Partial Class Clientes
         Me.BotonSustituir.Size = New System.Drawing.Size(32, 32)
         Me.BotonSustituir.TabIndex = 177
         '
-        'Panel1
+        'PanelSustituir
         '
-        Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel1.Controls.Add(Me.Button1)
-        Me.Panel1.Controls.Add(Me.TextCod2)
-        Me.Panel1.Controls.Add(Me.TextCod1)
-        Me.Panel1.Controls.Add(Me.Label22)
-        Me.Panel1.Enabled = False
-        Me.Panel1.Location = New System.Drawing.Point(96, 602)
-        Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(283, 41)
-        Me.Panel1.TabIndex = 178
+        Me.PanelSustituir.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PanelSustituir.Controls.Add(Me.BotonCambiar)
+        Me.PanelSustituir.Controls.Add(Me.TextCod2)
+        Me.PanelSustituir.Controls.Add(Me.TextCod1)
+        Me.PanelSustituir.Controls.Add(Me.Label22)
+        Me.PanelSustituir.Enabled = False
+        Me.PanelSustituir.Location = New System.Drawing.Point(96, 602)
+        Me.PanelSustituir.Name = "PanelSustituir"
+        Me.PanelSustituir.Size = New System.Drawing.Size(283, 41)
+        Me.PanelSustituir.TabIndex = 178
         '
-        'Button1
+        'BotonCambiar
         '
-        Me.Button1.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
-        Me.Button1.ForeColor = System.Drawing.Color.Transparent
-        Me.Button1.Image = CType(resources.GetObject("Button1.Image"), System.Drawing.Image)
-        Me.Button1.Location = New System.Drawing.Point(240, 2)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(32, 32)
-        Me.Button1.TabIndex = 178
+        Me.BotonCambiar.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.BotonCambiar.ForeColor = System.Drawing.Color.Transparent
+        Me.BotonCambiar.Image = CType(resources.GetObject("BotonCambiar.Image"), System.Drawing.Image)
+        Me.BotonCambiar.Location = New System.Drawing.Point(240, 2)
+        Me.BotonCambiar.Name = "BotonCambiar"
+        Me.BotonCambiar.Size = New System.Drawing.Size(32, 32)
+        Me.BotonCambiar.TabIndex = 178
         '
         'TextCod2
         '
@@ -1096,7 +1096,7 @@ Partial Class Clientes
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(915, 704)
-        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.PanelSustituir)
         Me.Controls.Add(Me.BotonSustituir)
         Me.Controls.Add(Me.BotonQuitar)
         Me.Controls.Add(Me.BotonAñadir)
@@ -1164,8 +1164,8 @@ Partial Class Clientes
         CType(Me.DataGridClientes, System.ComponentModel.ISupportInitialize).EndInit()
         Me.PanelRepresentacion.ResumeLayout(False)
         Me.PanelRepresentacion.PerformLayout()
-        Me.Panel1.ResumeLayout(False)
-        Me.Panel1.PerformLayout()
+        Me.PanelSustituir.ResumeLayout(False)
+        Me.PanelSustituir.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
     End Sub

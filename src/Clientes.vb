@@ -1020,10 +1020,10 @@ Public Class Clientes
 
     Private Sub BotonSustituir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BotonSustituir.Click
         ' Toggles the code-change panel, which starts disabled.
-        Panel1.Enabled = Not Panel1.Enabled
+        PanelSustituir.Enabled = Not PanelSustituir.Enabled
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub BotonCambiar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BotonCambiar.Click
         If IsNumeric(TextCod1.Text) And IsNumeric(TextCod2.Text) Then
             If MsgBox("Se procederá a cambiar el código de cliente " & TextCod1.Text & " por el código " & TextCod2.Text & ". ¿Desea continuar?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Dim Sql As String

@@ -227,10 +227,10 @@ Public Class ClientesProveedoresFormaPagoConfiguracionTests
             Formulario.TextCod1.Text = "1"
             Formulario.TextCod2.Text = "2"
             ' The panel is locked until BotonSustituir opens it.
-            Formulario.Button1.PerformClick()
+            Formulario.BotonCambiar.PerformClick()
             Assert.Equal(2, CInt(Leer("SELECT COUNT(*) FROM CabeceraAlbaran WHERE codigocliente=1")))
             Formulario.BotonSustituir.PerformClick()
-            Formulario.Button1.PerformClick()
+            Formulario.BotonCambiar.PerformClick()
             Assert.Equal({"0", "2"}, Codigos(Formulario.DataGridClientes))
             Assert.Equal(2, Pantalla.Mensajes.Count)
             Assert.Contains("Cambio realizado.", Pantalla.Mensajes(1))
