@@ -104,7 +104,7 @@ Public Class Clientes
 
     Private Sub CargarConcellos()
         ComboConcellos.Items.Clear()
-        Sql = "SELECT Concellos.codigoarea, concello, area FROM Concellos LEFT JOIN Areas ON Concellos.codigoarea=Areas.codigoarea WHERE Concellos.codigoarea=" & Microsoft.VisualBasic.Left(CStr(ComboArea.Text), 2) & " ORDER BY concello"
+        Sql = "SELECT Concellos.codigoarea, concello, area FROM Concellos LEFT JOIN Areas ON Concellos.codigoarea=Areas.codigoarea WHERE Concellos.codigoarea=" & Microsoft.VisualBasic.Left(ComboArea.Text, 2) & " ORDER BY concello"
         Comando = New OleDb.OleDbCommand(Sql, ConexionSql)
         DataReaderClientes = Comando.ExecuteReader
 
@@ -146,7 +146,7 @@ Public Class Clientes
     End Sub
 
     Private Sub LeerArea()
-        Sql = "SELECT area FROM Areas WHERE codigoarea=" & Microsoft.VisualBasic.Left(CStr(ComboConcellos.Text), 2)
+        Sql = "SELECT area FROM Areas WHERE codigoarea=" & Microsoft.VisualBasic.Left(ComboConcellos.Text, 2)
         Comando = New OleDb.OleDbCommand(Sql, ConexionSql)
         ComboArea.Text = CStr(Comando.ExecuteScalar)
         Comando.Dispose()
@@ -377,15 +377,15 @@ Public Class Clientes
         ' Representation codes: 1 Legal, 2 Gardador, 3 Pai, 4 Representante. BuscarCliente and
         ' ClickGrid map them back with the same numbers, so all three must change together. A code
         ' is written even when CheckRepresentante is off.
-        Dim TmpRep As Byte = 1
+        Dim Representacion As Byte = 1
         If RadioLegal.Checked Then
-            TmpRep = 1
+            Representacion = 1
         ElseIf RadioGardador.Checked Then
-            TmpRep = 2
+            Representacion = 2
         ElseIf RadioPai.Checked Then
-            TmpRep = 3
+            Representacion = 3
         Else
-            TmpRep = 4
+            Representacion = 4
         End If
 
         ' With a disability certificate the IVA is forced to IvaMinusvalia before saving. The
@@ -429,7 +429,7 @@ Public Class Clientes
                 "bic=?, " & _
                 "bitrep=" & CheckRepresentante.Checked & ", " & _
                 "minusvalia=" & CheckMinusvalia.Checked & ", " & _
-                "codigorepresentacion=" & TmpRep & " " & _
+                "codigorepresentacion=" & Representacion & " " & _
                 "WHERE codigocliente=" & CInt(TextCodigo.Text)
             ' Also positional. This order follows the SET list, where ciudad comes before cp and
             ' cif before provincia. That differs from the INSERT order below, so the two parameter
@@ -506,7 +506,7 @@ Public Class Clientes
                 "?, " & _
                 "?, " & _
                 CheckRepresentante.Checked & ", " & _
-                TmpRep & ", " & _
+                Representacion & ", " & _
                 CheckMinusvalia.Checked & ")"
             ' OleDb fills "?" markers by position, not by name, so these values must follow the
             ' column order of the INSERT above: nombre, apellido1, apellido2, calle, cp, ciudad,
@@ -722,12 +722,12 @@ Public Class Clientes
     ' Búsqueda desde otras ventanas
     '
 
-    Sub BuscarCliente(ByVal TmpCodCli As Long)
+    Sub BuscarCliente(ByVal Codigo As Long)
         Dim Sql As String
         Dim Comando As OleDb.OleDbCommand
         Dim DataReader As OleDb.OleDbDataReader
 
-        Sql = "SELECT * FROM Clientes WHERE codigocliente=" & TmpCodCli
+        Sql = "SELECT * FROM Clientes WHERE codigocliente=" & Codigo
 
         Comando = New OleDb.OleDbCommand(Sql, ConexionSql)
         DataReader = Comando.ExecuteReader
@@ -737,7 +737,7 @@ Public Class Clientes
             PanelRepresentacion.Enabled = False
             CheckRepresentante.Checked = False
 
-            TextCodigo.Text = TmpCodCli
+            TextCodigo.Text = Codigo
 
             TextNombre.Text = DataReader("nombre")
             TextApellido1.Text = DataReader("apellido1")
@@ -756,10 +756,10 @@ Public Class Clientes
             TextDetalles.Text = DataReader("detalles")
 
             ' Localidad, area y concello
-            Dim Cocello As String
-            Cocello = CStr(DataReader("concello"))
+            Dim Concello As String
+            Concello = CStr(DataReader("concello"))
 
-            SeleccionarConcello(Cocello)
+            SeleccionarConcello(Concello)
 
             ' Banco y minusvalia
             TextBanco.Text = DataReader("banco")
@@ -826,10 +826,10 @@ Public Class Clientes
         TextDetalles.Text = DataGridClientes.Item(DataGridClientes.CurrentRowIndex, 16)
 
         ' Localidad, area y concello
-        Dim Cocello As String
-        Cocello = CStr(DataGridClientes.Item(DataGridClientes.CurrentRowIndex, 17))
+        Dim Concello As String
+        Concello = CStr(DataGridClientes.Item(DataGridClientes.CurrentRowIndex, 17))
 
-        SeleccionarConcello(Cocello)
+        SeleccionarConcello(Concello)
 
         ' Banco y minusvalia
         TextBanco.Text = DataGridClientes.Item(DataGridClientes.CurrentRowIndex, 18)
@@ -1057,10 +1057,10 @@ Public Class Clientes
         End If
     End Sub
 
-    Private Sub SeleccionarConcello(ByVal Cocello As String)
+    Private Sub SeleccionarConcello(ByVal Concello As String)
         ' The concello's own area is selected first: that refills ComboConcellos through
         ' SelectedIndexChanged with the area's concellos, so its text is set only afterwards.
-        Dim AreaConcello As String = BuscarAreaConcello(Cocello)
+        Dim AreaConcello As String = BuscarAreaConcello(Concello)
         Dim IndiceArea As Integer = ComboArea.FindString(Microsoft.VisualBasic.Left(AreaConcello, 2))
         If IndiceArea >= 0 Then ComboArea.SelectedIndex = IndiceArea
         ComboConcellos.Text = AreaConcello
