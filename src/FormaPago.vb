@@ -292,9 +292,8 @@ Public Class FormaPago
     End Sub
 
     Private Sub FormaPago_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
-        ' Clears bit 128 and keeps every other bit, since Not((Not V) Or 128) equals V And Not
-        ' 128; for example 130 becomes 2.
-        VentanasAbiertas = Not ((Not VentanasAbiertas) Or 128L)
+        ' Clears bit 128 and keeps every other bit; for example 130 becomes 2.
+        VentanasAbiertas = VentanasAbiertas And Not 128L
     End Sub
 
     Private Sub DataGridFormaPago_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridFormaPago.Click

@@ -181,15 +181,13 @@ Public Class Proveedores
         For Bucle = 0 To ElementosMenu
             ' Actualizar control de ancho y visión en tabla 'CamposVisibles'
             With Anchos(Bucle).CampoVisible
-                With Anchos(Bucle).CampoVisible
-                    If .Equals(True) Then
-                        ' Ponerle el ancho definido
-                        DataGridProveedores.TableStyles(0).GridColumnStyles(Anchos(Bucle).NombreCampo.ToString).Width = Anchos(Bucle).AnchoCampo
-                    Else
-                        ' Width 0 is how a column marked not visible is hidden.
-                        DataGridProveedores.TableStyles(0).GridColumnStyles(Anchos(Bucle).NombreCampo.ToString).Width = 0
-                    End If
-                End With
+                If .Equals(True) Then
+                    ' Ponerle el ancho definido
+                    DataGridProveedores.TableStyles(0).GridColumnStyles(Anchos(Bucle).NombreCampo.ToString).Width = Anchos(Bucle).AnchoCampo
+                Else
+                    ' Width 0 is how a column marked not visible is hidden.
+                    DataGridProveedores.TableStyles(0).GridColumnStyles(Anchos(Bucle).NombreCampo.ToString).Width = 0
+                End If
             End With
         Next
     End Sub
@@ -365,10 +363,10 @@ Public Class Proveedores
 
         If (Bandera And 1) = 1 Then
             PosicionReader = 0
-            ' Clears bit 0 of Bandera and keeps the other bits, the same as Bandera And Not 1. For
+            ' Clears bit 0 of Bandera and keeps the other bits. For
             ' example, 3 becomes 2 and 1 becomes 0. While bit 0 is clear, the next call continues
             ' from PosicionReader instead of starting over.
-            Bandera = Not (Not Bandera Or 1)
+            Bandera = Bandera And Not 1
         End If
 
         ' The reader is reopened on every call, so the rows already shown are skipped again to
@@ -504,7 +502,7 @@ Public Class Proveedores
     Private Sub Proveedores_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         ' Clears bit 2 (value 4) of VentanasAbiertas and keeps the other bits. For example, 6
         ' becomes 2.
-        VentanasAbiertas = Not (Not VentanasAbiertas Or 4)
+        VentanasAbiertas = VentanasAbiertas And Not 4
     End Sub
     ' Fin proceso al cerrar una ventana
 
