@@ -6,8 +6,8 @@ Public Class Buscar
 
     Private Sql As String
     Private Comando As OleDbCommand
-    Private DataAdapterClientes As OleDbDataAdapter
-    Private DataTableClientes As DataTable
+    Private DataAdapterBuscar As OleDbDataAdapter
+    Private DataTableBuscar As DataTable
     Private ElementosMenu As Integer
     Private Errores As Boolean
 
@@ -59,13 +59,13 @@ Public Class Buscar
                         ' Parametros must be filled in the same order as the ? markers in Sql.
                         Comando.Parameters.AddWithValue("?", Valor)
                     Next
-                    DataAdapterClientes = New OleDbDataAdapter
+                    DataAdapterBuscar = New OleDbDataAdapter
                     ' The adapter fills a table named "Table" by default; renaming it to match
                     ' Tabla.MappingName is what makes the grid apply the codigo and descripcion
                     ' column styles.
-                    DataAdapterClientes.TableMappings.Add("Table", "TablaClientes")
-                    DataAdapterClientes.SelectCommand = Comando
-                    DataAdapterClientes.Fill(ds)
+                    DataAdapterBuscar.TableMappings.Add("Table", "TablaClientes")
+                    DataAdapterBuscar.SelectCommand = Comando
+                    DataAdapterBuscar.Fill(ds)
                     DataGridBuscar.SetDataBinding(ds, "TablaClientes")
                     ds.Dispose()
                     ' Selecting the first row lets Enter in the text box return it without
@@ -83,14 +83,12 @@ Public Class Buscar
                 descripcion.MappingName = "articulo"
                 descripcion.HeaderText = "ARTICULO"
                 If Busqueda = 1 Then
-                    Dim Busquedacodigo As Integer
                     Dim CodigoString As String
                     If (Not Texto Like "*[!0-9]*" And Len(Texto) <= 6) Then
-                        Busquedacodigo = CInt(Texto)
                         ' Input of up to six digits only is padded to six digits, e.g.
                         ' "123" becomes "000123", for the codigoarticulo comparison only; codigo1
                         ' to codigo3 still get the text as typed.
-                        CodigoString = Format(Busquedacodigo, "000000")
+                        CodigoString = Format(CInt(Texto), "000000")
                     Else
                         CodigoString = Texto
                     End If
@@ -114,10 +112,10 @@ Public Class Buscar
                     For Each Valor As String In Parametros
                         Comando.Parameters.AddWithValue("?", Valor)
                     Next
-                    DataAdapterClientes = New OleDbDataAdapter
-                    DataAdapterClientes.TableMappings.Add("Table", "TablaArticulos")
-                    DataAdapterClientes.SelectCommand = Comando
-                    DataAdapterClientes.Fill(ds)
+                    DataAdapterBuscar = New OleDbDataAdapter
+                    DataAdapterBuscar.TableMappings.Add("Table", "TablaArticulos")
+                    DataAdapterBuscar.SelectCommand = Comando
+                    DataAdapterBuscar.Fill(ds)
                     DataGridBuscar.SetDataBinding(ds, "TablaArticulos")
                     ds.Dispose()
                     DataGridBuscar.Select(0)
@@ -142,10 +140,10 @@ Public Class Buscar
                     For Each Valor As String In Parametros
                         Comando.Parameters.AddWithValue("?", Valor)
                     Next
-                    DataAdapterClientes = New OleDbDataAdapter
-                    DataAdapterClientes.TableMappings.Add("Table", "TablaTecnicos")
-                    DataAdapterClientes.SelectCommand = Comando
-                    DataAdapterClientes.Fill(ds)
+                    DataAdapterBuscar = New OleDbDataAdapter
+                    DataAdapterBuscar.TableMappings.Add("Table", "TablaTecnicos")
+                    DataAdapterBuscar.SelectCommand = Comando
+                    DataAdapterBuscar.Fill(ds)
                     DataGridBuscar.SetDataBinding(ds, "TablaTecnicos")
                     ds.Dispose()
                     DataGridBuscar.Select(0)
@@ -170,10 +168,10 @@ Public Class Buscar
                     For Each Valor As String In Parametros
                         Comando.Parameters.AddWithValue("?", Valor)
                     Next
-                    DataAdapterClientes = New OleDbDataAdapter
-                    DataAdapterClientes.TableMappings.Add("Table", "TablaMedicos")
-                    DataAdapterClientes.SelectCommand = Comando
-                    DataAdapterClientes.Fill(ds)
+                    DataAdapterBuscar = New OleDbDataAdapter
+                    DataAdapterBuscar.TableMappings.Add("Table", "TablaMedicos")
+                    DataAdapterBuscar.SelectCommand = Comando
+                    DataAdapterBuscar.Fill(ds)
                     DataGridBuscar.SetDataBinding(ds, "TablaMedicos")
                     ds.Dispose()
                     DataGridBuscar.Select(0)
@@ -199,10 +197,10 @@ Public Class Buscar
                     For Each Valor As String In Parametros
                         Comando.Parameters.AddWithValue("?", Valor)
                     Next
-                    DataAdapterClientes = New OleDbDataAdapter
-                    DataAdapterClientes.TableMappings.Add("Table", "TablaProveedores")
-                    DataAdapterClientes.SelectCommand = Comando
-                    DataAdapterClientes.Fill(ds)
+                    DataAdapterBuscar = New OleDbDataAdapter
+                    DataAdapterBuscar.TableMappings.Add("Table", "TablaProveedores")
+                    DataAdapterBuscar.SelectCommand = Comando
+                    DataAdapterBuscar.Fill(ds)
                     DataGridBuscar.SetDataBinding(ds, "TablaProveedores")
                     ds.Dispose()
                     ' CurrentRowIndex is -1 when the grid has no rows, so the selection is skipped
