@@ -22,8 +22,8 @@ Public Class FormaPago
         Me.Tag = ""
     End Sub
 
-    Private Function BuscarBanco(ByVal tmp_codbanco As Long) As String
-        Sql = "SELECT codigobanco,banco FROM Bancos WHERE codigobanco=" & tmp_codbanco
+    Private Function BuscarBanco(ByVal Codigo As Long) As String
+        Sql = "SELECT codigobanco,banco FROM Bancos WHERE codigobanco=" & Codigo
         Comando = New OleDb.OleDbCommand(Sql, ConexionSql)
 
         Dim DataReaderFormaPago As OleDb.OleDbDataReader

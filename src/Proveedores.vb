@@ -123,9 +123,9 @@ Public Class Proveedores
 
     '   Buscar las diferentes formas de pago de la tabla 'FormaPago'
     Private Sub CargarFormasPago()
-        Dim Indice As String
+        Dim FormaPagoActual As String
         ' The current payment method is remembered and restored after the list is reloaded.
-        Indice = ComboFormaPago.Text
+        FormaPagoActual = ComboFormaPago.Text
         ComboFormaPago.Items.Clear()
         Sql = "SELECT * FROM FormaPago"
         Comando = New OleDb.OleDbCommand(Sql, ConexionSql)
@@ -135,7 +135,7 @@ Public Class Proveedores
             ComboFormaPago.Items.Add(DataReaderProveedores.Item(0))
         Loop
         DataReaderProveedores.Close()
-        ComboFormaPago.Text = Indice
+        ComboFormaPago.Text = FormaPagoActual
     End Sub
 
     Private Sub ComboIva_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboIva.Click
