@@ -207,7 +207,7 @@ Public Class Clientes
         TextCodigo.Text = ""
         ' The code box is refilled with the next free code, so a new client always starts with a
         ' numeric code.
-        Ultimocliente()
+        UltimoCliente()
         TextCIF.Text = ""
         TextNombre.Text = ""
         TextApellido1.Text = ""
@@ -693,7 +693,7 @@ Public Class Clientes
 
     ' Busca el primero código disponible
 
-    Private Sub Ultimocliente()
+    Private Sub UltimoCliente()
         Dim Sql As String
         Dim Comando As OleDb.OleDbCommand
         Dim UltimoCod As Long
