@@ -22,8 +22,8 @@ Public Class FormaPago
         Me.Tag = ""
     End Sub
 
-    Private Function BuscarBanco(ByVal tmp_codbanco As Long) As String
-        Sql = "SELECT codigobanco,banco FROM Bancos WHERE codigobanco=" & tmp_codbanco
+    Private Function BuscarBanco(ByVal Codigo As Long) As String
+        Sql = "SELECT codigobanco,banco FROM Bancos WHERE codigobanco=" & Codigo
         Comando = New OleDb.OleDbCommand(Sql, ConexionSql)
 
         Dim DataReaderFormaPago As OleDb.OleDbDataReader
@@ -292,9 +292,8 @@ Public Class FormaPago
     End Sub
 
     Private Sub FormaPago_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
-        ' Clears bit 128 and keeps every other bit, since Not((Not V) Or 128) equals V And Not
-        ' 128; for example 130 becomes 2.
-        VentanasAbiertas = Not ((Not VentanasAbiertas) Or 128L)
+        ' Clears bit 128 and keeps every other bit; for example 130 becomes 2.
+        VentanasAbiertas = VentanasAbiertas And Not 128L
     End Sub
 
     Private Sub DataGridFormaPago_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridFormaPago.Click
