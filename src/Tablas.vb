@@ -108,7 +108,7 @@ Module Tablas
         Campo("fechadeclaracion", "DATETIME")
 
         ' Compras: la cabecera no lleva unidades ni precio y las líneas no llevan fechafactura,
-        ' porque Albaranes.3 los nombra sin tabla en el LEFT JOIN de las dos.
+        ' porque Albaranes.Cargar los nombra sin tabla en el LEFT JOIN de las dos.
         ' numeracion es el número del albarán del proveedor, texto (Beneficios lo copia como texto a
         ' Consulta.numeracion); factura es el número de la factura del proveedor, también texto.
         NuevaTabla("CabeceraAlbaranProveedor")
@@ -398,7 +398,7 @@ Module Tablas
         Columnas(75, "codigoProveedor", "nombre", "calle", "cp", "ciudad", "provincia", "cif", "formapago", "codigoiva", _
                  "telefono", "fax", "email", "web")
 
-        ' Albaranes.4.designer.vb, TablaAlbaranes (nombre viene de Clientes en la consulta)
+        ' Albaranes.InitializeComponent.Designer.vb, TablaAlbaranes (nombre viene de Clientes en la consulta)
         NuevoGrid("CabeceraAlbaran")
         Columnas(75, "indice", "serie", "albaran", "fechaalbaran", "seleccionada", "serief", "factura", "fechafactura", "mifactura")
         Columnas(150, "mifechafactura")
@@ -413,7 +413,7 @@ Module Tablas
         Columnas(0, "fechacece", "fechaceor", "fecharere", "fechareor", "fechareinde", "fechareinor")
         Columnas(75, "reint_endos", "fp_aporte", "fechadeclaracion")
 
-        ' Albaranes.4.designer.vb, TablaLineas
+        ' Albaranes.InitializeComponent.Designer.vb, TablaLineas
         NuevoGrid("LineasAlbaran")
         Columnas(75, "indice", "indicealbaran", "codigoarticulo", "articulo", "unidades", "precio", "aportesergas", "codigoiva", _
                  "lote", "referencia", "lado", "descuento", "fichatecnica")

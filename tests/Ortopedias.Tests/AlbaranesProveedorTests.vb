@@ -161,7 +161,7 @@ Public Class AlbaranesProveedorTests
         GrabarCabecera("A-4", "20/03/2026")
         GrabarLinea("1", "PLANTILLA", "2", "12,10", "0", "21")
 
-        ' Albaranes.3.vb's purchase total for the month, with its text as Albaranes builds it for
+        ' Albaranes.Cargar.vb's purchase total for the month, with its text as Albaranes builds it for
         ' March 2026 (ComboMes.SelectedIndex 2).
         Dim Año As String = "2026"
         Dim SelectedIndex As Integer = 2

@@ -136,7 +136,7 @@ Public Class TablasTests
             Assert.Equal(0, Clientes.DataGridClientes.TableStyles(0).GridColumnStyles("bic").Width)
         End Using
 
-        ' Albaranes (out of the build): TablaAlbaranes and TablaLineas of Albaranes.4.designer.vb.
+        ' Albaranes (out of the build): TablaAlbaranes and TablaLineas of Albaranes.InitializeComponent.Designer.vb.
         Dim Cabecera() As ColumnaGrid = Nothing, Lineas() As ColumnaGrid = Nothing
         LeerCampos("CabeceraAlbaran", Cabecera)
         LeerCampos("LineasAlbaran", Lineas)
