@@ -463,7 +463,7 @@ Partial Public Class Albaranes
         TextReferencia.SelectAll()
     End Sub
 
-    Private Sub TextRefencia_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextReferencia.KeyPress
+    Private Sub TextReferencia_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextReferencia.KeyPress
 
         Dim teclapulsada As Char = e.KeyChar
 

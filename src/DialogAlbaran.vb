@@ -2,7 +2,7 @@ Public Class DialogAlbaran
     ''' <summary>
     ''' Closing without a choice leaves 2, the same as Albarán Sergas.
     ''' </summary>
-    Private Sub Dialog1_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub DialogAlbaran_Load(sender As Object, e As EventArgs) Handles Me.Load
         tmp_tipo_albaran = 2
     End Sub
 

@@ -7,7 +7,7 @@ Public Class DialogFicha
     ''' <summary>
     ''' Closing the window without pressing a button leaves the default 1.
     ''' </summary>
-    Private Sub DialogImprimir_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub DialogFicha_Load(sender As Object, e As EventArgs) Handles Me.Load
         tmp_Impresion = 1
     End Sub
 

@@ -1,5 +1,5 @@
 Public Class DialogGardador
-    Private Sub BotonBlanco_Click(sender As Object, e As EventArgs) Handles BotonRepresentante.Click
+    Private Sub BotonRepresentante_Click(sender As Object, e As EventArgs) Handles BotonRepresentante.Click
         tmp_gardador = 1
         Me.Close()
     End Sub
