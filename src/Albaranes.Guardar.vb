@@ -84,7 +84,7 @@ Partial Public Class Albaranes
             ' After UCase, the codes 65 to 90 are A to Z, so only plain ASCII letters pass this
             ' test. Digits are kept by the next test, and every other character is dropped.
             ' Example: " ab-12/c " gives "AB12C", and an empty text gives "".
-            If (Asc(T) > PRN_STATUS_MECHANICAL_ERR) And (Asc(T) < 91) Then
+            If (Asc(T) > 64) And (Asc(T) < 91) Then
                 ' es una letra
                 ST = ST + T
             ElseIf IsNumeric(Mid(Texto, n, 1)) Then

@@ -376,7 +376,7 @@ Partial Public Class Albaranes
     Public Function InterpretASBCommand(ByVal nStatus As Integer) As Integer
         If nStatus = PRN_STATUS_NORMAL Then
             MessageBox.Show("PRN_STATUS_NORMAL", "BIXOLON", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Return 0
+            Return PRN_STATUS_NORMAL
         End If
         If ((nStatus And PRN_STATUS_OFFLINE) <> 0) Then
             MessageBox.Show("PRN_STATUS_OFFLINE", "BIXOLON", MessageBoxButtons.OK, MessageBoxIcon.Information)
