@@ -251,7 +251,7 @@ Partial Public Class Albaranes
 
                 ' imprimir ticket (solo si es factufado)
                 If IndiceGeneral <> -1 And tmp_impresora_tickets <> "" And BotonFacturar.Enabled = False Then
-                    Dim Imprimir As New PrintHelper
+                    Dim Impresora As New PrintHelper
 
                     ' conectar con la tabla empresa
                     Sql = "SELECT * FROM Empresa"
@@ -354,7 +354,7 @@ Partial Public Class Albaranes
                     tmp_ticket = tmp_ticket & "                      TOTAL: (€)" & CadenaTotal & vbCrLf
                     tmp_ticket = tmp_ticket & vbCrLf & "          Gracias por su visita" & vbCrLf
 
-                    Imprimir.prt(tmp_ticket, tmp_impresora_tickets, 1)
+                    Impresora.prt(tmp_ticket, tmp_impresora_tickets, 1)
                 Else
                     MsgBox("Revise que el albarán esté facturado.")
                 End If
