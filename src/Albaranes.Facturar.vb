@@ -3,9 +3,7 @@ Partial Public Class Albaranes
     Inherits Form
 
     Private Sub BotonFacturar_Click(sender As Object, e As EventArgs) Handles BotonFacturar.Click
-        Dim Factura As String
         Dim Ejercicio As Integer
-        Dim FacturaVacia As Boolean
         Dim Contador As Long
         Dim IndiceActual As Long
         Dim cmd As OleDbCommand
