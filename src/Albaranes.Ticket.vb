@@ -60,11 +60,11 @@ Partial Public Class Albaranes
             ' instead.
             If Strings.Left(tmp_impresora_tickets, 7) = "BIXOLON" And BXLAPI.ConnectPrinter(tmp_impresora_tickets) = True Then
                 ' parametros impresion
-                Const tmp_linea As Integer = 0
-                Dim tmp_x As Integer = 0
-                Dim tmp_y As Integer = 0
-                Const tmp_cd As Integer = 25
-                Const tmp_cg As Integer = 40
+                Const PosicionX As Integer = 0
+                Dim AltoLinea As Integer = 0
+                Dim PosicionY As Integer = 0
+                Const Separacion As Integer = 25
+                Const SeparacionGrande As Integer = 40
 
                 ' conectar con la tabla empresa
                 Sql = "SELECT * FROM Empresa"
@@ -78,38 +78,38 @@ Partial Public Class Albaranes
                 ' prueba
                 If BXLAPI.Start_Doc("Print Receipt") = True Then
                     BXLAPI.Start_Page()
-                    tmp_y = tmp_y + tmp_x
-                    tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontControl", FontEnumStyle.FONT_NORMAL, "x")
-                    tmp_y = tmp_y + tmp_x
-                    tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontA11", FontEnumStyle.FONT_NORMAL, DataReaderAlbaranes.Item("linea1"))
+                    PosicionY = PosicionY + AltoLinea
+                    AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontControl", FontEnumStyle.FONT_NORMAL, "x")
+                    PosicionY = PosicionY + AltoLinea
+                    AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontA11", FontEnumStyle.FONT_NORMAL, DataReaderAlbaranes.Item("linea1"))
 
                     If DataReaderAlbaranes.Item("linea2") <> "" Then
-                        tmp_y = tmp_y + (tmp_x + tmp_cd)
-                        tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, DataReaderAlbaranes.Item("linea2"))
+                        PosicionY = PosicionY + (AltoLinea + Separacion)
+                        AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontB11", FontEnumStyle.FONT_NORMAL, DataReaderAlbaranes.Item("linea2"))
                     End If
 
                     If DataReaderAlbaranes.Item("linea3") <> "" Then
-                        tmp_y = tmp_y + (tmp_x + tmp_cd)
-                        tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, DataReaderAlbaranes.Item("linea3"))
+                        PosicionY = PosicionY + (AltoLinea + Separacion)
+                        AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontB11", FontEnumStyle.FONT_NORMAL, DataReaderAlbaranes.Item("linea3"))
                     End If
 
                     If DataReaderAlbaranes.Item("linea4") <> "" Then
-                        tmp_y = tmp_y + (tmp_x + tmp_cd)
-                        tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, DataReaderAlbaranes.Item("linea4"))
+                        PosicionY = PosicionY + (AltoLinea + Separacion)
+                        AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontB11", FontEnumStyle.FONT_NORMAL, DataReaderAlbaranes.Item("linea4"))
                     End If
 
                     If DataReaderAlbaranes.Item("linea5") <> "" Then
-                        tmp_y = tmp_y + (tmp_x + tmp_cd)
-                        tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, DataReaderAlbaranes.Item("linea5"))
+                        PosicionY = PosicionY + (AltoLinea + Separacion)
+                        AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontB11", FontEnumStyle.FONT_NORMAL, DataReaderAlbaranes.Item("linea5"))
                     End If
 
                     If DataReaderAlbaranes.Item("linea6") <> "" Then
-                        tmp_y = tmp_y + (tmp_x + tmp_cd)
-                        tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, DataReaderAlbaranes.Item("linea6"))
+                        PosicionY = PosicionY + (AltoLinea + Separacion)
+                        AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontB11", FontEnumStyle.FONT_NORMAL, DataReaderAlbaranes.Item("linea6"))
                     End If
 
-                    tmp_y = tmp_y + (tmp_x + tmp_cg)
-                    tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontControl", FontEnumStyle.FONT_NORMAL, "w")
+                    PosicionY = PosicionY + (AltoLinea + SeparacionGrande)
+                    AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontControl", FontEnumStyle.FONT_NORMAL, "w")
 
                     ' An open OleDbDataReader blocks other commands on the same connection, so
                     ' each reader is closed before ComandoSQL is reused with new CommandText.
@@ -122,23 +122,23 @@ Partial Public Class Albaranes
 
                     If DataReaderAlbaranes.Read Then
                         ' buscamos número factura
-                        tmp_y = tmp_y + tmp_x
+                        PosicionY = PosicionY + AltoLinea
                         ' EsMiFactura chooses which number and date pair goes on the ticket.
                         If EsMiFactura = True Then
-                            tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, "TICKET: " & DataReaderAlbaranes.Item("mifactura") & _
+                            AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontB11", FontEnumStyle.FONT_NORMAL, "TICKET: " & DataReaderAlbaranes.Item("mifactura") & _
                                                            "     " & "FECHA: " & DataReaderAlbaranes.Item("mifechafactura"))
                         Else
-                            tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, "TICKET: " & DataReaderAlbaranes.Item("factura") & _
+                            AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontB11", FontEnumStyle.FONT_NORMAL, "TICKET: " & DataReaderAlbaranes.Item("factura") & _
                                                            "     " & "FECHA: " & DataReaderAlbaranes.Item("fechafactura"))
                         End If
 
-                        tmp_y = tmp_y + (tmp_x + tmp_cd)
+                        PosicionY = PosicionY + (AltoLinea + Separacion)
                         ' Client code 0 prints only the code. Any other code also prints the name
                         ' and both surnames from the joined Clientes row.
                         If DataReaderAlbaranes.Item("CabeceraAlbaran.codigocliente") = 0 Then
-                            tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, "CLIENTE: " & DataReaderAlbaranes.Item("CabeceraAlbaran.codigocliente"))
+                            AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontB11", FontEnumStyle.FONT_NORMAL, "CLIENTE: " & DataReaderAlbaranes.Item("CabeceraAlbaran.codigocliente"))
                         Else
-                            tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, "CLIENTE: " & DataReaderAlbaranes.Item("CabeceraAlbaran.codigocliente") & " - " & _
+                            AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontB11", FontEnumStyle.FONT_NORMAL, "CLIENTE: " & DataReaderAlbaranes.Item("CabeceraAlbaran.codigocliente") & " - " & _
                                                            Trim(DataReaderAlbaranes.Item("nombre").ToString) & " " & Trim(DataReaderAlbaranes.Item("apellido1").ToString) & " " & _
                                                            Trim(DataReaderAlbaranes.Item("apellido2").ToString))
                         End If
@@ -146,8 +146,8 @@ Partial Public Class Albaranes
                     DataReaderAlbaranes.Close()
 
                     ' The gap before the column header is twice the normal line spacing.
-                    tmp_y = tmp_y + (tmp_x + (2 * tmp_cd))
-                    tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, "ARTICULOS                           %IVA     UDS     PVP")
+                    PosicionY = PosicionY + (AltoLinea + (2 * Separacion))
+                    AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontB11", FontEnumStyle.FONT_NORMAL, "ARTICULOS                           %IVA     UDS     PVP")
 
                     ' busco lineas de facturas
                     Sql = "SELECT * FROM LineasAlbaran WHERE indicealbaran=" & IndiceGeneral
@@ -187,18 +187,18 @@ Partial Public Class Albaranes
                         TotalBase = TotalBase + (DataReaderAlbaranes.Item("unidades") * DataReaderAlbaranes.Item("precio") * (1 - DataReaderAlbaranes.Item("descuento") / 100)) / (1 + (DataReaderAlbaranes.Item("codigoiva") / 100))
                         Total = Total + (DataReaderAlbaranes.Item("unidades") * DataReaderAlbaranes.Item("precio") * (1 - DataReaderAlbaranes.Item("descuento") / 100))
 
-                        tmp_y = tmp_y + (tmp_x + tmp_cd)
-                        tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, Articulo & " " & Iva & " " & Unidades & " " & PVP)
+                        PosicionY = PosicionY + (AltoLinea + Separacion)
+                        AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontB11", FontEnumStyle.FONT_NORMAL, Articulo & " " & Iva & " " & Unidades & " " & PVP)
                     End While
 
-                    tmp_y = tmp_y + tmp_x
-                    tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontControl", FontEnumStyle.FONT_NORMAL, "y")
+                    PosicionY = PosicionY + AltoLinea
+                    AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontControl", FontEnumStyle.FONT_NORMAL, "y")
 
                     DataReaderAlbaranes.Close()
                     DataReaderAlbaranes.Close()
 
                     ' imprimir totales
-                    tmp_y = tmp_y + (tmp_x + tmp_cd)
+                    PosicionY = PosicionY + (AltoLinea + Separacion)
                     ' Totals are right-aligned in 8 characters. For example, "20.00" gets three
                     ' leading spaces.
                     CadenaBase = Format(TotalBase, "0.00")
@@ -219,20 +219,20 @@ Partial Public Class Albaranes
                         CadenaTotal = " " & CadenaTotal
                     Next
 
-                    tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, "BASE  (€):" & CadenaBase)
-                    tmp_y = tmp_y + (tmp_x + tmp_cd)
-                    tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, "IVA   (€):" & CadenaIva)
-                    tmp_y = tmp_y + (tmp_x + tmp_cd)
-                    tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, "TOTAL (€):" & CadenaTotal)
+                    AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontB11", FontEnumStyle.FONT_NORMAL, "BASE  (€):" & CadenaBase)
+                    PosicionY = PosicionY + (AltoLinea + Separacion)
+                    AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontB11", FontEnumStyle.FONT_NORMAL, "IVA   (€):" & CadenaIva)
+                    PosicionY = PosicionY + (AltoLinea + Separacion)
+                    AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontB11", FontEnumStyle.FONT_NORMAL, "TOTAL (€):" & CadenaTotal)
 
-                    tmp_y = tmp_y + (tmp_x + tmp_cd)
-                    tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontControl", FontEnumStyle.FONT_NORMAL, "x")
+                    PosicionY = PosicionY + (AltoLinea + Separacion)
+                    AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontControl", FontEnumStyle.FONT_NORMAL, "x")
 
-                    tmp_y = tmp_y + tmp_x
-                    tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontB11", FontEnumStyle.FONT_NORMAL, "Gracias por su visita")
-                    tmp_y = tmp_y + (tmp_x + tmp_cd)
+                    PosicionY = PosicionY + AltoLinea
+                    AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontB11", FontEnumStyle.FONT_NORMAL, "Gracias por su visita")
+                    PosicionY = PosicionY + (AltoLinea + Separacion)
 
-                    tmp_x = BXLAPI.PrintDeviceFont(tmp_linea, tmp_y, "FontControl", FontEnumStyle.FONT_NORMAL, "7")
+                    AltoLinea = BXLAPI.PrintDeviceFont(PosicionX, PosicionY, "FontControl", FontEnumStyle.FONT_NORMAL, "7")
 
                     BXLAPI.End_Page()
                     BXLAPI.End_Doc()
