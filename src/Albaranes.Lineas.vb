@@ -374,15 +374,15 @@ Partial Public Class Albaranes
 
     Private Sub BuscarArticulo(ByVal Valor As String)
         '///Funcion que se llama cuando se sale del campo codigo y nos devuelve todos los datos referentes al codigo de articulo.
-        Dim Valor_vela As Integer
+        Dim Coincidencias As Integer
         Dim CodigoFormateado As String
         If CheckSergas.Checked = False Then
-            Valor_vela = CInt(ContarCodigos(Valor, CheckSergas.Checked, False))
+            Coincidencias = CInt(ContarCodigos(Valor, CheckSergas.Checked, False))
             ' Several matches only warn, and the first row read is used. No match stops here.
             ' Sergas codes skip this check.
-            If Valor_vela > 1 Then
+            If Coincidencias > 1 Then
                 MsgBox("Existen varios productos con código " & Valor & ".")
-            ElseIf Valor_vela = 0 Then
+            ElseIf Coincidencias = 0 Then
                 MsgBox("No existen artículos con código " & Valor & ".")
                 Exit Sub
             End If
