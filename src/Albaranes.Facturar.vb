@@ -3,9 +3,7 @@ Partial Public Class Albaranes
     Inherits Form
 
     Private Sub BotonFacturar_Click(sender As Object, e As EventArgs) Handles BotonFacturar.Click
-        Dim Factura As String
         Dim Ejercicio As Integer
-        Dim FacturaVacia As Boolean
         Dim Contador As Long
         Dim IndiceActual As Long
         Dim cmd As OleDbCommand
@@ -463,7 +461,7 @@ Partial Public Class Albaranes
         TextReferencia.SelectAll()
     End Sub
 
-    Private Sub TextRefencia_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextReferencia.KeyPress
+    Private Sub TextReferencia_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextReferencia.KeyPress
 
         Dim teclapulsada As Char = e.KeyChar
 
