@@ -549,7 +549,7 @@ Public Class Beneficios
 
     End Sub
 
-    Private Sub ComboTrimestre_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboPeriodo.SelectedIndexChanged
+    Private Sub ComboPeriodo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboPeriodo.SelectedIndexChanged
         CargarFechas()
     End Sub
 End Class
