@@ -415,7 +415,7 @@ Public Class MDIGestion
     End Sub
 
     'Informes
-    Private Sub MenuInformeListadePrecios_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuListaPrecios.Click
+    Private Sub MenuListaPrecios_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuListaPrecios.Click
         Dim MiForm As New Form
         Dim CR As New CrystalDecisions.Windows.Forms.CrystalReportViewer
         Dim MiInforme As New CrystalDecisions.CrystalReports.Engine.ReportDocument
